@@ -1,0 +1,269 @@
+Partial Module AccessRowExporter
+    Private Sub BuildCopyInsertSql(ByVal oRdr As System.Data.OleDb.OleDbDataReader, ByVal qIdz As String _
+                                                                               , ByVal qUpd As String _
+                                                                               , ByRef qRetSqlFld As String _
+                                                                               , ByRef qRetSqlVal As String)
+
+        'oRdrから、レコードのフィールドと値をセット
+        qRetSqlFld = "[qIdz]" : qRetSqlVal = "'" & qIdz & "'"
+        qRetSqlFld = qRetSqlFld & ",[qMyn]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qMyn").ToString() & "'"
+
+        qRetSqlFld = qRetSqlFld & ",[qMynX]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qMynX").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr01]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr01").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr02]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr02").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr03]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr03").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr04]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr04").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr05]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr05").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr06]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr06").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr07]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr07").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr08]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr08").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr09]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr09").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr10]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr10").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr11]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr11").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr12]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr12").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr13]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr13").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr14]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr14").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr15]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr15").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr16]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr16").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr17]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr17").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr18]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr18").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr19]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr19").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr20]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr20").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr21]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr21").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr22]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr22").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr23]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr23").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr24]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr24").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr25]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr25").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr26]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr26").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr27]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr27").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr28]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr28").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr29]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr29").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr30]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr30").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr31]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr31").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr32]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr32").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr33]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr33").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr34]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr34").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr35]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr35").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qStr36]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qStr36").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qClpStr]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qClpStr").ToString() & "'"
+
+        qRetSqlFld = qRetSqlFld & ",[nDte01]" : qRetSqlVal = qRetSqlVal & "," & oRdr("nDte01").ToString()
+        qRetSqlFld = qRetSqlFld & ",[nDte02]" : qRetSqlVal = qRetSqlVal & "," & oRdr("nDte02").ToString()
+        qRetSqlFld = qRetSqlFld & ",[nDte03]" : qRetSqlVal = qRetSqlVal & "," & oRdr("nDte03").ToString()
+        qRetSqlFld = qRetSqlFld & ",[nDte04]" : qRetSqlVal = qRetSqlVal & "," & oRdr("nDte04").ToString()
+        qRetSqlFld = qRetSqlFld & ",[nDte05]" : qRetSqlVal = qRetSqlVal & "," & oRdr("nDte05").ToString()
+        qRetSqlFld = qRetSqlFld & ",[nDte06]" : qRetSqlVal = qRetSqlVal & "," & oRdr("nDte06").ToString()
+        qRetSqlFld = qRetSqlFld & ",[nDte07]" : qRetSqlVal = qRetSqlVal & "," & oRdr("nDte07").ToString()
+        qRetSqlFld = qRetSqlFld & ",[nDte08]" : qRetSqlVal = qRetSqlVal & "," & oRdr("nDte08").ToString()
+        qRetSqlFld = qRetSqlFld & ",[nDte09]" : qRetSqlVal = qRetSqlVal & "," & oRdr("nDte09").ToString()
+        qRetSqlFld = qRetSqlFld & ",[nDte10]" : qRetSqlVal = qRetSqlVal & "," & oRdr("nDte10").ToString()
+        qRetSqlFld = qRetSqlFld & ",[nDte11]" : qRetSqlVal = qRetSqlVal & "," & oRdr("nDte11").ToString()
+        qRetSqlFld = qRetSqlFld & ",[nDte12]" : qRetSqlVal = qRetSqlVal & "," & oRdr("nDte12").ToString()
+
+        qRetSqlFld = qRetSqlFld & ",[qDte01]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qDte01").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qDte02]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qDte02").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qDte03]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qDte03").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qDte04]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qDte04").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qDte05]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qDte05").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qDte06]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qDte06").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qDte07]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qDte07").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qDte08]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qDte08").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qDte09]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qDte09").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qDte10]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qDte10").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qDte11]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qDte11").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qDte12]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qDte12").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qClpDte]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qClpDte").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qClpEra]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qClpEra").ToString() & "'"
+
+        qRetSqlFld = qRetSqlFld & ",[dNum01]" : qRetSqlVal = qRetSqlVal & "," & oRdr("dNum01").ToString()
+        qRetSqlFld = qRetSqlFld & ",[dNum02]" : qRetSqlVal = qRetSqlVal & "," & oRdr("dNum02").ToString()
+        qRetSqlFld = qRetSqlFld & ",[dNum03]" : qRetSqlVal = qRetSqlVal & "," & oRdr("dNum03").ToString()
+        qRetSqlFld = qRetSqlFld & ",[dNum04]" : qRetSqlVal = qRetSqlVal & "," & oRdr("dNum04").ToString()
+        qRetSqlFld = qRetSqlFld & ",[dNum05]" : qRetSqlVal = qRetSqlVal & "," & oRdr("dNum05").ToString()
+        qRetSqlFld = qRetSqlFld & ",[dNum06]" : qRetSqlVal = qRetSqlVal & "," & oRdr("dNum06").ToString()
+        qRetSqlFld = qRetSqlFld & ",[dNum07]" : qRetSqlVal = qRetSqlVal & "," & oRdr("dNum07").ToString()
+        qRetSqlFld = qRetSqlFld & ",[dNum08]" : qRetSqlVal = qRetSqlVal & "," & oRdr("dNum08").ToString()
+        qRetSqlFld = qRetSqlFld & ",[dNum09]" : qRetSqlVal = qRetSqlVal & "," & oRdr("dNum09").ToString()
+        qRetSqlFld = qRetSqlFld & ",[dNum10]" : qRetSqlVal = qRetSqlVal & "," & oRdr("dNum10").ToString()
+        qRetSqlFld = qRetSqlFld & ",[dNum11]" : qRetSqlVal = qRetSqlVal & "," & oRdr("dNum11").ToString()
+        qRetSqlFld = qRetSqlFld & ",[dNum12]" : qRetSqlVal = qRetSqlVal & "," & oRdr("dNum12").ToString()
+        qRetSqlFld = qRetSqlFld & ",[qClpNum]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qClpNum").ToString() & "'"
+
+        qRetSqlFld = qRetSqlFld & ",[bChk01]" : qRetSqlVal = qRetSqlVal & "," & oRdr("bChk01").ToString()
+        qRetSqlFld = qRetSqlFld & ",[bChk02]" : qRetSqlVal = qRetSqlVal & "," & oRdr("bChk02").ToString()
+        qRetSqlFld = qRetSqlFld & ",[bChk03]" : qRetSqlVal = qRetSqlVal & "," & oRdr("bChk03").ToString()
+        qRetSqlFld = qRetSqlFld & ",[bChk04]" : qRetSqlVal = qRetSqlVal & "," & oRdr("bChk04").ToString()
+        qRetSqlFld = qRetSqlFld & ",[bChk05]" : qRetSqlVal = qRetSqlVal & "," & oRdr("bChk05").ToString()
+        qRetSqlFld = qRetSqlFld & ",[bChk06]" : qRetSqlVal = qRetSqlVal & "," & oRdr("bChk06").ToString()
+        qRetSqlFld = qRetSqlFld & ",[bChk07]" : qRetSqlVal = qRetSqlVal & "," & oRdr("bChk07").ToString()
+        qRetSqlFld = qRetSqlFld & ",[bChk08]" : qRetSqlVal = qRetSqlVal & "," & oRdr("bChk08").ToString()
+        qRetSqlFld = qRetSqlFld & ",[bChk09]" : qRetSqlVal = qRetSqlVal & "," & oRdr("bChk09").ToString()
+        qRetSqlFld = qRetSqlFld & ",[bChk10]" : qRetSqlVal = qRetSqlVal & "," & oRdr("bChk10").ToString()
+        qRetSqlFld = qRetSqlFld & ",[bChk11]" : qRetSqlVal = qRetSqlVal & "," & oRdr("bChk11").ToString()
+        qRetSqlFld = qRetSqlFld & ",[bChk12]" : qRetSqlVal = qRetSqlVal & "," & oRdr("bChk12").ToString()
+        qRetSqlFld = qRetSqlFld & ",[qClpChk]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qClpChk").ToString() & "'"
+
+        qRetSqlFld = qRetSqlFld & ",[qClpObo1]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qClpObo1").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qClpObo2]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qClpObo2").ToString() & "'"
+
+        qRetSqlFld = qRetSqlFld & ",[qOboX]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qOboX").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[nXpdRowS]" : qRetSqlVal = qRetSqlVal & "," & oRdr("nXpdRowS").ToString()
+
+        qRetSqlFld = qRetSqlFld & ",[qClpXpdStr]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qClpXpdStr").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qClpXpdDte]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qClpXpdDte").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qClpXpdNum]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qClpXpdNum").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qClpXpdChk]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qClpXpdChk").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qXpdX]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qXpdX").ToString() & "'"
+
+        qRetSqlFld = qRetSqlFld & ",[qClpImg]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qClpImg").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qClpPdf]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qClpPdf").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qSpeTel]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qSpeTel").ToString() & "'"
+
+        qRetSqlFld = qRetSqlFld & ",[qAabX]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qAabX").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[nAahRowS]" : qRetSqlVal = qRetSqlVal & "," & oRdr("nAahRowS").ToString()
+        qRetSqlFld = qRetSqlFld & ",[nAahChkS]" : qRetSqlVal = qRetSqlVal & "," & oRdr("nAahChkS").ToString()
+        qRetSqlFld = qRetSqlFld & ",[nAahDteLast]" : qRetSqlVal = qRetSqlVal & "," & oRdr("nAahDteLast").ToString()
+        qRetSqlFld = qRetSqlFld & ",[qAahDteLast]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qAahDteLast").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[dAahSum]" : qRetSqlVal = qRetSqlVal & "," & oRdr("dAahSum").ToString()
+
+        qRetSqlFld = qRetSqlFld & ",[qClpAahChk]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qClpAahChk").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qClpAahDte]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qClpAahDte").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qClpAahStr1]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qClpAahStr1").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qClpAahStr2]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qClpAahStr2").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qClpAahStr3]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qClpAahStr3").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qClpAahStr4]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qClpAahStr4").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qClpAahNum]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qClpAahNum").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qClpAahSum]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qClpAahSum").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qAahX]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qAahX").ToString() & "'"
+
+        qRetSqlFld = qRetSqlFld & ",[bExtX]" : qRetSqlVal = qRetSqlVal & "," & oRdr("bExtX").ToString()
+        qRetSqlFld = qRetSqlFld & ",[nExtX]" : qRetSqlVal = qRetSqlVal & "," & oRdr("nExtX").ToString()
+        qRetSqlFld = qRetSqlFld & ",[jExtX]" : qRetSqlVal = qRetSqlVal & "," & oRdr("jExtX").ToString()
+
+        qRetSqlFld = qRetSqlFld & ",[qExt]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qExt").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[qExtX]" : qRetSqlVal = qRetSqlVal & ",'" & oRdr("qExtX").ToString() & "'"
+        qRetSqlFld = qRetSqlFld & ",[nUpdDte]" : qRetSqlVal = qRetSqlVal & "," & (n_Dte("now").ToString())
+        qRetSqlFld = qRetSqlFld & ",[nUpdTme]" : qRetSqlVal = qRetSqlVal & "," & (n_Tme("now").ToString())
+        qRetSqlFld = qRetSqlFld & ",[qUpdDte]" : qRetSqlVal = qRetSqlVal & ",'" & qUpd & "'"
+
+    End Sub
+
+#Region "データ処理"
+    Private Function CountRowsPerGroup(ByRef nRetErr As Integer, ByRef qRetErr As String) As Boolean
+        CountRowsPerGroup = False
+
+        Dim qSql As String = "" : Dim qMdb As String = ""
+        Try
+            qSql = "SELECT COUNT([qIdz]) FROM TblAax"
+            Dim cC As New System.Data.OleDb.OleDbConnection
+            Dim cCmd As New System.Data.OleDb.OleDbCommand
+            With cCmd
+                For nFil As Integer = 1 To o1Max.nGrpS
+                    qMdb = Account.qFolEvr & GetDatabaseFileName(nFil)
+                    If bMdb_Open(cC, qMdb, "<database-password>", nRetErr, qRetErr) Then
+                        .Connection = cC : .CommandText = qSql : .CommandType = System.Data.CommandType.Text
+                        o0GrpA(nFil).nFilS = n_Cchg(cCmd.ExecuteScalar().ToString())
+                        .Dispose()
+                        cC.Close()
+                    Else
+                        GoTo push_Exception
+                    End If
+                Next
+            End With
+            cC.Dispose()
+
+        Catch ex As Exception
+            With Err()
+                nRetErr = .Number : qRetErr = .Description
+            End With
+            GoTo push_Exception
+        End Try
+        CountRowsPerGroup = True
+
+push_Exception:
+
+    End Function
+    Private Function GetGroupRowCount(ByVal nGrp As Integer, ByRef nRetRowS As Integer, ByRef nRetErr As Integer, ByRef qRetErr As String) As Boolean
+        GetGroupRowCount = False
+
+        Dim qFil As String = "" : Dim qMdb As String = "" : Dim qSql As String = ""
+        qFil = GetDatabaseFileName(nGrp)
+        ' Folder
+        Select Case Account.qAcoKnd
+            Case "evr" : qMdb = Account.qFolEvr & qFil
+            Case "sky" : qMdb = Account.qFolSkl & qFil
+        End Select
+        Try
+            qSql = "SELECT COUNT([qIdz]) FROM TblAax"
+            Dim cC As New System.Data.OleDb.OleDbConnection
+            Dim cCmd As New System.Data.OleDb.OleDbCommand
+            If bMdb_Open(cC, qMdb, "<database-password>", nRetErr, qRetErr) Then
+                With cCmd
+                    .Connection = cC : .CommandText = qSql : .CommandType = System.Data.CommandType.Text
+                    nRetRowS = n_Cchg(.ExecuteScalar().ToString())
+                    .Dispose()
+                End With
+                If Not bMdb_Close(cC, nRetErr, qRetErr) Then GoTo push_Exception
+            Else
+                GoTo push_Exception
+            End If
+        Catch ex As Exception
+            With Err()
+                nRetErr = .Number : qRetErr = .Description
+            End With
+            GoTo push_Exception
+        End Try
+        GetGroupRowCount = True
+
+push_Exception:
+
+    End Function
+    Private Function ImportClipboardData(ByVal qClp As String, ByRef nRetErr As Integer, ByRef qRetErr As String) As Boolean
+        ImportClipboardData = False
+        ' クリップボードの内容を、データグリッドへ取り込み
+        Dim nRowS As Integer = 0
+        If Not PasteClipboardRows(qClp, nRowS, nRetErr, qRetErr) Then GoTo push_Exception
+        If Not ExportRowToDatabase(nRowS, nRetErr, qRetErr) Then
+            AboutWindow.XssAas1.ActiveSheet.RowCount = nRowS
+            GoTo push_Exception
+        End If
+        ImportClipboardData = True
+
+push_Exception:
+
+    End Function
+    Private Function PasteClipboardRows(ByVal qClp As String, ByRef nRetRowS As Integer, ByRef nRetErr As Integer, ByRef qRetErr As String) As Boolean
+        PasteClipboardRows = False
+        ' クリップボードの内容を、データグリッドへ取り込み
+        Dim nRowS As Integer = 0 : Dim nColS As Integer = 0 : Dim nCol As Integer = 0 : Dim nRow As Integer = 0
+        Dim dRetIdz As Decimal = 0D
+        Dim qId() As String = New String(0) {} : Dim qRow() As String = New String(0) {}
+        If Not GetNextIdBase(Account.nGrpNow, dRetIdz, nRetErr, qRetErr) Then GoTo push_Exception
+        a_ClpAryRow(qClp, nRowS, qRow) ' nRowS = コピー行数
+        If qRow(nRowS) = "" Then nRowS -= 1 ' 最終行の（""の場合、対象行数を１つマイナス
+        With AboutWindow.XssAas1 : .SuspendLayout() : With .ActiveSheet
+            nRetRowS = .RowCount
+            .RowCount += nRowS
+            ' 最大行数を超える場合
+            If .RowCount > o1Max.nAasRowS Then
+                .RowCount = o1Max.nAasRowS : nRowS = o1Max.nAasRowS - nRetRowS
+            End If
+            For nRow = 1 To nRowS
+                a_ClpAryCol(qRow(nRow), nColS, qId) ' nColS = コピー列数
+                For nCol = 1 To nColS
+                    If nCol >= 1 AndAlso nCol <= 72 Then
+                        .SetValue(nRetRowS + nRow - 1, 1 + nCol - 1, qId(nCol))
+                    End If
+                Next
+                .SetValue(nRetRowS + nRow - 1, 80, q_Dte(-1, False, 11))
+                .SetValue(nRetRowS + nRow - 1, 84, (dRetIdz + nRow).ToString())
+            Next
+        End With : .ResumeLayout() : End With
+        PasteClipboardRows = True
+
+push_Exception:
+
+    End Function
+#End Region
+
+End Module
