@@ -908,8 +908,11 @@ Public Module AppHelpers
     Public Function b_WebFtpSiz(ByVal qDirUrl As String, ByVal qUser As String, ByVal qPwd As String, ByVal qFile As String,
                                 ByRef nRetSize As Long, ByRef nRetErr As Integer, ByRef qRetErr As String) As Boolean
         Try
-            Using oRes As Net.WebResponse = o_FtpReq(qDirUrl & qFile, qUser, qPwd, Net.WebRequestMethods.Ftp.GetFileSize).GetResponse
-                nRetSize = oRes.ContentLength
+            ' Mono sends SIZE in ASCII mode, which servers refuse: the size is read from the LIST line
+            Using oRes As Net.WebResponse = o_FtpReq(qDirUrl & qFile, qUser, qPwd, Net.WebRequestMethods.Ftp.ListDirectoryDetails).GetResponse,
+                  oRd As New IO.StreamReader(oRes.GetResponseStream)
+                Dim qA() As String = oRd.ReadLine.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
+                nRetSize = CLng(qA(4))
             End Using
             Return True
         Catch ex As Exception
@@ -1028,7 +1031,7 @@ Public Module AppHelpers
                 oMsg.Subject = qSubject
                 oMsg.SubjectEncoding = Text.Encoding.UTF8
                 oMsg.Body = qBody
-                oMsg.BodyEncoding = Text.Encoding.UTF8
+                oMsg.BodyEncoding = New Text.UTF8Encoding(False)
                 For i As Integer = 1 To nAttachCount
                     oMsg.Attachments.Add(New Net.Mail.Attachment(qAttach(i)))
                 Next
