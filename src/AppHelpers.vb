@@ -231,6 +231,7 @@ Public Module AppHelpers
 
     Private Sub a_ClpAry(ByVal qClip As String, ByVal qSep As String, ByRef nRetCount As Integer, ByRef qRetA() As String)
         Try
+            If qClip Is Nothing Then Throw New ArgumentNullException
             Dim qA() As String = Split(qClip, qSep)
             nRetCount = qA.Length
             ReDim qRetA(nRetCount)
@@ -655,7 +656,9 @@ Public Module AppHelpers
                         oGr.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
                         oGr.DrawImage(oImg, 0, 0, oBmp.Width, oBmp.Height)
                     End Using
-                    oBmp.Save(qDst, Imaging.ImageFormat.Png)
+                    Using oFs As New IO.FileStream(qDst, IO.FileMode.Create)
+                        oBmp.Save(oFs, Imaging.ImageFormat.Png)
+                    End Using
                 End Using
             End Using
             Return True
@@ -1035,10 +1038,11 @@ Public Module AppHelpers
                 For i As Integer = 1 To nAttachCount
                     oMsg.Attachments.Add(New Net.Mail.Attachment(qAttach(i)))
                 Next
-                Dim oSmtp As New Net.Mail.SmtpClient(qSmtpServer, nPort)
-                oSmtp.EnableSsl = (nPort = 587)
-                If qUser <> "" Then oSmtp.Credentials = New Net.NetworkCredential(qUser, qPassword)
-                oSmtp.Send(oMsg)
+                Using oSmtp As New Net.Mail.SmtpClient(qSmtpServer, nPort)
+                    oSmtp.EnableSsl = (nPort = 587)
+                    If qUser <> "" Then oSmtp.Credentials = New Net.NetworkCredential(qUser, qPassword)
+                    oSmtp.Send(oMsg)
+                End Using
             End Using
             Return True
         Catch ex As Exception
