@@ -408,9 +408,11 @@ Public Module AppHelpers
 #End Region
 
 #Region "ファイル・フォルダー"
+    ' bYen: with the separator (\ on Windows, / here, so that the folder constants' "xxx\" compare
+    ' equal to a picked folder passed through q_AddYen)
     Public Function q_AppPth(ByVal bYen As Boolean) As String
         Dim q As String = My.Application.Info.DirectoryPath.TrimEnd("\"c, "/"c)
-        Return If(bYen, q & "\", q)
+        Return If(bYen, q & IO.Path.DirectorySeparatorChar, q)
     End Function
 
     Private Sub a_ErrSet(ByVal ex As Exception, ByRef nRetErr As Integer, ByRef qRetErr As String)
