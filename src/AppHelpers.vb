@@ -604,21 +604,29 @@ Public Module AppHelpers
     ' group file: 999 lines nCla TAB qCla TAB qGrp TAB nFilS TAB CRLF
     Public Function b_GrpSve(ByVal qPathGrp As String, ByVal nGrp As Integer, ByVal nFilS As Integer, ByRef nRetErr As Integer, ByRef qRetErr As String) As Boolean
         Dim oSb As New Text.StringBuilder
-        o0GrpA(nGrp).nFilS = nFilS
-        For i As Integer = 1 To 999
-            With o0GrpA(i)
-                oSb.Append(.nCla.ToString & vbTab & .qCla & vbTab & .qGrp & vbTab & .nFilS.ToString & vbTab & vbCrLf)
-            End With
-        Next
+        Try
+            o0GrpA(nGrp).nFilS = nFilS
+            For i As Integer = 1 To 999
+                With o0GrpA(i)
+                    oSb.Append(.nCla.ToString & vbTab & .qCla & vbTab & .qGrp & vbTab & .nFilS.ToString & vbTab & vbCrLf)
+                End With
+            Next
+        Catch ex As Exception
+            a_ErrSet(ex, nRetErr, qRetErr) : Return False
+        End Try
         Return b_FilDioO(qPathGrp, oSb.ToString, nRetErr, qRetErr)
     End Function
 
     ' class file: q0ClaA(1..99), one per line
     Public Function b_ClaSve(ByVal qPathCla As String, ByRef nRetErr As Integer, ByRef qRetErr As String) As Boolean
         Dim oSb As New Text.StringBuilder
-        For i As Integer = 1 To 99
-            oSb.Append(q0ClaA(i) & vbCrLf)
-        Next
+        Try
+            For i As Integer = 1 To 99
+                oSb.Append(q0ClaA(i) & vbCrLf)
+            Next
+        Catch ex As Exception
+            a_ErrSet(ex, nRetErr, qRetErr) : Return False
+        End Try
         Return b_FilDioO(qPathCla, oSb.ToString, nRetErr, qRetErr)
     End Function
 
