@@ -40,13 +40,13 @@ Public Class AboutForm
         ProductNameLabel.Text = "  " + AppModule.Account.qAppNme                     ' タイトル：顧客管理システム名称
         SupportedOsLabel.Text = AppSettings.q1WinOsx
         CopyrightLabel.Text = "Copyright(C) 1998-2021 TorviVik."
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case "evr"                                                              ' 初期体験限定
                 ' The free-edition badge is shown only when the kind is 0. Other account types
                 ' keep the designer default, which is hidden.
-                FreeEditionPicture.Visible = (AppModule.Account.nEvrKnd = 0)
+                FreeEditionPicture.Visible = (AppModule.Account.EvrKind = 0)
             Case "sky"                                                              ' 初期体験限定
-                FreeEditionPicture.Visible = (AppModule.Account.nSkyKnd = 0)
+                FreeEditionPicture.Visible = (AppModule.Account.SkyKind = 0)
         End Select
         '
         AppHelpers.q0Msg = "　詳細バージョン番号： [" & AppHelpers.q_StrLft("6.0.1.02.a", 8, 0) & "]"

@@ -23,9 +23,9 @@ Partial Module AccessRowExporter
         qGrp = AppModule.GetDatabaseFileName(AppModule.Account.nGrpNow)
 
         ' Only "evr" and "sky" select a folder; for any other kind no path is assigned to qSrc.
-        Select Case AppModule.Account.qAcoKnd
-            Case "evr" : qSrc = AppModule.Account.qFolEvr + qGrp
-            Case "sky" : qSrc = AppModule.Account.qFolSkl + qGrp
+        Select Case AppModule.Account.Kind
+            Case "evr" : qSrc = AppModule.Account.EvrFolder + qGrp
+            Case "sky" : qSrc = AppModule.Account.SkeletonFolder + qGrp
         End Select
 
         Dim m_Conn As New OleDbConnection

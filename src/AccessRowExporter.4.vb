@@ -665,11 +665,11 @@ RemapRecords_Exit:
         qLocMst = AppModule.GetDatabaseFileName(0)
 
         ' Any other account kind leaves qSubMst empty, so the open call receives an empty path.
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case "evr"
-                qSubMst = AppModule.Account.qFolEvr & qLocMst
+                qSubMst = AppModule.Account.EvrFolder & qLocMst
             Case "sky"
-                qSubMst = AppModule.Account.qFolSkl & qLocMst
+                qSubMst = AppModule.Account.SkeletonFolder & qLocMst
         End Select
 
         '   データベース操作用

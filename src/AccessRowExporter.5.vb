@@ -30,11 +30,11 @@ Partial Module AccessRowExporter
 
         qFilMdb = GetDatabaseFileName(Account.nGrpNow)
 
-        Select Case (Account.qAcoKnd)
+        Select Case (Account.Kind)
             Case "evr"
-                qFilMdb1 = Account.qFolEvr & qFilMdb
+                qFilMdb1 = Account.EvrFolder & qFilMdb
             Case "sky"
-                qFilMdb1 = Account.qFolSkl & qFilMdb
+                qFilMdb1 = Account.SkeletonFolder & qFilMdb
         End Select
 
         Dim trnUpd As OleDbTransaction = Nothing
@@ -256,11 +256,11 @@ SubExit:
 
         qFilMdb = GetDatabaseFileName(nGrpNow)
 
-        Select Case (Account.qAcoKnd)
+        Select Case (Account.Kind)
             Case "evr"
-                qFilMdb1 = Account.qFolEvr & qFilMdb
+                qFilMdb1 = Account.EvrFolder & qFilMdb
             Case "sky"
-                qFilMdb1 = Account.qFolSkl & qFilMdb
+                qFilMdb1 = Account.SkeletonFolder & qFilMdb
         End Select
 
         '///////////////////////////////////////////////////////////////////////
@@ -369,13 +369,13 @@ SubExit:
         qFilMdbGrp = GetDatabaseFileName(nGrpNow)
         qFilMdbPrc = GetDatabaseFileName(nGrpPrc)
 
-        Select Case (Account.qAcoKnd)
+        Select Case (Account.Kind)
             Case "evr"
-                qFilMdb1Grp = Account.qFolEvr & qFilMdbGrp
-                qFilMdb1Prc = Account.qFolEvr & qFilMdbPrc
+                qFilMdb1Grp = Account.EvrFolder & qFilMdbGrp
+                qFilMdb1Prc = Account.EvrFolder & qFilMdbPrc
             Case "sky"
-                qFilMdb1Grp = Account.qFolSkl & qFilMdbGrp
-                qFilMdb1Prc = Account.qFolSkl & qFilMdbPrc
+                qFilMdb1Grp = Account.SkeletonFolder & qFilMdbGrp
+                qFilMdb1Prc = Account.SkeletonFolder & qFilMdbPrc
         End Select
 
         '///////////////////////////////////////////////////////////////////////
@@ -509,11 +509,11 @@ SubExit:
 
         qFilMdb = GetDatabaseFileName(Account.nGrpNow)
 
-        Select Case (Account.qAcoKnd)
+        Select Case (Account.Kind)
             Case "evr"
-                qFilMdb1 = Account.qFolEvr & qFilMdb
+                qFilMdb1 = Account.EvrFolder & qFilMdb
             Case "sky"
-                qFilMdb1 = Account.qFolSkl & qFilMdb
+                qFilMdb1 = Account.SkeletonFolder & qFilMdb
         End Select
 
         Dim trn As OleDbTransaction = Nothing
@@ -588,11 +588,11 @@ SubExit:
         Dim qFilMdb2 As String = ""
 
         qFilMdb = GetDatabaseFileName(nGrpNow)
-        Select Case (Account.qAcoKnd)
+        Select Case (Account.Kind)
             Case "evr"
-                qFilMdb2 = Account.qFolEvr & qFilMdb
+                qFilMdb2 = Account.EvrFolder & qFilMdb
             Case "sky"
-                qFilMdb2 = Account.qFolSkl & qFilMdb
+                qFilMdb2 = Account.SkeletonFolder & qFilMdb
         End Select
 
         Try

@@ -37,9 +37,9 @@ Partial Module AccessRowExporter
 
         qMdb = AppModule.GetDatabaseFileName(AppModule.Account.nGrpNow)
         ' Only the "evr" and "sky" account kinds set a database path.
-        Select Case AppModule.Account.qAcoKnd
-            Case "evr" : qFilMdb = AppModule.Account.qFolEvr & qMdb
-            Case "sky" : qFilMdb = AppModule.Account.qFolSkl & qMdb
+        Select Case AppModule.Account.Kind
+            Case "evr" : qFilMdb = AppModule.Account.EvrFolder & qMdb
+            Case "sky" : qFilMdb = AppModule.Account.SkeletonFolder & qMdb
         End Select
 
         qSrt = qZzf_SrtStr()
@@ -215,9 +215,9 @@ Partial Module AccessRowExporter
         Dim o1Axs As AaxStr = Nothing
 
         qMdb = AppModule.GetDatabaseFileName(AppModule.Account.nGrpNow)
-        Select Case AppModule.Account.qAcoKnd
-            Case "evr" : qFilMdb = AppModule.Account.qFolEvr & qMdb
-            Case "sky" : qFilMdb = AppModule.Account.qFolSkl & qMdb
+        Select Case AppModule.Account.Kind
+            Case "evr" : qFilMdb = AppModule.Account.EvrFolder & qMdb
+            Case "sky" : qFilMdb = AppModule.Account.SkeletonFolder & qMdb
         End Select
 
         qIdz = SpreadHelper.qXss_Idz(FormLauncher.AboutWindow.ResultSpread, 0, 0)

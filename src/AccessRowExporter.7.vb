@@ -34,11 +34,11 @@ Partial Friend Module AccessRowExporter
         With AppModule.Account
             ' Only "evr" and "sky" pick a folder. Any other account kind leaves the path empty,
             ' and the open is given that empty path.
-            Select Case .qAcoKnd
+            Select Case .Kind
                 Case "evr"
-                    qCnnMdb = .qFolEvr & qFilMdb
+                    qCnnMdb = .EvrFolder & qFilMdb
                 Case "sky"
-                    qCnnMdb = .qFolSkl & qFilMdb
+                    qCnnMdb = .SkeletonFolder & qFilMdb
             End Select
         End With
 
@@ -225,11 +225,11 @@ Partial Friend Module AccessRowExporter
         ' フォルダパスに繋げるファイル名を取得
         qFilMdb = AppModule.GetDatabaseFileName(0)
         With AppModule.Account
-            Select Case .qAcoKnd
+            Select Case .Kind
                 Case "evr"
-                    qCnnMdb = .qFolEvr & qFilMdb
+                    qCnnMdb = .EvrFolder & qFilMdb
                 Case "sky"
-                    qCnnMdb = .qFolSkl & qFilMdb
+                    qCnnMdb = .SkeletonFolder & qFilMdb
             End Select
         End With
 

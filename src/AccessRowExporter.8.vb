@@ -14,11 +14,11 @@ Partial Module AccessRowExporter
         qFilMdb = AppModule.GetDatabaseFileName(0)
         ' Only "evr" and "sky" accounts get a folder. Any other kind leaves qDirMdb empty, and
         ' that empty path goes on to bMdb_Open.
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case Is = "evr"
-                qDirMdb = AppModule.Account.qFolEvr & qFilMdb
+                qDirMdb = AppModule.Account.EvrFolder & qFilMdb
             Case Is = "sky"
-                qDirMdb = AppModule.Account.qFolSkl & qFilMdb
+                qDirMdb = AppModule.Account.SkeletonFolder & qFilMdb
         End Select
         '-------------------------------
         qSetFil = " AND [nCla]=" & Master.[Class].ToString
@@ -86,11 +86,11 @@ ExtFor:
         Dim qDirMdb As String = ""
         '------------------------------- 
         qFilMdb = AppModule.GetDatabaseFileName(0)
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case Is = "evr"
-                qDirMdb = AppModule.Account.qFolEvr & qFilMdb
+                qDirMdb = AppModule.Account.EvrFolder & qFilMdb
             Case Is = "sky"
-                qDirMdb = AppModule.Account.qFolSkl & qFilMdb
+                qDirMdb = AppModule.Account.SkeletonFolder & qFilMdb
         End Select
         '------------------------------- 
         Try
@@ -170,11 +170,11 @@ ExtFor:
         Dim qSql_Ins As String = ""
         '------------------------------- 
         qFilMdb = AppModule.GetDatabaseFileName(AppModule.Account.nGrpNow)
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case Is = "evr"
-                qDirMdb = AppModule.Account.qFolEvr & qFilMdb
+                qDirMdb = AppModule.Account.EvrFolder & qFilMdb
             Case Is = "sky"
-                qDirMdb = AppModule.Account.qFolSkl & qFilMdb
+                qDirMdb = AppModule.Account.SkeletonFolder & qFilMdb
         End Select
         '------------------------------- 
         Dim oOleCur As OleDb.OleDbTransaction = Nothing
@@ -385,11 +385,11 @@ ExtFor:
         Dim bNumSme As Boolean = False
         '------------------------------- 
         qFilMdb = AppModule.GetDatabaseFileName(AppModule.Account.nGrpNow)
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case Is = "evr"
-                qDirMdb = AppModule.Account.qFolEvr & qFilMdb
+                qDirMdb = AppModule.Account.EvrFolder & qFilMdb
             Case Is = "sky"
-                qDirMdb = AppModule.Account.qFolSkl & qFilMdb
+                qDirMdb = AppModule.Account.SkeletonFolder & qFilMdb
         End Select
         '------------------------------- 
         With FormLauncher.AboutWindow
@@ -487,11 +487,11 @@ ExtFor:
         Dim qDirMdb As String = ""
         '------------------------------- 
         qFilMdb = AppModule.GetDatabaseFileName(AppModule.Account.nGrpNow)
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case Is = "evr"
-                qDirMdb = AppModule.Account.qFolEvr & qFilMdb
+                qDirMdb = AppModule.Account.EvrFolder & qFilMdb
             Case Is = "sky"
-                qDirMdb = AppModule.Account.qFolSkl & qFilMdb
+                qDirMdb = AppModule.Account.SkeletonFolder & qFilMdb
         End Select
         '------------------------------- 
         Dim oOleCur As OleDb.OleDbTransaction = Nothing
@@ -565,11 +565,11 @@ ExtFor:
         Dim c As Integer = 86
         '------------------------------- 
         qFilMdb = AppModule.GetDatabaseFileName(AppModule.Account.nGrpNow)
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case Is = "evr"
-                qDirMdb = AppModule.Account.qFolEvr & qFilMdb
+                qDirMdb = AppModule.Account.EvrFolder & qFilMdb
             Case Is = "sky"
-                qDirMdb = AppModule.Account.qFolSkl & qFilMdb
+                qDirMdb = AppModule.Account.SkeletonFolder & qFilMdb
         End Select
         '------------------------------- 
         Dim oOleCur As OleDb.OleDbTransaction = Nothing
@@ -650,9 +650,9 @@ ExtFor:
         If nClaS = 0 Then nClaS = 1
         '------------------------------- 
         qFilMdb = AppModule.GetDatabaseFileName(0)
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case Is = "evr"
-                qDirMdb = AppModule.Account.qFolEvr & qFilMdb
+                qDirMdb = AppModule.Account.EvrFolder & qFilMdb
             Case Is = "sky"
                 ' bCnv only matters for "sky" accounts, where it points at the temporary folder;
                 ' "evr" accounts always use their own folder.
@@ -660,7 +660,7 @@ ExtFor:
                     Case Is = True
                         qDirMdb = AppModule.Account.qFolTmp & qFilMdb
                     Case Else
-                        qDirMdb = AppModule.Account.qFolSkl & qFilMdb
+                        qDirMdb = AppModule.Account.SkeletonFolder & qFilMdb
                 End Select
         End Select
         '------------------------------- 

@@ -23,11 +23,11 @@ Partial Friend Module AccessRowExporter
 
         qFilMdb = AppModule.GetDatabaseFileName(0)
         '変換の場合
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             ' Only "evr" and "sky" set a path. Any other account kind reaches bMdb_Open with
             ' qPthMdb still empty.
             Case "evr"
-                qPthMdb = AppModule.Account.qFolEvr & qFilMdb
+                qPthMdb = AppModule.Account.EvrFolder & qFilMdb
             Case "sky"
                 '変換の場合
                 If bCnv = True Then
@@ -35,7 +35,7 @@ Partial Friend Module AccessRowExporter
                     ' folder instead of its own folder.
                     qPthMdb = AppModule.Account.qFolTmp & qFilMdb
                 Else
-                    qPthMdb = AppModule.Account.qFolSkl & qFilMdb
+                    qPthMdb = AppModule.Account.SkeletonFolder & qFilMdb
                 End If
         End Select
 
@@ -217,15 +217,15 @@ LblEnd:
 
         ' This follows the same path rule as SaveIni, but the file name is fetched again in each
         ' branch.
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case "evr"
-                qPthMdb = AppModule.Account.qFolEvr & AppModule.GetDatabaseFileName(0)
+                qPthMdb = AppModule.Account.EvrFolder & AppModule.GetDatabaseFileName(0)
             Case "sky"
                 '変換の場合
                 If bCnv = True Then
                     qPthMdb = AppModule.Account.qFolTmp & AppModule.GetDatabaseFileName(0)
                 Else
-                    qPthMdb = AppModule.Account.qFolSkl & AppModule.GetDatabaseFileName(0)
+                    qPthMdb = AppModule.Account.SkeletonFolder & AppModule.GetDatabaseFileName(0)
                 End If
         End Select
 
@@ -324,9 +324,9 @@ LblEnd:
 
         qFilMdb = AppModule.GetDatabaseFileName(0)
         '変換の場合
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case "evr"
-                qPthMdb = AppModule.Account.qFolEvr & qFilMdb
+                qPthMdb = AppModule.Account.EvrFolder & qFilMdb
             Case "sky"
                 '変換の場合
                 If bCnv = True Then
@@ -334,7 +334,7 @@ LblEnd:
                     ' folder.
                     qPthMdb = AppModule.Account.qFolTmp & qFilMdb
                 Else
-                    qPthMdb = AppModule.Account.qFolSkl & qFilMdb
+                    qPthMdb = AppModule.Account.SkeletonFolder & qFilMdb
                 End If
         End Select
 

@@ -159,7 +159,7 @@ Partial Module AccessRowExporter
             Dim cCmd As New System.Data.OleDb.OleDbCommand
             With cCmd
                 For nFil As Integer = 1 To o1Max.nGrpS
-                    qMdb = Account.qFolEvr & GetDatabaseFileName(nFil)
+                    qMdb = Account.EvrFolder & GetDatabaseFileName(nFil)
                     If bMdb_Open(cC, qMdb, "<database-password>", nRetErr, qRetErr) Then
                         .Connection = cC : .CommandText = qSql : .CommandType = System.Data.CommandType.Text
                         o0GrpA(nFil).nFilS = n_Cchg(cCmd.ExecuteScalar().ToString())
@@ -189,9 +189,9 @@ push_Exception:
         Dim qFil As String = "" : Dim qMdb As String = "" : Dim qSql As String = ""
         qFil = GetDatabaseFileName(nGrp)
         ' Folder
-        Select Case Account.qAcoKnd
-            Case "evr" : qMdb = Account.qFolEvr & qFil
-            Case "sky" : qMdb = Account.qFolSkl & qFil
+        Select Case Account.Kind
+            Case "evr" : qMdb = Account.EvrFolder & qFil
+            Case "sky" : qMdb = Account.SkeletonFolder & qFil
         End Select
         Try
             qSql = "SELECT COUNT([qIdz]) FROM TblAax"

@@ -36,12 +36,12 @@ Module DataConverter
         Dim nClaA(AppModule.o1Max.nGrpS + 1) As Integer
         Dim aGrpA(AppModule.o1Max.nGrpS + 1) As Integer
         Dim qGrpA(AppModule.o1Max.nGrpS + 1) As String
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case "sky"
-                With SkyManager.ServerInfos(AppModule.Account.nSkyNbr)
+                With SkyManager.ServerInfos(AppModule.Account.SkyNumber)
                     For nCnt = 0 To AppModule.o1Max.nGrpS
                         qFilKob = AppModule.GetDatabaseFileName(nCnt)
-                        If (Not SkyManager.DownloadFile(String.Concat(.qFtpDat, AppModule.Account.qSkyApn, "/"), .FtpLogin, .FtpPassword, AppModule.Account.qFolTmp, qFilKob, nDwlCntO, qCshStr)) Then
+                        If (Not SkyManager.DownloadFile(String.Concat(.qFtpDat, AppModule.Account.SkyAppName, "/"), .FtpLogin, .FtpPassword, AppModule.Account.qFolTmp, qFilKob, nDwlCntO, qCshStr)) Then
                             Exit Sub
                         End If
                     Next
@@ -66,9 +66,9 @@ Module DataConverter
                 .nFilS = .nFilS
             End With
         Next
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case "evr"
-                AppHelpers.b0Dmy = AppHelpers.b_ClaSve(String.Concat(AppModule.Account.qFolEvr, "kob6x.cla"), nDwlCntO, qCshStr)
+                AppHelpers.b0Dmy = AppHelpers.b_ClaSve(String.Concat(AppModule.Account.EvrFolder, "kob6x.cla"), nDwlCntO, qCshStr)
                 ' The group file always gets 999 lines, one per group slot, whatever nGrpS is.
                 ' Each line holds class number, class name, group name and file count, each
                 ' followed by a tab. For example: "3<Tab>A<Tab>B<Tab>12<Tab>" and then CRLF.
@@ -84,7 +84,7 @@ Module DataConverter
 ' Retry loop for writing the group file. If the user declines the retry, the sub ends there and no
 ' summary is shown.
 RetryGrp:
-                If (Not AppHelpers.b_FilDioO(String.Concat(AppModule.Account.qFolEvr, "kob6x.grp"), qGrpTxt, nDwlCntO, qCshStr)) Then
+                If (Not AppHelpers.b_FilDioO(String.Concat(AppModule.Account.EvrFolder, "kob6x.grp"), qGrpTxt, nDwlCntO, qCshStr)) Then
                     If (Not MessageDialog.b_ErrRetry(nDwlCntO, "データエラー", qCshStr)) Then
                         Exit Sub
                     Else
@@ -95,14 +95,14 @@ RetryGrp:
             ' from there. Every failed copy or upload adds one failure, so the failure count can
             ' exceed the number of conversion steps.
             Case "sky"
-                With SkyManager.ServerInfos(AppModule.Account.nSkyNbr)
-                    If (Not SkyManager.UploadClassList(String.Concat(.qFtpDat, AppModule.Account.qSkyApn, "/"), .FtpLogin, .FtpPassword, AppModule.Account.qFolSkl, "kob6x.cla", nDwlCntO, qCshStr)) Then
+                With SkyManager.ServerInfos(AppModule.Account.SkyNumber)
+                    If (Not SkyManager.UploadClassList(String.Concat(.qFtpDat, AppModule.Account.SkyAppName, "/"), .FtpLogin, .FtpPassword, AppModule.Account.SkeletonFolder, "kob6x.cla", nDwlCntO, qCshStr)) Then
                         nCnvCntX = nCnvCntX + 1
                     End If
                     For nCnt = 0 To AppModule.o1Max.nGrpS
                         qFilKob = AppModule.GetDatabaseFileName(nCnt)
-                        If (AppHelpers.b_FilCpy(True, String.Concat(AppModule.Account.qFolTmp, qFilKob), String.Concat(AppModule.Account.qFolSkl, qFilKob), nDwlCntO, qCshStr)) Then
-                            If (SkyManager.UploadFile(False, AppModule.Account.nSkyNbr, String.Concat(.qFtpDat, AppModule.Account.qSkyApn, "/"), .FtpLogin, .FtpPassword, qFilKob, AppModule.Account.qFolSkl, String.Concat(AppModule.Account.qFolSkl, qFilKob), 0, "", nDwlCntO, qCshStr)) Then
+                        If (AppHelpers.b_FilCpy(True, String.Concat(AppModule.Account.qFolTmp, qFilKob), String.Concat(AppModule.Account.SkeletonFolder, qFilKob), nDwlCntO, qCshStr)) Then
+                            If (SkyManager.UploadFile(False, AppModule.Account.SkyNumber, String.Concat(.qFtpDat, AppModule.Account.SkyAppName, "/"), .FtpLogin, .FtpPassword, qFilKob, AppModule.Account.SkeletonFolder, String.Concat(AppModule.Account.SkeletonFolder, qFilKob), 0, "", nDwlCntO, qCshStr)) Then
                                 ' Database 0 is uploaded like the others but gets no row count.
                                 ' nFilS is refreshed only for group slots 1 to nGrpS, and only
                                 ' when the upload succeeded.
@@ -120,7 +120,7 @@ RetryGrp:
                     Next
                     ' The group list is uploaded after all databases. Any nFilS set in the loop is
                     ' already in o0GrpA by then.
-                    If (Not SkyManager.UploadGroupList(String.Concat(.qFtpDat, AppModule.Account.qSkyApn, "/"), .FtpLogin, .FtpPassword, AppModule.Account.qFolSkl, "kob6x.grp", 0, New AppHelpers.GrpStr, nDwlCntO, qCshStr)) Then
+                    If (Not SkyManager.UploadGroupList(String.Concat(.qFtpDat, AppModule.Account.SkyAppName, "/"), .FtpLogin, .FtpPassword, AppModule.Account.SkeletonFolder, "kob6x.grp", 0, New AppHelpers.GrpStr, nDwlCntO, qCshStr)) Then
                         nCnvCntX = nCnvCntX + 1
                     End If
                 End With
@@ -278,9 +278,9 @@ RetryGrp:
         Dim qXpd() As String
         Dim qInf() As String
 
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case "evr"
-                qNewFil = AppModule.Account.qFolEvr & AppModule.GetDatabaseFileName(nGrp)
+                qNewFil = AppModule.Account.EvrFolder & AppModule.GetDatabaseFileName(nGrp)
             Case "sky"
                 qNewFil = AppModule.Account.qFolTmp & AppModule.GetDatabaseFileName(nGrp)
         End Select
@@ -1029,9 +1029,9 @@ Finish:
         Dim qXpd() As String
         Dim qInf() As String
 
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case "evr"
-                qNewFil = AppModule.Account.qFolEvr & AppModule.GetDatabaseFileName(nGrp)
+                qNewFil = AppModule.Account.EvrFolder & AppModule.GetDatabaseFileName(nGrp)
             Case "sky"
                 qNewFil = AppModule.Account.qFolTmp & AppModule.GetDatabaseFileName(nGrp)
         End Select

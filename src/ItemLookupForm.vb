@@ -56,7 +56,7 @@ Public Class ItemLookupForm
 
         ' Any account kind other than "evr" or "sky" leaves bFlg1 False, so the main window is
         ' closed.
-        Select Case Account.qAcoKnd
+        Select Case Account.Kind
             Case "evr"
                 'すぐにグループ選択へ
                 bFlg1 = SelectGroupOnEvr()
@@ -145,11 +145,11 @@ Public Class ItemLookupForm
         'アカウントの種類ごとに
         Dim bFlg1 As Boolean = False
 
-        Select Case Account.qAcoKnd
+        Select Case Account.Kind
             Case "evr"
-                bFlg1 = (Account.nEvrKnd = 0)
+                bFlg1 = (Account.EvrKind = 0)
             Case "sky"
-                bFlg1 = Not (Account.nSkyKnd = 1)
+                bFlg1 = Not (Account.SkyKind = 1)
         End Select
 
         ' This only ever disables. It runs after aAas_Prp in Load, so it can turn off a button

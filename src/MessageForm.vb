@@ -136,8 +136,8 @@ Public Class MessageForm
     Private Function bMes_GetMes(ByRef qRetMes As String, Optional ByRef nRetErr As Integer = 0, Optional ByRef qRetErr As String = "") As Boolean
         bMes_GetMes = False
 
-        With SkyManager.ServerInfos(AppModule.Account.nSkyNbr)
-            If (SkyManager.DownloadMessage(.qFtpDat & AppModule.Account.qSkyApn & "/", .FtpLogin, .FtpPassword, AppModule.Account.qFolTmp, "kob6x.mes", qRetMes, nRetErr, qRetErr) = False) Then
+        With SkyManager.ServerInfos(AppModule.Account.SkyNumber)
+            If (SkyManager.DownloadMessage(.qFtpDat & AppModule.Account.SkyAppName & "/", .FtpLogin, .FtpPassword, AppModule.Account.qFolTmp, "kob6x.mes", qRetMes, nRetErr, qRetErr) = False) Then
                 '   失敗した場合
             Else
                 '   成功した場合
@@ -157,7 +157,7 @@ Public Class MessageForm
         Dim sSavMes As String = ""
         ' Each save appends a new stamp after the trimmed text, so earlier stamps stay in the
         ' body. For example "Hi  " saved on PC "A1" becomes "Hi", a blank line, then "≪最終編集：A1≫".
-        sSavMes = RTrim(TxtMes1.Text) & vbNewLine & vbNewLine & "≪最終編集：" & AppModule.Account.qSkyPc & "≫"
+        sSavMes = RTrim(TxtMes1.Text) & vbNewLine & vbNewLine & "≪最終編集：" & AppModule.Account.SkyPcName & "≫"
 
         ' Writing the stamped text back fires TextChanged while b0Evt is on, which sets b2Chg
         ' again; only a successful upload clears it, so after a failed save the form stays marked
@@ -167,8 +167,8 @@ Public Class MessageForm
         ' Key 2 must match the q_PwdDec call that decodes the downloaded message.
         sSavMes = AppHelpers.q_PwdEnc(2, TxtMes1.Text, False)
 
-        With SkyManager.ServerInfos(AppModule.Account.nSkyNbr)
-            If (SkyManager.UploadMessage(.qFtpDat & AppModule.Account.qSkyApn & "/", .FtpLogin, .FtpPassword, AppModule.Account.qFolTmp, "kob6x.mes", sSavMes, nRetErr, qRetErr) = False) Then
+        With SkyManager.ServerInfos(AppModule.Account.SkyNumber)
+            If (SkyManager.UploadMessage(.qFtpDat & AppModule.Account.SkyAppName & "/", .FtpLogin, .FtpPassword, AppModule.Account.qFolTmp, "kob6x.mes", sSavMes, nRetErr, qRetErr) = False) Then
                 '   失敗した場合
             Else
                 '   成功した場合

@@ -263,7 +263,7 @@ Public Class OneShotMailForm
 
       '----------------------------------------------------------------------------------------
 
-      Select Case Account.qAcoKnd
+      Select Case Account.Kind
          Case "evr"                          ' 雅蘭文庫
             ServerSendButton.Enabled = False
             ServerSendLabel.Visible = False
@@ -329,7 +329,7 @@ Public Class OneShotMailForm
          .ResumeLayout()
       End With
 
-      If Account.qAcoKnd = "sky" Then
+      If Account.Kind = "sky" Then
          ' If the quota lookup fails, the label is hidden.
          If SyncMailQuota(0, 0, nTot, nEnd, nIdx, "") Then
             ServerSendLabel.Text = q_Dte(-1, False, 11) & "  弊社サーバー一括送信： " & nTot.ToString & " / " & nEnd.ToString

@@ -394,7 +394,7 @@ Public Class PdfManagerForm
         End With
 
         ' ファイル名
-        s0FilNme = AppModule.Account.qFolPdf & sCoSerial & "_" & sSerial & ".pdf"
+        s0FilNme = AppModule.Account.PdfFolder & sCoSerial & "_" & sSerial & ".pdf"
 
         Return s0FilNme
 
@@ -416,7 +416,7 @@ Public Class PdfManagerForm
         End With
 
         ' ファイル名
-        s0FilNme = AppModule.Account.qFolPdf & sCoSerial & "_p.tsv"
+        s0FilNme = AppModule.Account.PdfFolder & sCoSerial & "_p.tsv"
 
         Return s0FilNme
 

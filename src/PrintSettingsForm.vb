@@ -468,11 +468,11 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
         '
         '   区分により編集を無効化
         '
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case "evr"
-                b2EliF = (AppModule.Account.nEvrKnd = 0)
+                b2EliF = (AppModule.Account.EvrKind = 0)
             Case "sky"
-                b2EliF = (AppModule.Account.nSkyKnd <> 1)
+                b2EliF = (AppModule.Account.SkyKind <> 1)
         End Select
         If b2EliF = True Then
             BtnDioI.Enabled = False

@@ -8,7 +8,7 @@ Public Class StartupSelectionForm
     Private Sub StartupSelectionForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Runs on every close path, including the end button and the window's close box, so the
         ' checkbox state is always stored, even when no product was chosen.
-        Account.bAcoPas = RememberChoiceCheck.Checked
+        Account.HasPassword = RememberChoiceCheck.Checked
     End Sub
 
     Private Sub StartupSelectionForm_Load(sender As Object, e As EventArgs) Handles Me.Load
@@ -30,7 +30,7 @@ Public Class StartupSelectionForm
     Private Sub BtnEvr1_Click(sender As Object, e As EventArgs) Handles BtnEvr1.Click
         ' Set before Close so the choice is in place when FormClosing runs; the end button leaves
         ' qAcoKnd unchanged.
-        Account.qAcoKnd = "evr"
+        Account.Kind = "evr"
         Me.Close()
     End Sub
     Private Sub HelpButton_Click(sender As Object, e As EventArgs) Handles HelpButton.Click
@@ -40,7 +40,7 @@ Public Class StartupSelectionForm
         b0Dmy = OpenSite(True, "https://www.vendor.example/")
     End Sub
     Private Sub BtnSky1_Click(sender As Object, e As EventArgs) Handles BtnSky1.Click
-        Account.qAcoKnd = "sky"
+        Account.Kind = "sky"
         Me.Close()
     End Sub
     Private Sub BtnSpd1_Click(sender As Object, e As EventArgs) Handles BtnSpd1.Click
