@@ -160,10 +160,10 @@ Public Class ItemLookupForm
         End If
 
         '一発検索の有無
-        QuickSearchGroup.Visible = FeatureFlags.bIpf
+        QuickSearchGroup.Visible = FeatureFlags.InputFile
 
         'バーコード照合の有無
-        BarcodeGroup.Visible = FeatureFlags.bBcd
+        BarcodeGroup.Visible = FeatureFlags.Barcode
 
     End Sub
 

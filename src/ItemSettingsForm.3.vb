@@ -178,8 +178,8 @@ Partial Public Class ItemSettingsForm
 
             '拡張・表示
             .Rows.Item(0).Visible = AppModule.FeatureFlags.bNot '通知
-            .Rows.Item(2).Visible = AppModule.FeatureFlags.bBcd 'バーコード
-            .Rows.Item(18).Visible = AppModule.FeatureFlags.bSkd '数式項目
+            .Rows.Item(2).Visible = AppModule.FeatureFlags.Barcode 'バーコード
+            .Rows.Item(18).Visible = AppModule.FeatureFlags.Schedule '数式項目
 
         End With
 

@@ -474,7 +474,7 @@ Public Class OneShotMailForm
          End If
       End If
 
-      If FeatureFlags.bSir Then
+      If FeatureFlags.Signature Then
          If Ini.bChkMlxNme Then
             If Local.bChkSirCop Then
                For nIdx = 1 To 3

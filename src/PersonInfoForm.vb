@@ -168,9 +168,9 @@ Public Class PersonInfoForm
 
             ' From here on, indexes are zero-based. Index 10 is the row that aAab_Btn handles as
             ' 11.
-            If AppModule.FeatureFlags.bMal = False Then .Rows(10).Visible = False
-            If AppModule.FeatureFlags.bMlx = False Then .Rows(11).Visible = False
-            If AppModule.FeatureFlags.bBrw = False Then .Rows(12).Visible = False
+            If AppModule.FeatureFlags.Mail = False Then .Rows(10).Visible = False
+            If AppModule.FeatureFlags.MailList = False Then .Rows(11).Visible = False
+            If AppModule.FeatureFlags.Browse = False Then .Rows(12).Visible = False
 
             '画像管理はmaxテーブルの件数を見て非表示にする
             If AppModule.o1Max.nImgS = 0 Then
@@ -182,7 +182,7 @@ Public Class PersonInfoForm
 
             If AppModule.FeatureFlags.bMap = False Then .Rows(18).Visible = False
 
-            If AppModule.FeatureFlags.bBcd = False Then .Rows(19).Visible = False
+            If AppModule.FeatureFlags.Barcode = False Then .Rows(19).Visible = False
 
         End With
     End Sub

@@ -371,7 +371,7 @@ AasEnd:
 			sTakTop = sTakTop + sTakHei + sGapY
 		Next
 
-		If AppModule.FeatureFlags.bSir Then
+		If AppModule.FeatureFlags.Signature Then
 			If AccessRowExporter.Local.bChkSirCop = True Then
 				qSirWrk(1) = AccessRowExporter.Ini.CopyTitle1
 				qSirWrk(2) = AccessRowExporter.Ini.CopyTitle2
@@ -528,7 +528,7 @@ PrfDat:    'データセット
 							Select Case nCntr  ' 御芳名に敬称を付加   R4.08　R3.11
 								Case 19 To 54
 
-									If AppModule.FeatureFlags.bSir Then  ' R4.08
+									If AppModule.FeatureFlags.Signature Then  ' R4.08
 										Select Case nCntr - 18
 											Case AccessRowExporter.Headers(nClass).nHedNme1
 												If qDat <> "" Then qDat = qDat & qSirWrk(1)

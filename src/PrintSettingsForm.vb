@@ -484,7 +484,7 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
         With FormatSpread.ActiveSheet
             ' Zero-based row 90 is the one-based row 91 formatted below. It is shown only when the
             ' barcode option is on.
-            .Rows(90).Visible = AppModule.FeatureFlags.bBcd
+            .Rows(90).Visible = AppModule.FeatureFlags.Barcode
         End With
     End Sub
     '

@@ -252,7 +252,7 @@ Public Class SelectionForm
                    "覚書予備"
 
             '一括変更項目
-            If FeatureFlags.bSchMag Then
+            If FeatureFlags.SearchMagnify Then
                 qRet &= vbCrLf &
                         "拡張文字一括" & vbCrLf &
                         "拡張日付一括" & vbCrLf &

@@ -126,7 +126,7 @@ Public Class SettingsForm
     ''' </summary>
     Private Sub TabIni1_Selecting(sender As Object, e As TabControlCancelEventArgs) Handles TabIni1.Selecting
 
-        If FeatureFlags.bMlx = True Then Return
+        If FeatureFlags.MailList = True Then Return
 
         '  [メールオプションがない場合は選択不能]
         If e.TabPageIndex <> 1 Then Return
@@ -229,12 +229,12 @@ Public Class SettingsForm
 
             '  [入力チェック]
             For nRow = 7 To 8
-                .Rows(nRow - 1).Visible = FeatureFlags.bIpf
+                .Rows(nRow - 1).Visible = FeatureFlags.InputFile
             Next
 
             '  [バーコード]
             For nRow = 9 To 13
-                .Rows(nRow - 1).Visible = FeatureFlags.bBcd
+                .Rows(nRow - 1).Visible = FeatureFlags.Barcode
             Next
 
             '  [郵便番号]
@@ -243,20 +243,20 @@ Public Class SettingsForm
             Next
 
             '  [事前お知らせ]
-            .Rows(19).Visible = FeatureFlags.bSkd
+            .Rows(19).Visible = FeatureFlags.Schedule
 
             '  [新聞形式]
             For nRow = 22 To 27
-                .Rows(nRow - 1).Visible = FeatureFlags.bSir
+                .Rows(nRow - 1).Visible = FeatureFlags.Signature
             Next
             ' Rows(37) is zero-based, so this is helper row 38, "法人用名前を使用する". The same applies to
             ' Rows(19) above, which is helper row 20, "事前お知らせ".
-            .Rows(37).Visible = FeatureFlags.bSir
+            .Rows(37).Visible = FeatureFlags.Signature
 
         End With
 
         '  [メールオプションなし]
-        If FeatureFlags.bMlx = False Then
+        If FeatureFlags.MailList = False Then
             TabIni1.TabPages.Item(1).Text = "－"
         End If
 
