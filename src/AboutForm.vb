@@ -69,18 +69,18 @@ Public Class AboutForm
             ' and column 1 keeps the fixed description.
             For i1Row = 1 To .RowCount
                 Select Case i1Row
-                    Case 1 : s4Val = AppHelpers.q_NumFmt(True, True, AppSettings.KtaCount, 0, AppModule.o1Max.nGrpS)
+                    Case 1 : s4Val = AppHelpers.q_NumFmt(True, True, AppSettings.KtaCount, 0, AppModule.o1Max.GroupLimit)
                     Case 2 : s4Val = AppHelpers.q_NumFmt(True, True, AppSettings.KtaCount, 0, AppModule.o1Max.nAasRowS)
                     ' The total is groups times records per group, e.g. 50 groups × 1,000 records
                     ' = 50,000.
-                    Case 3 : s4Val = AppHelpers.q_NumFmt(True, True, AppSettings.KtaCount, 0, AppModule.o1Max.nGrpS * AppModule.o1Max.nAasRowS)
+                    Case 3 : s4Val = AppHelpers.q_NumFmt(True, True, AppSettings.KtaCount, 0, AppModule.o1Max.GroupLimit * AppModule.o1Max.nAasRowS)
                     Case 4 : s4Val = AppHelpers.q_NumFmt(True, True, AppSettings.KtaCount, 0, AppModule.o1Max.nAahRowS)
-                    Case 5 : s4Val = AppHelpers.q_NumFmt(True, True, AppSettings.KtaCount, 0, AppModule.o1Max.nXpdS)
+                    Case 5 : s4Val = AppHelpers.q_NumFmt(True, True, AppSettings.KtaCount, 0, AppModule.o1Max.ExpandLimit)
                     Case 6 : s4Val = AppHelpers.q_NumFmt(True, True, AppSettings.KtaCount, 0, AppModule.o1Max.nImgS)
                     Case 7 : s4Val = AppHelpers.q_NumFmt(True, True, AppSettings.KtaCount, 0, AppModule.o1Max.nPdfS)
-                    Case 8 : s4Val = AppHelpers.q_NumFmt(True, True, AppSettings.KtaCount, 0, AppModule.o1Max.nMasS)
-                    Case 9 : s4Val = AppHelpers.q_NumFmt(True, True, AppSettings.KtaCount, 0, AppModule.o1Max.nPrfS)
-                    Case 10 : s4Val = AppHelpers.q_NumFmt(True, True, AppSettings.KtaCount, 0, AppModule.o1Max.nClaS)
+                    Case 8 : s4Val = AppHelpers.q_NumFmt(True, True, AppSettings.KtaCount, 0, AppModule.o1Max.MasterLimit)
+                    Case 9 : s4Val = AppHelpers.q_NumFmt(True, True, AppSettings.KtaCount, 0, AppModule.o1Max.ProfileLimit)
+                    Case 10 : s4Val = AppHelpers.q_NumFmt(True, True, AppSettings.KtaCount, 0, AppModule.o1Max.ClaimLimit)
                 End Select
                 ' A limit of zero is shown as "-" rather than "0".
                 If s4Val = "0" Then s4Val = "-"

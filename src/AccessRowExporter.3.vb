@@ -27,7 +27,7 @@ Partial Module AccessRowExporter
 
         Dim qIdzA() As String '--- [変数]：データテーブルレコード配列退避用
 
-        Dim i1Max As Integer = AppModule.o1Max.nGrpS
+        Dim i1Max As Integer = AppModule.o1Max.GroupLimit
 
         '--- メインルーチン
         For i1Gid = 1 To i1Max

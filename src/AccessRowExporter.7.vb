@@ -23,7 +23,7 @@ Partial Friend Module AccessRowExporter
         Dim qSqlSel As String = ""
 
         ' クラス数
-        nClaS = AppModule.o1Max.nClaS
+        nClaS = AppModule.o1Max.ClaimLimit
         ' With a class count of zero, class 1 is still read, so Headers(1) is always requested.
         If (nClaS = 0) Then
             nClaS = 1

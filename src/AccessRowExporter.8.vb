@@ -24,8 +24,8 @@ Partial Module AccessRowExporter
         qSetFil = " AND [nCla]=" & Master.[Class].ToString
         ' The class filter applies unless a positive class limit exists and the current class is
         ' above it. In that case all rows of this kind are read, whatever their class.
-        If AppModule.o1Max.nClaS > 0 Then
-            If Master.[Class] > AppModule.o1Max.nClaS Then
+        If AppModule.o1Max.ClaimLimit > 0 Then
+            If Master.[Class] > AppModule.o1Max.ClaimLimit Then
                 qSetFil = ""
             End If
         End If
@@ -645,7 +645,7 @@ ExtFor:
         Dim qDirMdb As String = ""
         Dim qSql_Ins As String = ""
         '------------------------------- 
-        nClaS = AppModule.o1Max.nClaS
+        nClaS = AppModule.o1Max.ClaimLimit
         ' A class limit of 0 still writes one header row.
         If nClaS = 0 Then nClaS = 1
         '------------------------------- 

@@ -158,7 +158,7 @@ Partial Module AccessRowExporter
             Dim cC As New System.Data.OleDb.OleDbConnection
             Dim cCmd As New System.Data.OleDb.OleDbCommand
             With cCmd
-                For nFil As Integer = 1 To o1Max.nGrpS
+                For nFil As Integer = 1 To o1Max.GroupLimit
                     qMdb = Account.EvrFolder & GetDatabaseFileName(nFil)
                     If bMdb_Open(cC, qMdb, "<database-password>", nRetErr, qRetErr) Then
                         .Connection = cC : .CommandText = qSql : .CommandType = System.Data.CommandType.Text

@@ -33,13 +33,13 @@ Module DataConverter
         Dim qFilKob As String = ""
         ' Sized nGrpS + 1 so that group numbers 1 to nGrpS are valid indexes. Index 0 is not used
         ' for groups.
-        Dim nClaA(AppModule.o1Max.nGrpS + 1) As Integer
-        Dim aGrpA(AppModule.o1Max.nGrpS + 1) As Integer
-        Dim qGrpA(AppModule.o1Max.nGrpS + 1) As String
+        Dim nClaA(AppModule.o1Max.GroupLimit + 1) As Integer
+        Dim aGrpA(AppModule.o1Max.GroupLimit + 1) As Integer
+        Dim qGrpA(AppModule.o1Max.GroupLimit + 1) As String
         Select Case AppModule.Account.Kind
             Case "sky"
                 With SkyManager.ServerInfos(AppModule.Account.SkyNumber)
-                    For nCnt = 0 To AppModule.o1Max.nGrpS
+                    For nCnt = 0 To AppModule.o1Max.GroupLimit
                         qFilKob = AppModule.GetDatabaseFileName(nCnt)
                         If (Not SkyManager.DownloadFile(String.Concat(.qFtpDat, AppModule.Account.SkyAppName, "/"), .FtpLogin, .FtpPassword, AppModule.Account.qFolTmp, qFilKob, nDwlCntO, qCshStr)) Then
                             Exit Sub
@@ -59,7 +59,7 @@ Module DataConverter
         oStaStr.Refresh()
         ' The class number and group name collected by the group step are written into o0GrpA
         ' here. The "evr" group file and the "sky" upload below both come after this copy.
-        For nCnt = 1 To AppModule.o1Max.nGrpS
+        For nCnt = 1 To AppModule.o1Max.GroupLimit
             With AppHelpers.o0GrpA(nCnt)
                 .nCla = nClaA(nCnt)
                 .qGrp = qGrpA(nCnt)
@@ -99,7 +99,7 @@ RetryGrp:
                     If (Not SkyManager.UploadClassList(String.Concat(.qFtpDat, AppModule.Account.SkyAppName, "/"), .FtpLogin, .FtpPassword, AppModule.Account.SkeletonFolder, "kob6x.cla", nDwlCntO, qCshStr)) Then
                         nCnvCntX = nCnvCntX + 1
                     End If
-                    For nCnt = 0 To AppModule.o1Max.nGrpS
+                    For nCnt = 0 To AppModule.o1Max.GroupLimit
                         qFilKob = AppModule.GetDatabaseFileName(nCnt)
                         If (AppHelpers.b_FilCpy(True, String.Concat(AppModule.Account.qFolTmp, qFilKob), String.Concat(AppModule.Account.SkeletonFolder, qFilKob), nDwlCntO, qCshStr)) Then
                             If (SkyManager.UploadFile(False, AppModule.Account.SkyNumber, String.Concat(.qFtpDat, AppModule.Account.SkyAppName, "/"), .FtpLogin, .FtpPassword, qFilKob, AppModule.Account.SkeletonFolder, String.Concat(AppModule.Account.SkeletonFolder, qFilKob), 0, "", nDwlCntO, qCshStr)) Then
@@ -179,7 +179,7 @@ RetryGrp:
             nRetCntX = nRetCntX + 1
         End If
 
-        For nGrp = 1 To AppModule.o1Max.nGrpS
+        For nGrp = 1 To AppModule.o1Max.GroupLimit
             ' The number is padded with zeros and its last two characters are kept. Group 7 gives
             ' "07", so the file is "kob40x07.mdb".
             qGrp = AppHelpers.q_StrRit("00" & nGrp.ToString, 2, 0)
@@ -236,7 +236,7 @@ RetryGrp:
         Else
             nRetCntX = nRetCntX + 1
         End If
-        For nGrp = 1 To AppModule.o1Max.nGrpS
+        For nGrp = 1 To AppModule.o1Max.GroupLimit
             qGrp = AppHelpers.q_StrRit("000" & nGrp.ToString, 3, 0)
             qFilSrc = AppHelpers.q_AddYen(qFol) & "kob5x" & qGrp & ".mdb"
             If (AppHelpers.b_Dir1(qFilSrc, bDir, 0, "")) Then
@@ -600,7 +600,7 @@ Finish:
                         While (.Read)
                             nCla = CInt(oRdr("lCla"))
                             Select Case nCla
-                                Case 1 To AppModule.o1Max.nClaS
+                                Case 1 To AppModule.o1Max.ClaimLimit
                                     AppHelpers.q0ClaA(nCla) = oRdr("qCla").ToString.TrimEnd
                             End Select
                         End While
@@ -639,7 +639,7 @@ Finish:
         oStaLbl.Text = "　グループのコンバージョン実行中です・・・"
         oStaStr.Refresh()
 
-        For nGrp = 1 To AppModule.o1Max.nGrpS
+        For nGrp = 1 To AppModule.o1Max.GroupLimit
             With AppHelpers.o0GrpA(nGrp)
                 nRetClaA(nGrp) = .nCla
                 qRetGrpA(nGrp) = .qGrp
@@ -667,11 +667,11 @@ Finish:
                             ' The group number goes through n_Cchg instead.
                             nCla = CInt(oRdr("lCla"))
                             Select Case nGrp
-                                Case 1 To AppModule.o1Max.nGrpS
+                                Case 1 To AppModule.o1Max.GroupLimit
                                     ' A class number outside 1 to nClaS is replaced by class 1, so
                                     ' every converted group points to an existing class.
                                     Select Case nCla
-                                        Case 1 To AppModule.o1Max.nClaS
+                                        Case 1 To AppModule.o1Max.ClaimLimit
                                             nRetClaA(nGrp) = nCla
                                         Case Else
                                             nRetClaA(nGrp) = 1
@@ -709,7 +709,7 @@ Finish:
         Dim nCnt As Integer = 0
         Dim qSQL As String = ""
         Dim qTbl As String = "TblHed"
-        Dim aHedNew(AppModule.o1Max.nClaS + 1) As AccessRowExporter.HedStr
+        Dim aHedNew(AppModule.o1Max.ClaimLimit + 1) As AccessRowExporter.HedStr
 
         oStaLbl.Text = "　項目のコンバージョン実行中です・・・"
         oStaStr.Refresh()
@@ -725,7 +725,7 @@ Finish:
                 With oCmd
                     .Connection = oCon
                     .CommandType = CommandType.Text
-                    For nCla = 1 To AppModule.o1Max.nClaS
+                    For nCla = 1 To AppModule.o1Max.ClaimLimit
                         qSQL = "SELECT * FROM " & qTbl & " WHERE [qIdu]='000000000001' AND [lCla]=" & nCla.ToString & ";"
                         .CommandText = qSQL
                         oRdr = .ExecuteReader
@@ -925,7 +925,7 @@ Finish:
         Catch ex As Exception
             GoTo Finish
         End Try
-        For nCla = 1 To AppModule.o1Max.nClaS
+        For nCla = 1 To AppModule.o1Max.ClaimLimit
             AccessRowExporter.Headers(nCla) = aHedNew(nCla)
         Next
 
@@ -1299,7 +1299,7 @@ Finish:
             If Not (nRowU = -1) Then
                 For nCnt = 1 To nRowU
                     Select Case nCnt
-                        Case 1 To AppModule.o1Max.nClaS
+                        Case 1 To AppModule.o1Max.ClaimLimit
                             AppHelpers.q0ClaA(nCnt) = qClaA(nCnt)
                         Case Else
                             Exit For
@@ -1363,7 +1363,7 @@ Finish:
 
         bRet = True
 Finish:
-        For nCnt = 1 To AppModule.o1Max.nGrpS
+        For nCnt = 1 To AppModule.o1Max.GroupLimit
             With AppHelpers.o0GrpA(nCnt)
                 nRetClaA(nCnt) = .nCla
                 qRetGrpA(nCnt) = .qGrp
@@ -1376,7 +1376,7 @@ Finish:
             If Not (nClaU = -1) Then
                 For nCnt = 1 To nClaU
                     Select Case nCnt
-                        Case 1 To AppModule.o1Max.nGrpS
+                        Case 1 To AppModule.o1Max.GroupLimit
                             nRetClaA(nCnt) = AppHelpers.n_Cchg(qCshA(nCnt))
                         Case Else
                             Exit For
@@ -1388,7 +1388,7 @@ Finish:
             If Not (nClaU = -1) Then
                 For nCnt = 1 To nClaU
                     Select Case nCnt
-                        Case 1 To AppModule.o1Max.nGrpS
+                        Case 1 To AppModule.o1Max.GroupLimit
                             qRetGrpA(nCnt) = qCshA(nCnt)
                         Case Else
                             Exit For
@@ -1420,7 +1420,7 @@ Finish:
         Dim qHedKta() As String = New String() {""}
         Dim qNmeA() As String = New String() {""}
         Dim qUseA() As String = New String() {""}
-        Dim aHedNew(AppModule.o1Max.nClaS + 1) As AccessRowExporter.HedStr
+        Dim aHedNew(AppModule.o1Max.ClaimLimit + 1) As AccessRowExporter.HedStr
 
         oStaLbl.Text = "　項目のコンバージョン実行中です・・・"
         oStaStr.Refresh()
@@ -1435,7 +1435,7 @@ Finish:
                 With oCmd
                     .Connection = oCon
                     .CommandType = CommandType.Text
-                    For nCla = 1 To AppModule.o1Max.nClaS
+                    For nCla = 1 To AppModule.o1Max.ClaimLimit
                         qSQL = "SELECT * FROM " & qTbl & " WHERE [qIdz]='1000000000000000' AND [nCla]=" & nCla.ToString & ";"
                         .CommandText = qSQL
                         oRdr = .ExecuteReader
@@ -1640,7 +1640,7 @@ Finish:
                                 .nKtaXpdNum = CInt(oRdr("nXpdKta"))
                                 .bCmaXpdNum = AppHelpers.b_Cchg(CBool(oRdr("bXpdCma")).ToString)
                                 .ClipExpand = ""
-                                For nCnt = 1 To AppModule.o1Max.nXpdS
+                                For nCnt = 1 To AppModule.o1Max.ExpandLimit
                                     .ClipExpand += ("拡張" & nCnt.ToString & vbCrLf)
                                 Next
 
@@ -1688,7 +1688,7 @@ Finish:
         Catch ex As Exception
             GoTo Finish
         End Try
-        For nCla = 1 To AppModule.o1Max.nClaS
+        For nCla = 1 To AppModule.o1Max.ClaimLimit
             AccessRowExporter.Headers(nCla) = aHedNew(nCla)
         Next
 

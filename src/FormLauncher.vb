@@ -355,7 +355,7 @@ Module FormLauncher
 	Private Sub ShowGroupSelection()
 		' A value above 1 opens GroupSelectForm. A value of 1, 0 or a negative value opens
 		' SelectGroupForm.
-		Select Case o1Max.nClaS
+		Select Case o1Max.ClaimLimit
 			Case Is > 1
 				Dim o1Frm As New GroupSelectForm
 				With o1Frm

@@ -165,9 +165,9 @@ Public Class GroupSelectForm
                 With .ActiveSheet
                     ' The designer's three rows are replaced by one row per group. When nGrpS is 0
                     ' the grid has no rows and the loop below does not run.
-                    .RowCount = o1Max.nGrpS
+                    .RowCount = o1Max.GroupLimit
 
-                    For wIdx = 1 To o1Max.nGrpS
+                    For wIdx = 1 To o1Max.GroupLimit
                         ' Row wIdx - 1 holds group wIdx. The class column is looked up in q0ClaA
                         ' through the group's nCla.
                         .SetValue(wIdx - 1, 0, q0ClaA(o0GrpA(wIdx).nCla))

@@ -187,7 +187,7 @@ Public Class ItemLookupForm
         aXss_RowAlternation(ResultSpread, SelectColor1, SelectColor2)
 
         'グループボタン 複数グループのみ有効
-        BtnGrp1.Enabled = (o1Max.nGrpS > 1)
+        BtnGrp1.Enabled = (o1Max.GroupLimit > 1)
 
         '列幅記録フラグ1
         aXss_ColWidFil(ResultSpread, 1, 85, Local.qClpAasCW)

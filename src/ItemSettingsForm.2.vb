@@ -100,7 +100,7 @@ Partial Public Class ItemSettingsForm
         Dim bMulti As Boolean = False
         ' More than one class counts as multi-class. With nClaS of 1 or less, the first tab can
         ' never be selected.
-        If AppModule.o1Max.nClaS > 1 Then bMulti = True Else bMulti = False
+        If AppModule.o1Max.ClaimLimit > 1 Then bMulti = True Else bMulti = False
         If Not bMulti Then
             Select Case e.TabPageIndex
                 Case 0

@@ -79,7 +79,7 @@ Partial Public Class ItemSettingsForm
         ' past the end of this array. A count of 0 is treated as one class, so slot 1 is always
         ' saved.
         ReDim _headerDefinitions(100)
-        nM = AppModule.o1Max.nClaS
+        nM = AppModule.o1Max.ClaimLimit
         If nM = 0 Then nM = 1
 
         For nS = 1 To nM
@@ -95,7 +95,7 @@ Partial Public Class ItemSettingsForm
         Dim nM As Integer = 0
         Dim nS As Integer = 0
 
-        nM = AppModule.o1Max.nClaS
+        nM = AppModule.o1Max.ClaimLimit
         If nM = 0 Then nM = 1
 
         For nS = 1 To nM
@@ -115,7 +115,7 @@ Partial Public Class ItemSettingsForm
         Dim nMax As Integer = 0
 
         '入力確認
-        nMax = AppModule.o1Max.nClaS
+        nMax = AppModule.o1Max.ClaimLimit
         If nMax = 0 Then nMax = 1
         ' This is the class number of the selected row, 1-based, matching the indexing of
         ' _headerDefinitions.
@@ -257,7 +257,7 @@ Partial Public Class ItemSettingsForm
         With TabHed1
             .Dock = DockStyle.Fill
             ' A class count of 0 or 1 takes the single-class branch.
-            Select Case AppModule.o1Max.nClaS
+            Select Case AppModule.o1Max.ClaimLimit
                 Case Is > 1
                     '複数クラス
                     n2TabIdx = 1
@@ -292,7 +292,7 @@ Partial Public Class ItemSettingsForm
         'クラス
         With ClassSpread
             ' There is one row per class, and row n is class n.
-            .ActiveSheet.RowCount = AppModule.o1Max.nClaS
+            .ActiveSheet.RowCount = AppModule.o1Max.ClaimLimit
             .Dock = DockStyle.Fill
             SpreadHelper.aXss_RowAlternation(ClassSpread, AppSettings.SelectColor1, AppSettings.SelectColor2)
             SpreadHelper.aXss_SelFoc(ClassSpread, 1, 1)
@@ -388,7 +388,7 @@ Partial Public Class ItemSettingsForm
         With ExpandSpreadTwo
             .Dock = DockStyle.Fill
             ' There is one row per nXpdS.
-            .ActiveSheet.RowCount = AppModule.o1Max.nXpdS
+            .ActiveSheet.RowCount = AppModule.o1Max.ExpandLimit
             SpreadHelper.aXss_FmtTxt(ExpandSpreadTwo, 1, -1, True, 60, False, "", False)
             SpreadHelper.aXss_RowAlternation(ExpandSpreadTwo, AppSettings.EditColor1, AppSettings.EditColor2)
         End With

@@ -104,7 +104,7 @@ Partial Public Class ItemSettingsForm
             .ResumeLayout()
         End With
 
-        aXss_SetClp(ExpandSpreadTwo, 1, 1, 1, o1Max.nXpdS, _headerDefinitions(nCla).ClipExpand, False, True)
+        aXss_SetClp(ExpandSpreadTwo, 1, 1, 1, o1Max.ExpandLimit, _headerDefinitions(nCla).ClipExpand, False, True)
 
         With XssGen1
             .SuspendLayout()
@@ -151,7 +151,7 @@ Partial Public Class ItemSettingsForm
         Dim nRow As Integer = 0
 
         ' The list always shows at least one row, even when no class count is set.
-        nRow = o1Max.nClaS
+        nRow = o1Max.ClaimLimit
 
         If nRow = 0 Then
             nRow = 1
@@ -178,7 +178,7 @@ Partial Public Class ItemSettingsForm
 
         ' With several classes, only the class row is selected here and aHed_SetCla is not called
         ' in this branch. With one class or none, class 1 or the group's class is loaded directly.
-        If o1Max.nClaS > 1 Then
+        If o1Max.ClaimLimit > 1 Then
             aXss_SelFoc(ClassSpread, 1, nCla)
         Else
             Call aHed_SetCla(nCla) 'クラス別会計項目
@@ -268,7 +268,7 @@ Partial Public Class ItemSettingsForm
             .bUseXpdChk = bXss_GetChk(ExpandSpread, 1, 5)
             .ExpandFlagText = qXss_GetTxt(ExpandSpread, 2, 5)
 
-            .ClipExpand = qXss_GetClp(ExpandSpreadTwo, 1, 1, 1, o1Max.nXpdS, False)
+            .ClipExpand = qXss_GetClp(ExpandSpreadTwo, 1, 1, 1, o1Max.ExpandLimit, False)
 
             .nHedNot = nXss_GetCboIdx(XssGen1, 1, 1) - 1
             .nHedNotX = nXss_GetCboIdx(XssGen1, 1, 2) - 1

@@ -334,7 +334,7 @@ Partial Class MainForm
     Private Sub RunMoveSelection(ByVal qKnd As String)
         'クラス・群変更
         Dim nSel As Integer
-        If o1Max.nClaS > 1 Then
+        If o1Max.ClaimLimit > 1 Then
             aZzc_IniSel()
             With Selection
                 .Kind = "claE"
@@ -343,7 +343,7 @@ Partial Class MainForm
                 ' to 1.
                 .Selected = o0GrpA(Account.nGrpNow).nCla
                 Select Case .Selected
-                    Case 1 To o1Max.nClaS
+                    Case 1 To o1Max.ClaimLimit
                     Case Else
                         .Selected = 1
                 End Select

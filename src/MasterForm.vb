@@ -363,9 +363,9 @@ Public Class MasterForm
                 '
                 SpreadHelper.aXss_RowAlternation(MasterSpread, Nothing, Nothing)
                 '
-                If AppModule.o1Max.nClaS > 1 Then         'クラスの場合
+                If AppModule.o1Max.ClaimLimit > 1 Then         'クラスの場合
                     ' Learning is hidden when the class number exceeds nClaS.
-                    If AccessRowExporter.Master.[Class] > AppModule.o1Max.nClaS Then       'クラスはマスター数より大きいのか
+                    If AccessRowExporter.Master.[Class] > AppModule.o1Max.ClaimLimit Then       'クラスはマスター数より大きいのか
                         FilterSpread.ActiveSheet.Rows(2).Visible = False     'マスター学習行を非表示にする
                     End If
                 End If
@@ -415,7 +415,7 @@ Public Class MasterForm
             nRowCur = .ActiveSheet.RowCount
             Select Case nRowCur
                 ' New rows are allowed only below the maximum, nMasS.
-                Case Is < AppModule.o1Max.nMasS
+                Case Is < AppModule.o1Max.MasterLimit
                     SpreadHelper.aXss_CelNow(MasterSpread, nClm, nRow)                  '現在行取得
                     SpreadHelper.aXss_RowEdt(MasterSpread, "add", 0, 1, Nothing)   '行編集（追加）
                     ' The new last row gets the class value, and the cursor goes back to the cell
@@ -429,7 +429,7 @@ Public Class MasterForm
         End With
         '
         If bLim Then
-            AppHelpers.q0Msg = "すでに最大マスター登録数（" + Format(AppModule.o1Max.nMasS, "###,###,##0") + "）に達していますので、行追加できません。"
+            AppHelpers.q0Msg = "すでに最大マスター登録数（" + Format(AppModule.o1Max.MasterLimit, "###,###,##0") + "）に達していますので、行追加できません。"
             AppHelpers.q0Ttl = "■ 行編集 ■"
             AppHelpers.n0Dmy = My.Forms.MessageDialog.n_MsgBox(3, AppHelpers.q0Msg, AppHelpers.q0Ttl, 30, True)
         End If
@@ -502,7 +502,7 @@ Public Class MasterForm
         With MasterSpread
             .SuspendLayout()
             Select Case .ActiveSheet.RowCount
-                Case Is < AppModule.o1Max.nMasS
+                Case Is < AppModule.o1Max.MasterLimit
                     SpreadHelper.aXss_CelNow(MasterSpread, nClm, nRow)                      '現在行取得
                     SpreadHelper.aXss_RowEdt(MasterSpread, "ins", nRow, 1, Nothing)           '行編集（挿入）
                     ' The inserted row takes the current row number and gets the class value.
@@ -515,7 +515,7 @@ Public Class MasterForm
         End With
         '
         If bLim Then
-            AppHelpers.q0Msg = "すでに最大マスター登録数（" + Format(AppModule.o1Max.nMasS, "###,###,##0") + "）に達していますので、行挿入できません。"
+            AppHelpers.q0Msg = "すでに最大マスター登録数（" + Format(AppModule.o1Max.MasterLimit, "###,###,##0") + "）に達していますので、行挿入できません。"
             AppHelpers.q0Ttl = "■ 行編集 ■"
             AppHelpers.n0Dmy = My.Forms.MessageDialog.n_MsgBox(3, AppHelpers.q0Msg, AppHelpers.q0Ttl, 30, True)
         End If
@@ -595,7 +595,7 @@ Public Class MasterForm
                 Case 3                      '登録処理
                     ' In registration mode one empty row with the class is appended for new entry,
                     ' unless the list is already at the maximum.
-                    If AccessRowExporter.Master.nRowS < AppModule.o1Max.nMasS Then                       '最大行数の場合は追加しない
+                    If AccessRowExporter.Master.nRowS < AppModule.o1Max.MasterLimit Then                       '最大行数の場合は追加しない
                         AccessRowExporter.Master.nRowS += 1
                         .ActiveSheet.RowCount = AccessRowExporter.Master.nRowS            '行数増加
                         SpreadHelper.aXss_SetTxt(MasterSpread, 1, AccessRowExporter.Master.nRowS, AccessRowExporter.Master.[Class].ToString)      'クラス設定
@@ -921,7 +921,7 @@ aMas_UtlExp_Exit:
                 ' Rows beyond the maximum are cut after pasting, so the tail of the file is lost.
                 ' Example: 10 rows plus 5 lines with a maximum of 12 pastes to 15 rows and keeps
                 ' 12, so the last 3 lines are dropped.
-                If .RowCount > AppModule.o1Max.nMasS Then .RowCount = AppModule.o1Max.nMasS
+                If .RowCount > AppModule.o1Max.MasterLimit Then .RowCount = AppModule.o1Max.MasterLimit
             End With
             .ResumeLayout()
         End With

@@ -85,7 +85,7 @@ Public Class MoveHorizontalForm
         Dim nMvdOdr(73) As Integer
         ' bMvh_EntCpy1 fills from index 1 with at most one entry per group file, so nGrpS + 1
         ' slots are enough.
-        Dim qFilA(AppModule.o1Max.nGrpS + 1) As String
+        Dim qFilA(AppModule.o1Max.GroupLimit + 1) As String
 
 
         If Not bMvh_EntMov(nMvdOdr) Then
@@ -329,7 +329,7 @@ AAA:
         With AppModule.o1Max
             ' Only group files whose nCla matches the displayed class are collected. If none
             ' match, the count stays as passed in and the function still returns True.
-            For nFilNbr = 1 To .nGrpS                   '名簿と台帳ファイル
+            For nFilNbr = 1 To .GroupLimit                   '名簿と台帳ファイル
                 If n2Cla = AppHelpers.o0GrpA(nFilNbr).nCla Then
                     nRetFilS = nRetFilS + 1
 

@@ -793,7 +793,7 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
         '
         With FormatComboBox
             '   選択欄
-            For nPrf = 1 To AppModule.o1Max.nPrfS
+            For nPrf = 1 To AppModule.o1Max.ProfileLimit
                 .Items.Add("書式" & nPrf.ToString)
             Next
             ' Going from -1 to 0 raises SelectedIndexChanged, which loads format 1 into the grid.

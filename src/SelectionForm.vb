@@ -199,7 +199,7 @@ Public Class SelectionForm
         Dim qRet As String = ""     '返却データ
 
         '--- クラス指定
-        For i = 1 To o1Max.nClaS
+        For i = 1 To o1Max.ClaimLimit
             ' Classes start at index 1, and each name ends with CrLf so it pastes as one row.
             qRet &= q0ClaA(i) & vbCrLf          'クラス名称
         Next
@@ -209,9 +209,9 @@ Public Class SelectionForm
                 qRet &= "＜全クラス＞" & vbCrLf      'なし（全クラス）
                 ' claS adds an extra all-classes row after the real classes. Example: 5 classes
                 ' give 6 rows, and picking the last row returns Selected 6. claE has no such row.
-                nRetRowS = (o1Max.nClaS + 1)
+                nRetRowS = (o1Max.ClaimLimit + 1)
             Case "claE"
-                nRetRowS = o1Max.nClaS
+                nRetRowS = o1Max.ClaimLimit
         End Select
 
         Return qRet

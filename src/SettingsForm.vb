@@ -288,12 +288,12 @@ Public Class SettingsForm
         '        1段目
         aXss_FmtCbo(StandardSheet, 1, 1, True)                  '  1.顧客開始画面
         '        2段目
-        aXss_FmtNum(StandardSheet, 1, 2, True, True, True, True, 0, True, 1, AppModule.o1Max.nJmpAas, True)
+        aXss_FmtNum(StandardSheet, 1, 2, True, True, True, True, 0, True, 1, AppModule.o1Max.JumpAasLimit, True)
         ' The upper limits come from AppModule.o1Max. The range captions in column 3 are built
         ' from the same values, so the caption and the limit change together.
-        aXss_FmtNum(StandardSheet, 1, 3, True, True, True, True, 0, True, 1, AppModule.o1Max.nJmpPrv, True)
-        aXss_SetTxt(StandardSheet, 3, 2, "（1～" & AppModule.o1Max.nJmpAas.ToString & "）")
-        aXss_SetTxt(StandardSheet, 3, 3, "（1～" & AppModule.o1Max.nJmpPrv.ToString & "）")
+        aXss_FmtNum(StandardSheet, 1, 3, True, True, True, True, 0, True, 1, AppModule.o1Max.JumpPreviousLimit, True)
+        aXss_SetTxt(StandardSheet, 3, 2, "（1～" & AppModule.o1Max.JumpAasLimit.ToString & "）")
+        aXss_SetTxt(StandardSheet, 3, 3, "（1～" & AppModule.o1Max.JumpPreviousLimit.ToString & "）")
         ' The fixed column count is limited to 1 to 12. The caption repeats the 12, so both must
         ' change together.
         aXss_FmtNum(StandardSheet, 1, 4, True, True, True, True, 0, True, 1, 12, True)
