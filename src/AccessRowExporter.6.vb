@@ -50,7 +50,7 @@ Partial Module AccessRowExporter
 
         ' Both qSql fragments are joined straight after the table name, so together they must form
         ' a valid WHERE part or be empty.
-        qSQL = "SELECT * FROM TblAax" & AppModule.SearchCurrent.qSql & AppModule.ScheduleCurrent.qSql &
+        qSQL = "SELECT * FROM TblAax" & AppModule.SearchCurrent.Sql & AppModule.ScheduleCurrent.Sql &
                 " ORDER BY " & qSrt & ";"
 
         Try

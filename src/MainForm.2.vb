@@ -372,7 +372,7 @@ Partial Class MainForm
     End Sub
     Private Sub CreateNew()
         Dim bSch As Boolean = False
-        If SearchCurrent.qSql <> "" Then
+        If SearchCurrent.Sql <> "" Then
             bSch = True
         End If
         If ScheduleCurrent.Sql <> "" Then
@@ -534,7 +534,7 @@ Partial Class MainForm
                 n0Dmy = MessageDialog.n_MsgBox(3, q0Msg, q0Ttl, 10, True)
             Case Else
                 Dim tmpMsg As String = ""
-                If SearchCurrent.qSql <> "" Then
+                If SearchCurrent.Sql <> "" Then
                     tmpMsg = "「条件検索」が実行されています。" & vbCrLf & vbCrLf & _
                              "「条件検索」を解除して、"
                 End If
