@@ -125,7 +125,7 @@ Partial Module AppModule
 
         p0Cla = o0GrpA(Account.nGrpNow).nCla
         If p0Cla = 0 Then p0Cla = 1
-        p0ClmBcd = AccessRowExporter.Headers(p0Cla).nHedBcd
+        p0ClmBcd = AccessRowExporter.Headers(p0Cla).HeaderBarcode
         ' A barcode column of 0 means no barcode field is set, and no search is run.
         If p0ClmBcd = 0 Then
 

@@ -715,7 +715,7 @@ Fin:
                         ' The name array is sized 37 for every header kind, but only indexes 1 to
                         ' 12 are filled here.
                         ReDim qRetNmeA(37)
-                        Call a_ClpAryRow(Headers(nCla).qClpDteNme, i1, qClpStr1A)
+                        Call a_ClpAryRow(Headers(nCla).ClipDateName, i1, qClpStr1A)
                         For i2 = 1 To i1
                             If i2 > 12 Then Exit For
                             qRetNmeA(i2) = qClpStr1A(i2)
@@ -734,7 +734,7 @@ Fin:
                 Select Case nKndGet
                     Case 2, 12, 1245
                         ReDim qRetNmeA(37)
-                        Call a_ClpAryRow(Headers(nCla).qClpNumNme, i1, qClpStr1A)
+                        Call a_ClpAryRow(Headers(nCla).ClipAmountName, i1, qClpStr1A)
                         For i2 = 1 To i1
                             If i2 > 12 Then Exit For
                             qRetNmeA(i2) = qClpStr1A(i2)
@@ -743,7 +743,7 @@ Fin:
                 Select Case nKndGet
                     Case 45, 1245
                         ReDim nRetKtaA(37)
-                        Call a_ClpAryRow(Headers(nCla).qClpNumKta, i1, qClpStr1A)
+                        Call a_ClpAryRow(Headers(nCla).ClipAmountKey, i1, qClpStr1A)
                         For i2 = 1 To i1
                             If i2 > 12 Then Exit For
                             nRetKtaA(i2) = n_Cchg(qClpStr1A(i2))
@@ -751,7 +751,7 @@ Fin:
                         ' Comma flags are read in the same call as digits, because codes 45 and
                         ' 1245 always return both.
                         ReDim bRetCmaA(13)
-                        Call a_ClpAryRow(Headers(nCla).qClpNumCma, i1, qClpStr1A)
+                        Call a_ClpAryRow(Headers(nCla).ClipAmountComma, i1, qClpStr1A)
                         For i2 = 1 To i1
                             If i2 > 12 Then Exit For
                             bRetCmaA(i2) = b_Cchg(qClpStr1A(i2))
@@ -770,7 +770,7 @@ Fin:
                 Select Case nKndGet
                     Case 2, 12
                         ReDim qRetNmeA(37)
-                        Call a_ClpAryRow(Headers(nCla).qClpChkNme, i1, qClpStr1A)
+                        Call a_ClpAryRow(Headers(nCla).ClipFlagName, i1, qClpStr1A)
                         For i2 = 1 To i1
                             If i2 > 12 Then Exit For
                             qRetNmeA(i2) = qClpStr1A(i2)

@@ -301,7 +301,7 @@ Partial Module AppModule
                 bRetCma = True
             Case 74
                 qFld = "nAahChkS"
-                qRetNme = AccessRowExporter.Headers(nCla).qHstChkS
+                qRetNme = AccessRowExporter.Headers(nCla).HistoryFlagCountText
                 nRetKta = 0
                 bRetCma = True
             Case 75
@@ -312,11 +312,11 @@ Partial Module AppModule
                 '累計
                 qFld = "dAahSum"
                 qRetNme = AccessRowExporter.Headers(nCla).qHstSum
-                nRetKta = AccessRowExporter.Headers(nCla).nKtaAahSum
-                bRetCma = AccessRowExporter.Headers(nCla).bCmaAahSum
+                nRetKta = AccessRowExporter.Headers(nCla).SummaryTotalKey
+                bRetCma = AccessRowExporter.Headers(nCla).SummaryTotalComma
             Case 77
                 qFld = "qUpdDte"
-                qRetNme = AccessRowExporter.Headers(nCla).qUpd
+                qRetNme = AccessRowExporter.Headers(nCla).UpdateText
             Case 78
                 qFld = "qClpObo1"
                 qRetNme = "覚書入力"
@@ -331,25 +331,25 @@ Partial Module AppModule
                 bRetIme = AccessRowExporter.Headers(nCla).bImeXpdStr
             Case 81
                 qFld = "qClpXpdDte"
-                qRetNme = AccessRowExporter.Headers(nCla).qXpdDte
+                qRetNme = AccessRowExporter.Headers(nCla).ExpandDate
             Case 82
                 qFld = "qClpAahDte"
-                qRetNme = AccessRowExporter.Headers(nCla).qAahDte
+                qRetNme = AccessRowExporter.Headers(nCla).SummaryDateText
             Case 83
                 qFld = "qClpAahStr1"
-                qRetNme = AccessRowExporter.Headers(nCla).qAahStr1
+                qRetNme = AccessRowExporter.Headers(nCla).SummaryText1
                 bRetIme = AccessRowExporter.Headers(nCla).bImeAahStr1
             Case 84
                 qFld = "qClpAahStr2"
-                qRetNme = AccessRowExporter.Headers(nCla).qAahStr2
+                qRetNme = AccessRowExporter.Headers(nCla).SummaryText2
                 bRetIme = AccessRowExporter.Headers(nCla).bImeAahStr2
             Case 85
                 qFld = "qClpAahStr3"
-                qRetNme = AccessRowExporter.Headers(nCla).qAahStr3
+                qRetNme = AccessRowExporter.Headers(nCla).SummaryText3
                 bRetIme = AccessRowExporter.Headers(nCla).bImeAahStr3
             Case 86
                 qFld = "qClpAahStr4"
-                qRetNme = AccessRowExporter.Headers(nCla).qAahStr4
+                qRetNme = AccessRowExporter.Headers(nCla).SummaryText4
                 bRetIme = AccessRowExporter.Headers(nCla).bImeAahStr4
         End Select
 

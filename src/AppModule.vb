@@ -222,7 +222,7 @@ aZzc_AabImgSet_Exit:
             Next
             ' The header shows the check label, then a line break and the count, for example
             ' "…（計：3）".
-            qHedVal = AccessRowExporter.Headers(nCla).qAahChk & vbNewLine & "（計：" & nRetChkS.ToString & "）"
+            qHedVal = AccessRowExporter.Headers(nCla).SummaryFlagText & vbNewLine & "（計：" & nRetChkS.ToString & "）"
         End With
         With FormLauncher.HelpWindow
             aXss_SetHedCol(.XssAah1, 1, qHedVal)
@@ -419,7 +419,7 @@ aZzc_AahRowDel_Exit:
             ' Inserting a row grows the sheet, so one row is dropped again, which discards the
             ' bottom row. This is why the user is warned when the history is already full.
             .XssAah1.ActiveSheet.RowCount -= 1
-            aXss_FmtNum(.XssAah1, 8, o1Max.nAahRowS, AccessRowExporter.Headers(nCla).bCmaAahSum, True, True, True, AccessRowExporter.Headers(nCla).nKtaAahSum, False, 0, 0, True)
+            aXss_FmtNum(.XssAah1, 8, o1Max.nAahRowS, AccessRowExporter.Headers(nCla).SummaryTotalComma, True, True, True, AccessRowExporter.Headers(nCla).SummaryTotalKey, False, 0, 0, True)
             aXss_CelLok(.XssAah1, 8, o1Max.nAahRowS, Nothing)
 
             aXss_CelMve(.XssAah1, nCol, nRow, True, False, False)
@@ -509,7 +509,7 @@ aZzc_AahRowIns_Exit:
             ' The formatting and lock of column 8 are applied again for the new row.
             aXss_SetClp(.XssAah1, 1, nRowM, 8, nRowM, qClp, False, True)
 
-            aXss_FmtNum(.XssAah1, 8, nRowM, AccessRowExporter.Headers(nCla).bCmaAahSum, True, True, True, AccessRowExporter.Headers(nCla).nKtaAahSum, False, 0, 0, True)
+            aXss_FmtNum(.XssAah1, 8, nRowM, AccessRowExporter.Headers(nCla).SummaryTotalComma, True, True, True, AccessRowExporter.Headers(nCla).SummaryTotalKey, False, 0, 0, True)
             aXss_CelLok(.XssAah1, 8, nRowM, Nothing)
 
             aXss_CelMve(.XssAah1, nCol, nRowM, True, False, False)
@@ -564,7 +564,7 @@ aZzc_AahRowMve_Exit:
             ' when the history is full.
             .XssAah1.ActiveSheet.RowCount -= 1
             aXss_SetClp(.XssAah1, 1, nRow, 8, nRow, o1Row.ClipboardText, False, True)
-            aXss_FmtNum(.XssAah1, 8, nRow, AccessRowExporter.Headers(nCla).bCmaAahSum, True, True, True, AccessRowExporter.Headers(nCla).nKtaAahSum, False, 0, 0, True)
+            aXss_FmtNum(.XssAah1, 8, nRow, AccessRowExporter.Headers(nCla).SummaryTotalComma, True, True, True, AccessRowExporter.Headers(nCla).SummaryTotalKey, False, 0, 0, True)
             aXss_CelLok(.XssAah1, 8, nRow, Nothing)
 
             aXss_CelMve(.XssAah1, nCol, nRow, True, False, False)

@@ -202,7 +202,7 @@ Public Class BarcodeForm
             i_SokCla = 1
         End If
 
-        i_HedBcd = Headers(i_SokCla).nHedBcd
+        i_HedBcd = Headers(i_SokCla).HeaderBarcode
 
         ' With no barcode column set, the form closes and False is returned, so Shown draws
         ' nothing.
@@ -222,22 +222,22 @@ Public Class BarcodeForm
 
                 aXss_SetTxt(BarcodeSpread, 1, 1, qXss_GetTxt(ToolboxWindow.MainSpread, 2, i_HedBcd))
 
-                w_SetHno = qXss_GetTxt(ToolboxWindow.MainSpread, 2, Headers(i_SokCla).nHedZipZ1)
+                w_SetHno = qXss_GetTxt(ToolboxWindow.MainSpread, 2, Headers(i_SokCla).HeaderZip1)
 
                 ' The address is only gathered when the postcode is not empty, but q_PostBcd is
                 ' still called either way.
                 If w_SetHno <> "" Then
 
-                    If Headers(i_SokCla).nHedAdr1 <> 0 Then
-                        w_Adr = qXss_GetTxt(ToolboxWindow.MainSpread, 2, Headers(i_SokCla).nHedAdr1)
+                    If Headers(i_SokCla).HeaderAddress1 <> 0 Then
+                        w_Adr = qXss_GetTxt(ToolboxWindow.MainSpread, 2, Headers(i_SokCla).HeaderAddress1)
                     End If
 
-                    If Headers(i_SokCla).nHedAdr2 <> 0 Then
-                        w_Adr &= " " & qXss_GetTxt(ToolboxWindow.MainSpread, 2, Headers(i_SokCla).nHedAdr2)
+                    If Headers(i_SokCla).HeaderAddress2 <> 0 Then
+                        w_Adr &= " " & qXss_GetTxt(ToolboxWindow.MainSpread, 2, Headers(i_SokCla).HeaderAddress2)
                     End If
 
-                    If Headers(i_SokCla).nHedAdr3 <> 0 Then
-                        w_Adr &= " " & qXss_GetTxt(ToolboxWindow.MainSpread, 2, Headers(i_SokCla).nHedAdr3)
+                    If Headers(i_SokCla).HeaderAddress3 <> 0 Then
+                        w_Adr &= " " & qXss_GetTxt(ToolboxWindow.MainSpread, 2, Headers(i_SokCla).HeaderAddress3)
                     End If
                 End If
 

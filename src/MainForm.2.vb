@@ -526,7 +526,7 @@ Partial Class MainForm
         Dim nCla As Integer = o0GrpA(Account.nGrpNow).nCla
         ' A class of 0 is treated as class 1 when reading the header settings.
         If nCla = 0 Then nCla = 1
-        Select Case Headers(nCla).nHedSkd
+        Select Case Headers(nCla).HeaderSchedule
             Case 0
                 q0Msg = "事前お知らせ項目が設定されていません。" & vbCrLf & vbCrLf & _
                         "先に、「" & "項目設定" & "」で 事前お知らせ項目を設定してください。"
@@ -558,7 +558,7 @@ Partial Class MainForm
                     With ScheduleCurrent
                         ' The header setting 1 to 12 picks the date column [nDte01] to [nDte12].
                         ' Any other value exits after the filters have already been reset.
-                        Select Case Headers(nCla).nHedSkd
+                        Select Case Headers(nCla).HeaderSchedule
                             Case 1
                                 qTodayItemName = "[nDte01]"
                             Case 2

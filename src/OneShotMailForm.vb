@@ -412,7 +412,7 @@ Public Class OneShotMailForm
       With Headers(nCla)
          ' 0 means no mail column is set; otherwise the address column is 1 + nHedMal in the
          ' result sheet.
-         If .nHedMal = 0 Then
+         If .HeaderMail = 0 Then
             q0Msg = "「項目設定」で、メール項目が指定されていません。" & vbCrLf & vbCrLf &
                     "「項目設定」一般タブで、メール項目を指定してください。"
             q0Ttl = "■ メール項目未指定 ■"
@@ -505,7 +505,7 @@ Public Class OneShotMailForm
 
             ' Lets the window repaint and respond once every 10 rows, e.g. at rows 10, 20 and 30.
             If nRow Mod 10 = 0 Then a_DoEvents()   ' 10件に１度
-            q0Mal = qXss_GetTxt(.ResultSpread, 1 + Headers(nCla).nHedMal, nRow)   ' メールアドレス
+            q0Mal = qXss_GetTxt(.ResultSpread, 1 + Headers(nCla).HeaderMail, nRow)   ' メールアドレス
             ' Rows with a missing or invalid address are skipped silently and are not counted as
             ' errors.
             If Not b_MailChk(q0Mal) Then Continue For   ' アドレス漏れor存在しない ⇒ 何もせず次へ
@@ -520,16 +520,16 @@ Public Class OneShotMailForm
                ' suffix.
                q2Ccw = vbCrLf
                '-----------------------------------------------------------<挨拶文の生成>
-               If Headers(nCla).nHedNme1 > 0 Then
-                  q1Nme = qXss_GetTxt(.ResultSpread, 1 + Headers(nCla).nHedNme1, nRow)
+               If Headers(nCla).HeaderName1 > 0 Then
+                  q1Nme = qXss_GetTxt(.ResultSpread, 1 + Headers(nCla).HeaderName1, nRow)
                   If q1Nme <> "" Then q2Ccw += q1Nme & q2Sir(1) & vbCrLf
                End If
-               If Headers(nCla).nHedNme2 > 0 Then
-                  q1Nme = qXss_GetTxt(.ResultSpread, 1 + Headers(nCla).nHedNme2, nRow)
+               If Headers(nCla).HeaderName2 > 0 Then
+                  q1Nme = qXss_GetTxt(.ResultSpread, 1 + Headers(nCla).HeaderName2, nRow)
                   If q1Nme <> "" Then q2Ccw += q1Nme & q2Sir(2) & vbCrLf
                End If
-               If Headers(nCla).nHedNme3 > 0 Then
-                  q1Nme = qXss_GetTxt(.ResultSpread, 1 + Headers(nCla).nHedNme3, nRow)
+               If Headers(nCla).HeaderName3 > 0 Then
+                  q1Nme = qXss_GetTxt(.ResultSpread, 1 + Headers(nCla).HeaderName3, nRow)
                   If q1Nme <> "" Then q2Ccw += q1Nme & q2Sir(3) & vbCrLf
                End If
                q2Ccw += vbCrLf

@@ -459,22 +459,22 @@ DatBcd:
 						Select Case AccessRowExporter.Ini.BarcodeComboIndex    ' R12.10
 							Case 8
 
-								qWkZip = qXss_GetTxt(FormLauncher.AboutWindow.ResultSpread, 1 + AccessRowExporter.Headers(nClass).nHedZipZ1, nRowAas)
+								qWkZip = qXss_GetTxt(FormLauncher.AboutWindow.ResultSpread, 1 + AccessRowExporter.Headers(nClass).HeaderZip1, nRowAas)
 								If qWkZip <> "" Then
-									If AccessRowExporter.Headers(nClass).nHedAdr1 <> 0 Then
-										qDatExt = qXss_GetTxt(FormLauncher.AboutWindow.ResultSpread, 1 + AccessRowExporter.Headers(nClass).nHedAdr1, nRowAas)
+									If AccessRowExporter.Headers(nClass).HeaderAddress1 <> 0 Then
+										qDatExt = qXss_GetTxt(FormLauncher.AboutWindow.ResultSpread, 1 + AccessRowExporter.Headers(nClass).HeaderAddress1, nRowAas)
 									End If
-									If AccessRowExporter.Headers(nClass).nHedAdr2 <> 0 Then
-										qDatExt = qDatExt & " " & qXss_GetTxt(FormLauncher.AboutWindow.ResultSpread, 1 + AccessRowExporter.Headers(nClass).nHedAdr2, nRowAas)
+									If AccessRowExporter.Headers(nClass).HeaderAddress2 <> 0 Then
+										qDatExt = qDatExt & " " & qXss_GetTxt(FormLauncher.AboutWindow.ResultSpread, 1 + AccessRowExporter.Headers(nClass).HeaderAddress2, nRowAas)
 									End If
-									If AccessRowExporter.Headers(nClass).nHedAdr3 <> 0 Then
-										qDatExt = qDatExt & " " & qXss_GetTxt(FormLauncher.AboutWindow.ResultSpread, 1 + AccessRowExporter.Headers(nClass).nHedAdr3, nRowAas)
+									If AccessRowExporter.Headers(nClass).HeaderAddress3 <> 0 Then
+										qDatExt = qDatExt & " " & qXss_GetTxt(FormLauncher.AboutWindow.ResultSpread, 1 + AccessRowExporter.Headers(nClass).HeaderAddress3, nRowAas)
 									End If
 								End If
 								qDat = q_PostBcd(qWkZip, qDatExt)   ' 郵便バーコード編集
 							Case Else
-								If AccessRowExporter.Headers(nClass).nHedBcd <> 0 Then
-									qDat = qXss_GetTxt(FormLauncher.AboutWindow.ResultSpread, 1 + AccessRowExporter.Headers(nClass).nHedBcd, nRowAas)
+								If AccessRowExporter.Headers(nClass).HeaderBarcode <> 0 Then
+									qDat = qXss_GetTxt(FormLauncher.AboutWindow.ResultSpread, 1 + AccessRowExporter.Headers(nClass).HeaderBarcode, nRowAas)
 								End If
 						End Select
 
@@ -530,16 +530,16 @@ PrfDat:    'データセット
 
 									If AppModule.FeatureFlags.Signature Then  ' R4.08
 										Select Case nCntr - 18
-											Case AccessRowExporter.Headers(nClass).nHedNme1
+											Case AccessRowExporter.Headers(nClass).HeaderName1
 												If qDat <> "" Then qDat = qDat & qSirWrk(1)
-											Case AccessRowExporter.Headers(nClass).nHedNme2
+											Case AccessRowExporter.Headers(nClass).HeaderName2
 												If qDat <> "" Then qDat = qDat & qSirWrk(2)
-											Case AccessRowExporter.Headers(nClass).nHedNme3
+											Case AccessRowExporter.Headers(nClass).HeaderName3
 												If qDat <> "" Then qDat = qDat & qSirWrk(3)
 										End Select
 									End If
 
-									If nCntr - 18 = AccessRowExporter.Headers(nClass).nHedZipZ1 Then
+									If nCntr - 18 = AccessRowExporter.Headers(nClass).HeaderZip1 Then
 										oPrfZip = o0PrfT
 										bOut3sw = True
 									End If
