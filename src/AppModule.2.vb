@@ -152,7 +152,7 @@ Partial Module AppModule
             Else
                 ' Any setting other than 1, 2 or 3 searches the code as read. The cut result is
                 ' written back to BarcodeBox before the search.
-                Select Case AccessRowExporter.Ini.nCboBcfEdt
+                Select Case AccessRowExporter.Ini.BarcodeEditIndex
 
                     Case 1
                         ' ★ 最初の１文字をカットする。
@@ -229,7 +229,7 @@ Partial Module AppModule
                     ' bRet is set to True and never changed, so this case is the found branch.
                     Case bRet
                         ' ★ 発見できた場合
-                        If AccessRowExporter.Ini.bChkBcfAab Then
+                        If AccessRowExporter.Ini.BarcodeGroupEnabled Then
                             ' The switch to customer input happens only when bChkBcfAab is on;
                             ' otherwise the match is just selected in the list.
                             Call FormLauncher.MainWindow.SetMode("aab")          '顧客入力表示
@@ -572,7 +572,7 @@ Partial Module AppModule
                     End If
             End Select
 
-            If AccessRowExporter.Ini.bChkDiaFin Then
+            If AccessRowExporter.Ini.DialogFinishEnabled Then
                 q0Msg = p0Mdl & "しました。"
                 q0Ttl = "■ " & p0Mdl & " ■"
                 n0Dmy = MessageDialog.n_MsgBox(1, q0Msg, q0Ttl, 10, True)
@@ -882,7 +882,7 @@ aEnt:
 
         Call aZzc_NavDsp()
 
-        If AccessRowExporter.Ini.bChkDiaFin Then
+        If AccessRowExporter.Ini.DialogFinishEnabled Then
             q0Msg = "顧客ファイルを コピーしました。"
             q0Ttl = "■ 顧客ファイルコピー ■"
             n0Dmy = MessageDialog.n_MsgBox(1, q0Msg, q0Ttl, 10, True)
@@ -948,7 +948,7 @@ aExit:
         '*  削除確認
         '****************************
 
-        If AccessRowExporter.Ini.bChkCnfDel Then
+        If AccessRowExporter.Ini.ConfirmDeleteEnabled Then
             q0Msg = "現在の顧客ファイル（" & p0FilIdn.ToString & "行目）を削除します。" & vbCrLf _
                   & vbCrLf _
                   & "顧客ファイルを削除してよろしいですか？"
@@ -1195,7 +1195,7 @@ aEnt:
 
         Call aZzc_NavDsp()
 
-        If AccessRowExporter.Ini.bChkDiaFin Then
+        If AccessRowExporter.Ini.DialogFinishEnabled Then
             q0Msg = "顧客ファイルを 移動しました。"
             q0Ttl = "■ 顧客ファイル移動 ■"
             n0Dmy = MessageDialog.n_MsgBox(1, q0Msg, q0Ttl, 10, True)

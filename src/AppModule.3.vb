@@ -194,9 +194,9 @@ Cpy0:
                                 End Select
                         End Select
                         aZzc_NavDsp()
-                        ' The completion notice is shown only when Ini.bChkDiaFin is on. The work
+                        ' The completion notice is shown only when Ini.DialogFinishEnabled is on. The work
                         ' is already done either way.
-                        If Ini.bChkDiaFin = True Then
+                        If Ini.DialogFinishEnabled = True Then
                             q0Msg = "顧客ファイルを コピーしました。"
                             q0Ttl = "■ 顧客ファイルコピー ■"
                             n0Dmy = My.Forms.MessageDialog.n_MsgBox(1, q0Msg, q0Ttl, 10, True)
@@ -253,7 +253,7 @@ Fin:
                 End If
 
                 aZzc_NavDsp()
-                If Ini.bChkDiaFin = True Then
+                If Ini.DialogFinishEnabled = True Then
                     q0Msg = "顧客ファイルを 削除しました。"
                     q0Ttl = "■ 顧客ファイル削除 ■"
                     n0Dmy = My.Forms.MessageDialog.n_MsgBox(1, q0Msg, q0Ttl, 10, True)
@@ -415,7 +415,7 @@ Mve0:
                                 End Select
                         End Select
                         aZzc_NavDsp()
-                        If Ini.bChkDiaFin = True Then
+                        If Ini.DialogFinishEnabled = True Then
                             q0Msg = "顧客ファイルを 移動しました。"
                             q0Ttl = "■ 顧客ファイル移動 ■"
                             n0Dmy = My.Forms.MessageDialog.n_MsgBox(1, q0Msg, q0Ttl, 10, True)
@@ -469,8 +469,8 @@ Fin:
             End If
 
             qFnd = FindCurrent.FindKey1
-            ' Ini.bChkFndFzy is passed on to n_Instr for every cell compared.
-            bIsDia1 = Ini.bChkFndFzy
+            ' Ini.FindFuzzyEnabled is passed on to n_Instr for every cell compared.
+            bIsDia1 = Ini.FindFuzzyEnabled
             Select Case AaaKind                 '起動フォーム
                 Case Is = "aas"
                     With AboutWindow.ResultSpread.ActiveSheet
@@ -622,7 +622,7 @@ Fin:
         ' next start.
         Account.HasPassword = False
         Call aZza_RegSetPas()
-        If Ini.bChkDiaFin = True Then
+        If Ini.DialogFinishEnabled = True Then
             q0Msg = "『顧客番 6.0』起動直後の「初期選択」ウインドウを復活させました。" & vbCrLf & vbCrLf & "次回『顧客番 6.0』起動時に、復活しているかご確認ください。"
             q0Ttl = "■ 「初期選択」復活 ■"
             n0Dmy = My.Forms.MessageDialog.n_MsgBox(1, q0Msg, q0Ttl, 10, True)

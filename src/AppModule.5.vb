@@ -21,7 +21,7 @@ Partial Module AppModule
 
         ' This fuzzy flag is the one ConfigureQuickFindHeader stores from the header info of the
         ' chosen column.
-        Dim v As Boolean = Ini.bChkIpfFzy
+        Dim v As Boolean = Ini.ImportFuzzyEnabled
         Dim w As Int32 = Local.nIpfHed
 
         Dim x As String = AboutWindow.TxtIpf1.Text.TrimEnd
@@ -71,7 +71,7 @@ Partial Module AppModule
 
         If e = ak Then
             '自動並替え
-            If Ini.bChkIpfAab Then
+            If Ini.ImportGroupEnabled Then
                 ' Auto-sort runs only after a hit, never after a miss.
                 MainWindow.SetMode("aab")
 
@@ -150,7 +150,7 @@ Partial Module AppModule
 		End With
 
 		'終了
-		Ini.bChkIpfFzy = e
+		Ini.ImportFuzzyEnabled = e
 
 	End Sub
 
@@ -171,7 +171,7 @@ Partial Module AppModule
 		AppHelpers.a_FolDelMak(Account.qFolTmp)
 
 		' The completion dialog is optional; the folder has already been cleared either way.
-		If Ini.bChkDiaFin = False Then Exit Sub
+		If Ini.DialogFinishEnabled = False Then Exit Sub
 
 		'処理後
 		AppHelpers.q0Msg = "ローカルの暫定データを クリアしました。"
@@ -509,7 +509,7 @@ S0:
 
             If AccessRowExporter.SaveData("mas", False, Nothing) = False Then GoTo S0
 
-            If Ini.bChkDiaFin Then
+            If Ini.DialogFinishEnabled Then
                 AppHelpers.q0Msg = "マスター登録いたしました。"
                 AppHelpers.q0Ttl = "■ マスター登録 ■"
                 AppHelpers.n0Dmy = My.Forms.MessageDialog.n_MsgBox(1, AppHelpers.q0Msg, AppHelpers.q0Ttl, 10, True)
@@ -841,7 +841,7 @@ S0:
                         Exit Sub
                     End If
                 Loop
-                If Ini.bChkDiaFin Then
+                If Ini.DialogFinishEnabled Then
                     AppHelpers.q0Msg = "処理を終了いたしました。"
                     AppHelpers.q0Ttl = "■ PDF出力 ■"
                     AppHelpers.n0Dmy = My.Forms.MessageDialog.n_MsgBox(1, AppHelpers.q0Msg, AppHelpers.q0Ttl, 10, True)

@@ -285,7 +285,7 @@ Partial Friend Module AppModule
                 FormLauncher.MainWindow.Close()
             End If
 
-            If AccessRowExporter.Ini.bChkDiaFin = True Then
+            If AccessRowExporter.Ini.DialogFinishEnabled = True Then
                 '完了後ダイアログ表示あり
 
                 'メッセージ

@@ -387,7 +387,7 @@ Partial Module AppModule
         Try
             ' Any exception here is ignored, and the image is drawn with whatever check digit
             ' setting the control already had.
-            o.CheckSumEnabled = AccessRowExporter.Ini.bChkBcdCD
+            o.CheckSumEnabled = AccessRowExporter.Ini.BarcodeCheckDigit
         Catch ex As Exception
 
         End Try

@@ -299,7 +299,7 @@ aZzc_AabImgSet_Exit:
         End With
 
         ' The confirmation is shown only when bChkCnfDel is on.
-        If AccessRowExporter.Ini.bChkCnfDel = True Then
+        If AccessRowExporter.Ini.ConfirmDeleteEnabled = True Then
             q0Msg = "現在の履歴行（" & nRow.ToString & "行目）を行コピーしました。"
             q0Ttl = "■ 履歴行コピー ■"
             n0Dmy = MessageDialog.n_MsgBox(1, q0Msg, q0Ttl, 30, True)

@@ -36,7 +36,7 @@ Partial Public Class MainForm
             ' any other value gives "aab".
             Case ""
                 '　新規ボタンから呼ばれた場合
-                If AccessRowExporter.Ini.nCboSttAax = 2 Then
+                If AccessRowExporter.Ini.StartComboIndex = 2 Then
                     '　起動時の状態が(2:既存)なのであれば
                     uTD_Cpn = "aah"
                 Else

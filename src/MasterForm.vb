@@ -717,7 +717,7 @@ Public Class MasterForm
             ' prompt still sees unsaved changes.
             b2Chg = False
             If bMsg Then
-                If AccessRowExporter.Ini.bChkDiaFin Then
+                If AccessRowExporter.Ini.DialogFinishEnabled Then
                     AppHelpers.q0Msg = "マスター保存いたしました。"
                     AppHelpers.q0Ttl = "■ マスター保存 ■"
                     AppHelpers.n0Dmy = My.Forms.MessageDialog.n_MsgBox(1, AppHelpers.q0Msg, AppHelpers.q0Ttl, 10, True)
@@ -869,7 +869,7 @@ aMas_UtlExp_Retry:
             GoTo aMas_UtlExp_Retry
         End Try
         '
-        If AccessRowExporter.Ini.bChkDiaFin Then
+        If AccessRowExporter.Ini.DialogFinishEnabled Then
             AppHelpers.q0Msg = "エクスポート処理を完了しました。"
             AppHelpers.q0Ttl = "■ エクスポート ■"
             AppHelpers.n0Dmy = My.Forms.MessageDialog.n_MsgBox(1, AppHelpers.q0Msg, AppHelpers.q0Ttl, 10, True)
@@ -927,7 +927,7 @@ aMas_UtlExp_Exit:
         End With
         b2Chg = True        '変更したとみなす
         '
-        If AccessRowExporter.Ini.bChkDiaFin Then
+        If AccessRowExporter.Ini.DialogFinishEnabled Then
             AppHelpers.q0Msg = "インポート処理を完了しました。"
             AppHelpers.q0Ttl = "■ インポート ■"
             AppHelpers.n0Dmy = My.Forms.MessageDialog.n_MsgBox(1, AppHelpers.q0Msg, AppHelpers.q0Ttl, 10, True)

@@ -318,14 +318,14 @@ Public Class OneShotMailForm
 
       With MailGrid
          .SuspendLayout()
-         aXss_SetTxt(MailGrid, 1, 7, Ini.qMlxMal)
-         aXss_SetTxt(MailGrid, 1, 8, Ini.qMlxNme)
-         aXss_SetTxt(MailGrid, 1, 9, Ini.qMlxTtl)
+         aXss_SetTxt(MailGrid, 1, 7, Ini.MailAddress)
+         aXss_SetTxt(MailGrid, 1, 8, Ini.MailName)
+         aXss_SetTxt(MailGrid, 1, 9, Ini.MailTitle)
 
-         aXss_SetTxt(MailGrid, 1, 11, Ini.qMlxSmtp)
+         aXss_SetTxt(MailGrid, 1, 11, Ini.MailSmtpServer)
          aXss_SetTxt(MailGrid, 1, 12, Ini.qMlxPort)
-         aXss_SetTxt(MailGrid, 1, 13, Ini.qMlxUsr)
-         aXss_SetTxt(MailGrid, 1, 14, Ini.qMlxPwd)
+         aXss_SetTxt(MailGrid, 1, 13, Ini.MailUser)
+         aXss_SetTxt(MailGrid, 1, 14, Ini.MailPassword)
          .ResumeLayout()
       End With
 
@@ -340,7 +340,7 @@ Public Class OneShotMailForm
          ServerSendLabel.Visible = False
       End If
 
-      BodyTextBox.Text = Ini.qMlxBdy
+      BodyTextBox.Text = Ini.MailBody
 
    End Sub
 
@@ -475,21 +475,21 @@ Public Class OneShotMailForm
       End If
 
       If FeatureFlags.Signature Then
-         If Ini.bChkMlxNme Then
+         If Ini.MailNameEnabled Then
             If Local.bChkSirCop Then
                For nIdx = 1 To 3
                   Select Case nIdx
-                     Case 1 : q2Sir(nIdx) = Ini.qSirCop1
-                     Case 2 : q2Sir(nIdx) = Ini.qSirCop2
-                     Case 3 : q2Sir(nIdx) = Ini.qSirCop3
+                     Case 1 : q2Sir(nIdx) = Ini.CopyTitle1
+                     Case 2 : q2Sir(nIdx) = Ini.CopyTitle2
+                     Case 3 : q2Sir(nIdx) = Ini.CopyTitle3
                   End Select
                Next nIdx
             Else
                For nIdx = 1 To 3
                   Select Case nIdx
-                     Case 1 : q2Sir(nIdx) = Ini.qSirPer1
-                     Case 2 : q2Sir(nIdx) = Ini.qSirPer2
-                     Case 3 : q2Sir(nIdx) = Ini.qSirPer3
+                     Case 1 : q2Sir(nIdx) = Ini.PersonTitle1
+                     Case 2 : q2Sir(nIdx) = Ini.PersonTitle2
+                     Case 3 : q2Sir(nIdx) = Ini.PersonTitle3
                   End Select
                Next nIdx
             End If
@@ -513,8 +513,8 @@ Public Class OneShotMailForm
             '-------------------------------------------------------------------------------------------
             q2Ccw = ""                          ' 本文（Cc_word用）
 
-            ' The name block depends on Ini.bChkMlxNme, not on a value read from the grid here.
-            If Ini.bChkMlxNme Then
+            ' The name block depends on Ini.MailNameEnabled, not on a value read from the grid here.
+            If Ini.MailNameEnabled Then
                ' Worked example: names A and B with suffixes s1 and s2 give CRLF, "As1" CRLF,
                ' "Bs2" CRLF, CRLF, then the body. An empty name drops its line along with its
                ' suffix.
@@ -568,7 +568,7 @@ RtnSndMlA:
 
       b2Chg = False                             ' 変更を保存し終わった
 
-      If Ini.bChkDiaFin Then
+      If Ini.DialogFinishEnabled Then
          q0Msg = "送信しました。"
          q0Ttl = "■ 一発メール ■"
          n0Dmy = MessageBoxes.n_MsgBox(1, q0Msg, q0Ttl, 10, True)

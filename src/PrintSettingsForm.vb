@@ -314,7 +314,7 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
         ' Pasting sets only text. The colour cells are repainted from their RGB text afterwards.
         aPrs_ClrPaint(-1)
         b2Chg = True
-        If AccessRowExporter.Ini.bChkDiaFin Then
+        If AccessRowExporter.Ini.DialogFinishEnabled Then
             q0Msg = "現在表示の設定値に対して、外部設定値を入力・反映しました。"
             q0Ttl = "■ 入力処理 ■"
             n0Dmy = My.Forms.MessageDialog.n_MsgBox(1, q0Msg, q0Ttl, 10, True)
@@ -342,7 +342,7 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
             If Not My.Forms.MessageDialog.b_ErrRetry(nMode, "ファイルエラー", qForm) Then Exit Sub
         Loop
         '
-        If AccessRowExporter.Ini.bChkDiaFin Then
+        If AccessRowExporter.Ini.DialogFinishEnabled Then
             q0Msg = "現在表示の設定値を、設定値ファイルとして出力しました。" & vbCrLf & vbCrLf & "出力ファイル名： 「" & qFilImp & "」"
             q0Ttl = "■ 出力処理 ■"
             n0Dmy = My.Forms.MessageDialog.n_MsgBox(1, q0Msg, q0Ttl, 10, True)
@@ -769,7 +769,7 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
         Call aPrs_SetPrf(False, FormatComboBox.SelectedIndex + 1)
         '
         b2Chg = True
-        If AccessRowExporter.Ini.bChkDiaFin Then
+        If AccessRowExporter.Ini.DialogFinishEnabled Then
             q0Msg = "現在表示の設定値を、既定の設定値にリセットしました。"
             q0Ttl = "■ リセット処理 ■"
             n0Dmy = My.Forms.MessageDialog.n_MsgBox(1, q0Msg, q0Ttl, 10, True)
@@ -866,7 +866,7 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
             '   ［ﾌｧｲﾙ保存完了メッセージ］
             Call AppModule.LoadProfileNames()
             b2Chg = False
-            If AccessRowExporter.Ini.bChkDiaFin Then
+            If AccessRowExporter.Ini.DialogFinishEnabled Then
                 q0Msg = "保存しました。"
                 q0Ttl = "■ ファイル保存 ■"
                 n0Dmy = My.Forms.MessageDialog.n_MsgBox(1, q0Msg, q0Ttl, 10, True)

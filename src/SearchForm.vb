@@ -107,7 +107,7 @@ Public Class SearchForm
 
         ' The loose-match choice is stored only when a search starts. A checkbox changed before
         ' closing any other way is discarded.
-        AccessRowExporter.Ini.bChkFndFzy = FuzzyCheckBox.Checked        'JOB#15654 20191204
+        AccessRowExporter.Ini.FindFuzzyEnabled = FuzzyCheckBox.Checked        'JOB#15654 20191204
         Me.Close()                                                              '閉じる
     End Sub
     '------------------------------------------------------------------------------
@@ -159,7 +159,7 @@ Public Class SearchForm
             .Text = AppModule.FindCurrent.FindKey1
             ' Select Case compares the Boolean against True. True turns the IME on and False turns
             ' it off.
-            Select Case AccessRowExporter.Ini.bChkFndIme
+            Select Case AccessRowExporter.Ini.FindImeEnabled
                 Case bBug   'INIにﾃﾞｰﾀ無しの時、bBugはTrue
                     .ImeMode = System.Windows.Forms.ImeMode.On
                 Case Else
@@ -168,7 +168,7 @@ Public Class SearchForm
         End With
 
         ' Each opening shows the last stored choice.
-        FuzzyCheckBox.Checked = AccessRowExporter.Ini.bChkFndFzy
+        FuzzyCheckBox.Checked = AccessRowExporter.Ini.FindFuzzyEnabled
 
     End Sub
 End Class
