@@ -22,7 +22,7 @@ Partial Module AppModule
         ' This fuzzy flag is the one ConfigureQuickFindHeader stores from the header info of the
         ' chosen column.
         Dim v As Boolean = Ini.ImportFuzzyEnabled
-        Dim w As Int32 = Local.nIpfHed
+        Dim w As Int32 = Local.ImportHeaderIndex
 
         Dim x As String = AboutWindow.TxtIpf1.Text.TrimEnd
 
@@ -109,7 +109,7 @@ Partial Module AppModule
             With Selection
                 .Kind = "ipf"
                 .Display = "一発検索項目"
-                .Selected = Local.nIpfHed
+                .Selected = Local.ImportHeaderIndex
                 .SelectionCount = 60	'RoWSの最大桁数
 
                 .Clipboard = Headers(o).qClpStrNme & vbNewLine & _
@@ -126,7 +126,7 @@ Partial Module AppModule
                 ' unchanged.
                 If Not .Enabled Then Exit Sub
 
-                Local.nIpfHed = .Selected
+                Local.ImportHeaderIndex = .Selected
 
             End With
 
@@ -135,7 +135,7 @@ Partial Module AppModule
 		With AboutWindow
 
 			'一発検索の 検索
-			AppHelpers.q0Dmy = GetHeaderInfo(Local.nIpfHed, s, e, 0, False)		'ヘッダー情報取得
+			AppHelpers.q0Dmy = GetHeaderInfo(Local.ImportHeaderIndex, s, e, 0, False)		'ヘッダー情報取得
 
 			.QuickSearchLabel.Text = s
 
@@ -799,7 +799,7 @@ S0:
             Case 1   ' プリント
 
                 Try
-                    If Local.bPrnChg Then   ' 初期プリンターチェンジ確認
+                    If Local.PrintChanged Then   ' 初期プリンターチェンジ確認
                         ' A failed printer change ends the print job without printing.
                         o = ChangePrinter(1)
                         If o = False Then Exit Try
@@ -822,7 +822,7 @@ S0:
                     oPs.Copies = CurrentRange.nCpyS
                     oXpd.Print(oPs, True)
                     ' The default printer is restored only when it was actually changed above.
-                    If Local.bPrnChg Then
+                    If Local.PrintChanged Then
                         If o Then
                             o = ChangePrinter(2)  ' 初期プリンター戻し
                         End If
@@ -832,7 +832,7 @@ S0:
 
             Case 2   ' ＰＤＦ作成
                 e = Ini.bChkPdfDetail
-                If AppHelpers.b_DiaFilSve(31, Local.qFolDio, "顧客.pdf", u, "") = False Then Exit Sub
+                If AppHelpers.b_DiaFilSve(31, Local.FolderPath, "顧客.pdf", u, "") = False Then Exit Sub
                 ' Repeats until the PDF is written or the user declines a retry. Declining also
                 ' skips the completion message.
                 Do				' PDF作成
@@ -865,7 +865,7 @@ S0:
 			End With
 			.Orientation = FarPoint.Win.Spread.PrintOrientation.Landscape				' 印刷の向き
 			.ShowColor = Not Local.bPrvMono							' 白黒印刷統一
-			.UseSmartPrint = Local.bPrvSmt							' スマート印刷
+			.UseSmartPrint = Local.PreviewSmooth							' スマート印刷
             .PrintType = FarPoint.Win.Spread.PrintType.All      		               ' 印刷の種類
 
 		End With
@@ -890,7 +890,7 @@ S0:
 			End With
 			.Orientation = FarPoint.Win.Spread.PrintOrientation.Landscape				' 印刷の向き
 			.ShowColor = Not Local.bPrvMono							' 白黒印刷統一
-			.UseSmartPrint = Local.bPrvSmt							' スマート印刷
+			.UseSmartPrint = Local.PreviewSmooth							' スマート印刷
             .PrintType = FarPoint.Win.Spread.PrintType.All      			           ' 印刷の種類
 
 		End With
@@ -919,7 +919,7 @@ S0:
 			End With
 			.Orientation = FarPoint.Win.Spread.PrintOrientation.Landscape				' 印刷の向き
 			.ShowColor = Not Local.bPrvMono							' 白黒印刷統一
-			.UseSmartPrint = Local.bPrvSmt							' スマート印刷
+			.UseSmartPrint = Local.PreviewSmooth							' スマート印刷
 			.PrintType = FarPoint.Win.Spread.PrintType.CellRange							' 印刷の種類
 			' The range is 1-based and the sheet is 0-based, so both ends are shifted and then
 			' clamped. A range of 1 to 100 on 40 rows prints rows 0 to 39.

@@ -115,7 +115,7 @@ Dim qErr As String : qErr = ""
 
     Dim zFrmAas1 As ItemLookupForm = FormLauncher.AboutWindow
     '<< 一覧＿列幅設定 >>
-    aXss_ColWidFil(zFrmAas1.ResultSpread, 2, 85, AccessRowExporter.Local.qClpAasCW)
+    aXss_ColWidFil(zFrmAas1.ResultSpread, 2, 85, AccessRowExporter.Local.ClipGroupWidth)
 ' Loops until the list has rows: an active filter with no matches is cleared and the load
 ' repeated, otherwise one customer file is created and the load repeated. It leaves only when rows
 ' exist or a step fails.
@@ -136,7 +136,7 @@ LPreLod:
         GoTo LPreLod
     End If
     '<< 一覧＿列幅設定 >>
-    aXss_ColWidFil(zFrmAas1.ResultSpread, 1, 85, AccessRowExporter.Local.qClpAasCW)
+    aXss_ColWidFil(zFrmAas1.ResultSpread, 1, 85, AccessRowExporter.Local.ClipGroupWidth)
     '<< 行選択＆フォーカス設定 >>
     Select Case nRowNow
         ' Row numbers here are 1-based: -1 picks the last row, -2 finds the row holding NewIdCopy
@@ -422,7 +422,7 @@ Dim qSklSel As String : qSklSel = ""
 '<<< データ読込・表示 >>>
         With FormLauncher.AboutWindow
         '<< 列幅設定 >>
-            aXss_ColWidFil(.ResultSpread, 2, 85, AccessRowExporter.Local.qClpAasCW)
+            aXss_ColWidFil(.ResultSpread, 2, 85, AccessRowExporter.Local.ClipGroupWidth)
         '<< 一覧 >>
             Call FormatHeaders(1, Nothing)
             Call FormatHeaders(2, Nothing)

@@ -489,7 +489,7 @@ Partial Module AppModule
         Do
 
             Try
-                Using writer As New System.IO.StreamWriter(AccessRowExporter.Local.qFilDio, _
+                Using writer As New System.IO.StreamWriter(AccessRowExporter.Local.FilePath, _
                                                            False, _
                                                            System.Text.Encoding.GetEncoding("shift_jis"))
 
@@ -545,7 +545,7 @@ Partial Module AppModule
             Try
                 ' The whole file is read as Shift-JIS before anything is parsed; when b_ErrRetry
                 ' returns False the function returns False and the sheet is left as it was.
-                Using reader As New System.IO.StreamReader(AccessRowExporter.Local.qFilDio, System.Text.Encoding.GetEncoding("shift_jis"))
+                Using reader As New System.IO.StreamReader(AccessRowExporter.Local.FilePath, System.Text.Encoding.GetEncoding("shift_jis"))
                     '内容（文字列全体）を取得する
                     qClp = reader.ReadToEnd()
                 End Using
@@ -702,7 +702,7 @@ Partial Module AppModule
         Do
 
             Try
-                Using writer As New System.IO.StreamWriter(AccessRowExporter.Local.qFilDio, _
+                Using writer As New System.IO.StreamWriter(AccessRowExporter.Local.FilePath, _
                                                            False, _
                                                            System.Text.Encoding.GetEncoding("shift_jis"))
 
@@ -742,7 +742,7 @@ Partial Module AppModule
 
         Do
             Try
-                Using reader As New System.IO.StreamReader(AccessRowExporter.Local.qFilDio, System.Text.Encoding.GetEncoding("shift_jis"))
+                Using reader As New System.IO.StreamReader(AccessRowExporter.Local.FilePath, System.Text.Encoding.GetEncoding("shift_jis"))
                     '内容（文字列全体）を取得する
                     qClp = reader.ReadToEnd()
                 End Using

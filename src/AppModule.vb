@@ -147,7 +147,7 @@ aZzc_AabImgCls_Exit:
 
         ' Static, so the folder chosen in the dialog is remembered between calls. It is updated
         ' only after the image has been copied successfully.
-        Static qFolDio As String = AccessRowExporter.Local.qFolDio
+        Static qFolDio As String = AccessRowExporter.Local.FolderPath
 
         If b_DiaFilOpn(21, qFolDio, "", qFilOld, False, "") = False Then GoTo aZzc_AabImgSet_Exit
 

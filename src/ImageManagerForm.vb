@@ -111,7 +111,7 @@ Public Class ImageManagerForm
         sTmpFil = Account.qFolTmp & n_Dte("now") & n_Tme("now") & ".png"
         ' Static keeps the last source folder between calls on this form instance. It changes only
         ' after a successful copy.
-        Static s_DiaIni As String = AccessRowExporter.Local.qFolDio
+        Static s_DiaIni As String = AccessRowExporter.Local.FolderPath
 
         '  ファイル選択
         If (b_DiaFilOpn(21, s_DiaIni, "", sSouFil, False, "")) Then

@@ -2,11 +2,11 @@ Public Class ItemLookupForm
 
     ''' <summary>
     ''' 85 matches the sheet's ColumnCount. Mode 2 here and mode 1 in aAas_Prp use the same key
-    ''' Local.qClpAasCW, so change them together.
+    ''' Local.ClipGroupWidth, so change them together.
     ''' </summary>
     Private Sub ItemLookupForm_Disposed(sender As Object, e As System.EventArgs) Handles Me.Disposed
         '列幅記録
-        aXss_ColWidFil(ResultSpread, 2, 85, Local.qClpAasCW)
+        aXss_ColWidFil(ResultSpread, 2, 85, Local.ClipGroupWidth)
     End Sub
 
     Private Sub ItemLookupForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -190,7 +190,7 @@ Public Class ItemLookupForm
         BtnGrp1.Enabled = (o1Max.GroupLimit > 1)
 
         '列幅記録フラグ1
-        aXss_ColWidFil(ResultSpread, 1, 85, Local.qClpAasCW)
+        aXss_ColWidFil(ResultSpread, 1, 85, Local.ClipGroupWidth)
 
     End Sub
 

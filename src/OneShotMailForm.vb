@@ -297,7 +297,7 @@ Public Class OneShotMailForm
       Dim q2Fil As String = ""
 
       ' A cancelled dialog leaves the cell as it was.
-      If Not b_DiaFilOpn(0, Local.qFolDio, "", q2Fil, False, "") Then Exit Sub
+      If Not b_DiaFilOpn(0, Local.FolderPath, "", q2Fil, False, "") Then Exit Sub
       Call aXss_SetTxt(MailGrid, 1, nRow, q2Fil)
    End Sub
 
@@ -476,7 +476,7 @@ Public Class OneShotMailForm
 
       If FeatureFlags.Signature Then
          If Ini.MailNameEnabled Then
-            If Local.bChkSirCop Then
+            If Local.CopyTitleEnabled Then
                For nIdx = 1 To 3
                   Select Case nIdx
                      Case 1 : q2Sir(nIdx) = Ini.CopyTitle1

@@ -252,9 +252,9 @@ Public Class PdfManagerForm
         Dim sPdfPth As String = ""
 
         ' ダイアログ選択
-        Static qFolDio As String = AccessRowExporter.Local.qFolDio
+        Static qFolDio As String = AccessRowExporter.Local.FolderPath
         ' A Static local keeps its value between calls. It starts from
-        ' AccessRowExporter.Local.qFolDio, and after that it follows the last folder a PDF was
+        ' AccessRowExporter.Local.FolderPath, and after that it follows the last folder a PDF was
         ' picked from.
         If Not AppHelpers.b_DiaFilOpn(31, qFolDio, sPdfPth, sPdfPth, False, "") Then Exit Sub
 

@@ -5,7 +5,7 @@ Public Class PersonInfoForm
     Private WithEvents oDataModel1 As DefaultSheetDataModel
 
     Private Sub PersonInfoForm_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
-        Call SpreadHelper.aXss_ColWidFil(MainSpread, 2, 9, AccessRowExporter.Local.qClpAabCW)
+        Call SpreadHelper.aXss_ColWidFil(MainSpread, 2, 9, AccessRowExporter.Local.ClipBarcodeWidth)
     End Sub
 
     Private Sub PersonInfoForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
@@ -239,7 +239,7 @@ Public Class PersonInfoForm
         End With
 
         ' Uses the same setting key as the mode-2 call in the Disposed handler.
-        Call SpreadHelper.aXss_ColWidFil(MainSpread, 1, 9, AccessRowExporter.Local.qClpAabCW)
+        Call SpreadHelper.aXss_ColWidFil(MainSpread, 1, 9, AccessRowExporter.Local.ClipBarcodeWidth)
 
         ' ClearPanel stays hidden unless the index is "x10", because the designer sets it
         ' invisible.

@@ -372,7 +372,7 @@ AasEnd:
 		Next
 
 		If AppModule.FeatureFlags.Signature Then
-			If AccessRowExporter.Local.bChkSirCop = True Then
+			If AccessRowExporter.Local.CopyTitleEnabled = True Then
 				qSirWrk(1) = AccessRowExporter.Ini.CopyTitle1
 				qSirWrk(2) = AccessRowExporter.Ini.CopyTitle2
 				qSirWrk(3) = AccessRowExporter.Ini.CopyTitle3

@@ -301,7 +301,7 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
         q0Msg = "現在表示の設定値に対して、外部の設定値ファイルから設定値を入力します。" & vbCrLf & vbCrLf & "（既存設定値は上書きされますので、ご注意ください）" & vbCrLf & vbCrLf & "よろしいですか？"
         q0Ttl = "■ 入力処理 ■"
         If My.Forms.MessageDialog.n_MsgBox(2, q0Msg, q0Ttl, 30, True) <> 1 Then Exit Sub
-        If Not b_DiaFilOpn(11, AccessRowExporter.Local.qFolDio, qFilNam, qFilImp, False, "") Then Exit Sub
+        If Not b_DiaFilOpn(11, AccessRowExporter.Local.FolderPath, qFilNam, qFilImp, False, "") Then Exit Sub
         '
         Do While Not (b_FilDioI(qFilImp, qEdt, nMode, qForm))
             If Not My.Forms.MessageDialog.b_ErrRetry(nMode, "ファイルエラー", qForm) Then Exit Sub
@@ -336,7 +336,7 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
         q0Msg = "現在表示の設定値を、設定値ファイルとして出力します。" & vbCrLf & vbCrLf & "よろしいですか？"
         q0Ttl = "■ 出力処理 ■"
         If My.Forms.MessageDialog.n_MsgBox(2, q0Msg, q0Ttl, 30, True) <> 1 Then Exit Sub
-        If Not b_DiaFilSve(11, AccessRowExporter.Local.qFolDio, qFilNam, qFilImp, "") Then Exit Sub
+        If Not b_DiaFilSve(11, AccessRowExporter.Local.FolderPath, qFilNam, qFilImp, "") Then Exit Sub
         '
         Do While Not (b_FilDioO(qFilImp, qEdt, nMode, qForm))
             If Not My.Forms.MessageDialog.b_ErrRetry(nMode, "ファイルエラー", qForm) Then Exit Sub
