@@ -580,7 +580,7 @@ S0:
                 If AppHelpers.b_FilDiv(ac(u), z, w, y, "", s, v) Then
                     ' The remote name is built from the parts returned by b_FilDiv, with the
                     ' extension ".mdx".
-                    If SkyManager.UploadFile(True, Account.SkyNumber, SkyManager.ServerInfos(Account.SkyNumber).qFtpDat & Account.SkyAppName & "/", SkyManager.ServerInfos(Account.SkyNumber).qFtpLgi, SkyManager.ServerInfos(Account.SkyNumber).qFtpPwd, w, Account.SkeletonFolder, ac(u), 2, AppHelpers.q_AddYen(z) & y & ".mdx", s, v) = False Then
+                    If SkyManager.UploadFile(True, Account.SkyNumber, SkyManager.ServerInfos(Account.SkyNumber).qFtpDat & Account.SkyAppName & "/", SkyManager.ServerInfos(Account.SkyNumber).FtpLogin, SkyManager.ServerInfos(Account.SkyNumber).FtpPassword, w, Account.SkeletonFolder, ac(u), 2, AppHelpers.q_AddYen(z) & y & ".mdx", s, v) = False Then
                         e = True
                     End If
                 Else
