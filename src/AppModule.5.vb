@@ -819,7 +819,7 @@ S0:
                         .DefaultPageSettings.Color = Not Local.bPrnMono 		'モノクロ印刷解除によるカラーにする
                     End With
 
-                    oPs.Copies = CurrentRange.nCpyS
+                    oPs.Copies = CurrentRange.CopyStart
                     oXpd.Print(oPs, True)
                     ' The default printer is restored only when it was actually changed above.
                     If Local.PrintChanged Then
@@ -923,7 +923,7 @@ S0:
 			.PrintType = FarPoint.Win.Spread.PrintType.CellRange							' 印刷の種類
 			' The range is 1-based and the sheet is 0-based, so both ends are shifted and then
 			' clamped. A range of 1 to 100 on 40 rows prints rows 0 to 39.
-			.RowStart = CurrentRange.nStt - 1								' 印刷開始行
+			.RowStart = CurrentRange.StartPage - 1								' 印刷開始行
 			If .RowStart < 0 Then
 				.RowStart = 0
 			End If

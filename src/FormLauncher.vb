@@ -281,19 +281,19 @@ Module FormLauncher
 			.ShowDialog()
 			.Dispose()
 		End With
-		' The dialog result is not used. The next step comes from CurrentRange.nKndFlw, read after
+		' The dialog result is not used. The next step comes from CurrentRange.FlowKind, read after
 		' the dialog has closed, so whatever the dialog stored there decides what follows.
 		' Negative values open a sheet preview, and 11 to 13 call back into ShowFormByKey. Any
 		' other value ends here with nothing further shown.
-		Select Case CurrentRange.nKndFlw
+		Select Case CurrentRange.FlowKind
 			Case -1 : PreviewAasSheetRange() : Exit Sub
 			Case -2 : PreviewAabSheet() : Exit Sub
 			Case -3 : PreviewAahSheet() : Exit Sub
 			Case 11 : ShowFormByKey("pri1") : Exit Sub
 			' nCpyS is set to 1 before the preview or print form opens, so that form reads 1. Case
 			' 11 keeps whatever value is already there.
-			Case 12 : CurrentRange.nCpyS = 1 : ShowFormByKey("prv1") : Exit Sub
-			Case 13 : CurrentRange.nCpyS = 1 : ShowFormByKey("pri1") : Exit Sub
+			Case 12 : CurrentRange.CopyStart = 1 : ShowFormByKey("prv1") : Exit Sub
+			Case 13 : CurrentRange.CopyStart = 1 : ShowFormByKey("pri1") : Exit Sub
 		End Select
 	End Sub
 	Private Sub ShowPrintForm()
