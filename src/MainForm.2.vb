@@ -356,10 +356,10 @@ Partial Class MainForm
                 nSel = .Selected
             End With
             ' Stored before the move screen opens, which reads the chosen class.
-            Master.nCla = nSel
+            Master.[Class] = nSel
         Else
             '１クラス運用
-            Master.nCla = 1
+            Master.[Class] = 1
         End If
         Select Case qKnd
             Case "mvh"

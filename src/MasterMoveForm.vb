@@ -8,7 +8,7 @@ Public Class MasterMoveForm
     Private Const z2FrmMinWid As Integer = 640
     Dim n2Cla As Integer = 0
     Private Sub MasterMoveForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        n2Cla = Master.nCla
+        n2Cla = Master.[Class]
         ' A class number of zero is treated as class 1.
         If (n2Cla = cZ0) Then
             n2Cla = c1

@@ -12,7 +12,7 @@ Public Class MoveHorizontalForm
     Private Sub MoveHorizontalForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Class 0 falls back to class 1, so the header arrays and the file filter always get a
         ' class of at least 1.
-        n2Cla = AccessRowExporter.Master.nCla
+        n2Cla = AccessRowExporter.Master.[Class]
         If n2Cla = 0 Then n2Cla = 1
 
         ' The form stays hidden while aMvh_Prp builds the sheet. aMvh_SetCon fills it only after
