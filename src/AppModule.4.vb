@@ -249,11 +249,11 @@ Partial Module AppModule
         ' A key not listed returns without opening help. Most keys drop their trailing 1 to form
         ' the topic name, but fst0-fste, fsts1, fsts2, sch1 and sch2 keep their suffix.
         Select Case qKnd
-            Case "aab1"
+            Case "PersonInfoForm"
                 qVal = "kob6aab.html"
-            Case "aah1"
+            Case "DataEntryForm"
                 qVal = "kob6aah.html"
-            Case "aas1"
+            Case "ItemLookupForm"
                 qVal = "kob6aas.html"
             Case "bcd1"
                 qVal = "kob6bcd.html"

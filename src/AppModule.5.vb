@@ -299,10 +299,10 @@ Partial Module AppModule
         With Master
             .Price = nPrc
 
-            ' Kind codes: XssAab1 and XssStr1 share 1000 + row, XssAah1 uses 2000 + (column - 2),
+            ' Kind codes: MainSpread and XssStr1 share 1000 + row, XssAah1 uses 2000 + (column - 2),
             ' so columns 3 to 6 give 2001 to 2004, and XssXpd1 uses 3000 + row.
             Select Case oXss.Name
-                Case "XssAab1"
+                Case "MainSpread"
                     .Kind = 1000 + nRow
                     .KindText = SpreadHelper.qXss_GetTxt(oXss, 1, nRow)	'表項目
                     ' nRow is 1-based and the sheet is 0-based, hence nRow - 1.

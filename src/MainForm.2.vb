@@ -307,7 +307,7 @@ Partial Class MainForm
             Dim Xss1 As FarPoint.Win.Spread.FpSpread = Txt1.Parent
             aXss_CelNow(Xss1, nCol, nRow)
             Select Case Xss1.Name
-                Case "XssAab1"
+                Case "MainSpread"
                     ' The cursor is moved to the key column (4 here, 2 for XssAah1) for the call,
                     ' then returned to its original column.
                     aXss_CelMve(Xss1, 4, nRow, True, False, False)
