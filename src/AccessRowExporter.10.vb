@@ -1,13 +1,13 @@
 Partial Module AccessRowExporter
     ''' <summary>
     ''' Builds the comma-separated "[column]=value" list for one customer row, not a whole
-    ''' statement. The record id read from MainWindow.LblIdz1 is handed back through qRetIdz, and
+    ''' statement. The record id read from MainWindow.StatusIdLabel is handed back through qRetIdz, and
     ''' the same id is written as the first assignment.
     ''' </summary>
     Private Function qZzf_SetSqlAax(ByRef qRetIdz As String) As String
         Dim s As String = ""
         Dim c As AaxStr = Nothing
-        qRetIdz = MainWindow.LblIdz1.Text
+        qRetIdz = MainWindow.StatusIdLabel.Text
         With ToolboxWindow
             c.Name = .TxtMyn1.Text
             ' Text cells in column 2, rows 1 to 36, pass through q_RplApoDQ here. They are written

@@ -221,7 +221,7 @@ Partial Module AccessRowExporter
         End Select
 
         qIdz = SpreadHelper.qXss_Idz(FormLauncher.AboutWindow.ResultSpread, 0, 0)
-        FormLauncher.MainWindow.LblIdz1.Text = qIdz
+        FormLauncher.MainWindow.StatusIdLabel.Text = qIdz
 
         ' OLE DB binds "?" by position, so the parameter order matters, not the name given in
         ' AddWithValue.

@@ -140,14 +140,14 @@ LPreLod:
     '<< 行選択＆フォーカス設定 >>
     Select Case nRowNow
         ' Row numbers here are 1-based: -1 picks the last row, -2 finds the row holding NewIdCopy
-        ' and then clears it, and 0 uses the ID in LblIdz1.
+        ' and then clears it, and 0 uses the ID in StatusIdLabel.
         Case -1
             nRowNow = zFrmAas1.ResultSpread.ActiveSheet.RowCount
         Case -2
             nRowNow = nZzc_AasIdzRow(NewIdCopy)
             NewIdCopy = ""
         Case 0
-            nRowNow = nZzc_RowIdz(FormLauncher.MainWindow.LblIdz1.Text)
+            nRowNow = nZzc_RowIdz(FormLauncher.MainWindow.StatusIdLabel.Text)
             ' An ID that is not found gives 0, so the active row (0-based index + 1) is used
             ' instead.
             If nRowNow = 0 Then nRowNow = FormLauncher.AboutWindow.ResultSpread.ActiveSheet.ActiveRowIndex + 1
@@ -255,7 +255,7 @@ LExit:
         ' already shown.
         If AaaKind <> "aas" Then
             If bAas Then
-                FormLauncher.MainWindow.aAaa_Aaa("aas")
+                FormLauncher.MainWindow.SetMode("aas")
                 q0Msg = "ファイルエラーのため処理できません。" & vbCrLf & vbCrLf _
                         & "安全のために「一覧選択」画面に移ります。"
                 q0Ttl = "■ ファイルエラー ■"

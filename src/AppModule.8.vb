@@ -368,7 +368,7 @@ Partial Module AppModule
         oRet = Nothing
         ' The control on MainWindow is shared, so the CodeType, CheckSumEnabled and Text set here
         ' stay on it after the call; clearing o below drops only the local reference.
-        o = MainWindow.BcdBcd1
+        o = MainWindow.BarCodeControl
 
         'バーコード種類
         Select Case nKnd
@@ -639,7 +639,7 @@ Partial Module AppModule
         qClp = ""
 
         'シートオブジェクトの取得
-        ctlSheetView = AboutWindow.XssAas1.ActiveSheet
+        ctlSheetView = AboutWindow.ResultSpread.ActiveSheet
 
         '項目名出力
         If (AccessRowExporter.Local.bAddHed = True) Then
@@ -819,7 +819,7 @@ Partial Module AppModule
             Return nRet
         End If
 
-        With AboutWindow.XssAas1.ActiveSheet
+        With AboutWindow.ResultSpread.ActiveSheet
             '
             For nRow = 0 To .RowCount - 1
                 '同じidz文字列があった場合

@@ -71,7 +71,7 @@ Public Class ItemLookupForm
         End Select
 
         'グループ名をセット
-        MainWindow.LblGrp1.Text = o0GrpA(Account.nGrpNow).qGrp
+        MainWindow.GroupLabel.Text = o0GrpA(Account.nGrpNow).qGrp
 
         ' The group label is already set even when selection failed; the main window then closes
         ' with FlowState "abt".
@@ -110,7 +110,7 @@ Public Class ItemLookupForm
 
     Private Sub ResultSpread_CellDoubleClick(sender As Object, e As FarPoint.Win.Spread.CellClickEventArgs) Handles ResultSpread.CellDoubleClick
         '詳細画面へ
-        MainWindow.aAaa_Aaa("")
+        MainWindow.SetMode("")
     End Sub
 
     Private Sub ResultSpread_ColumnWidthChanged(sender As Object, e As FarPoint.Win.Spread.ColumnWidthChangedEventArgs) Handles ResultSpread.ColumnWidthChanged
@@ -122,7 +122,7 @@ Public Class ItemLookupForm
         ' Enter opens the same detail view as a double-click, with the same empty argument.
         If e.KeyCode = Keys.Enter Then
             'エンターキーを押した場合
-            MainWindow.aAaa_Aaa("")
+            MainWindow.SetMode("")
         End If
     End Sub
 
