@@ -91,7 +91,7 @@ RetryGrp:
                         GoTo RetryGrp
                     End If
                 End If
-            ' For "sky", each downloaded database is copied from qFolTmp to qFolSkl and uploaded
+            ' For "sky", each downloaded database is copied from qFolTmp to SkeletonFolder and uploaded
             ' from there. Every failed copy or upload adds one failure, so the failure count can
             ' exceed the number of conversion steps.
             Case "sky"

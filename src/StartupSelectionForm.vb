@@ -29,7 +29,7 @@ Public Class StartupSelectionForm
     End Sub
     Private Sub BtnEvr1_Click(sender As Object, e As EventArgs) Handles BtnEvr1.Click
         ' Set before Close so the choice is in place when FormClosing runs; the end button leaves
-        ' qAcoKnd unchanged.
+        ' Kind unchanged.
         Account.Kind = "evr"
         Me.Close()
     End Sub
