@@ -58,7 +58,7 @@ Partial Public Class MainForm
 	Private Sub aaa1_FormClosing( _
 		ByVal sender As Object, _
 		ByVal e As FormClosingEventArgs _
-		)
+		) Handles Me.FormClosing
 		'　　　起動：x,ESC
 		'　　　機能：終了処理
 		'　　　備考：xのみ入る（ESCだと変な動作をするので）
@@ -73,7 +73,7 @@ Partial Public Class MainForm
 	Private Sub aaa1_KeyUp( _
 		ByVal sender As Object, _
 		ByVal e As KeyEventArgs _
-		)
+		) Handles Me.KeyUp
 		'　　　起動：key
 		'　　　機能：各キーに対応したイベントを呼び出す
 		
@@ -184,7 +184,7 @@ Partial Public Class MainForm
 	Private Sub aaa1_Load( _
 		ByVal sender As Object, _
 		ByVal e As EventArgs _
-		)
+		) Handles MyBase.Load
 		'　　　起動：開始
 		'　　　機能：画面横幅をaah1に合わせる
 		Call AppHelpers.a_FrmHid(Me, True)
@@ -196,7 +196,7 @@ Partial Public Class MainForm
 	Private Sub aaa1_Shown( _
 		ByVal sender As Object, _
 		ByVal e As EventArgs _
-		)
+		) Handles Me.Shown
 		'　　　起動：開始
 		'　　　機能：フォームの大きさ設定／LoadファイルのaaaSetExDatプロシージャ
 		Dim uFlg As Boolean = True
@@ -278,7 +278,7 @@ Partial Public Class MainForm
 
     '========== MENU  "ファイル"==========
 
-    Private Sub RxbAasA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbAasA.Click
+    Private Sub RxbAasA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectAllButton.Click
         '検索一覧
         If AppModule.ConfirmSaveChanges = True Then
             ' Only the list view asks to save first. The new and existing buttons switch without
@@ -290,33 +290,33 @@ Partial Public Class MainForm
     ''' <summary>
     ''' No save confirmation here, unlike the list button.
     ''' </summary>
-    Private Sub RxbAabA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbAabA.Click
+    Private Sub RxbAabA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AabARibbonButton.Click
         '個人情報(新規)
         Call FormLauncher.MainWindow.SetMode("aab")
     End Sub
 
-    Private Sub RxbAahA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbAahA.Click
+    Private Sub RxbAahA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AahARibbonButton.Click
         '個人情報(既存)
         Call FormLauncher.MainWindow.SetMode("aah")
     End Sub
 
     '_____
-    Private Sub RxbSveB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbSveB.Click
+    Private Sub RxbSveB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
         '保存・更新
         Call SaveData()
     End Sub
 
-    Private Sub RxbPrnB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbPrnB.Click
+    Private Sub RxbPrnB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintButton.Click
         '印刷
         Call RunPrint(11)
     End Sub
 
-    Private Sub RxbPrvB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbPrvB.Click
+    Private Sub RxbPrvB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintPreviewButton.Click
         '印刷プレビュー
         Call RunPrint(12)
     End Sub
 
-    Private Sub RxbGrpB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbGrpB.Click
+    Private Sub RxbGrpB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupButton.Click
         'グループ選択
         Dim bFlg As Boolean = False
         ' A "sky" account must pass RunSkyMaintenanceMail first. If that returns False, the
@@ -340,22 +340,22 @@ Partial Public Class MainForm
         End If
     End Sub
     '_____
-    Private Sub RxbNewB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbNewB.Click
+    Private Sub RxbNewB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewButton.Click
         '新規入力
         Call CreateNew()
     End Sub
 
-    Private Sub RxbFcpB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbFcpB.Click
+    Private Sub RxbFcpB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileCopyButton.Click
         'ファイルコピー
         Call AppModule.CopyCustomerFile()
     End Sub
 
-    Private Sub RxbFmvB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbFmvB.Click
+    Private Sub RxbFmvB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileMoveButton.Click
         'ファイル移動
         Call AppModule.MoveCustomerFile()
     End Sub
 
-    Private Sub RxbFdlB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbFdlB.Click
+    Private Sub RxbFdlB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileDeleteButton.Click
         'ファイル削除
         Call AppModule.aZzc_FilDel()
     End Sub
@@ -369,7 +369,7 @@ Partial Public Class MainForm
     '_____
     '========== MENU  入出力 ==========
 
-    Private Sub RxbDisB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbDisB.Click
+    Private Sub RxbDisB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DisBRibbonButton.Click
         '入力(「一覧選択」インポート)
         AppHelpers.q0Msg = "「一覧選択」インポートは、文字36列分／日付12列分／数値12列分／チェック12列分のデータの合計72列分を（順序を変更することなく）インポートします。" & vbCrLf & vbCrLf & "なお 最大1グループ保存数を超える場合は、最大数までインポートします。"
         ' The message counts 36 text + 12 date + 12 number + 12 check = 72 columns, taken in fixed
@@ -381,7 +381,7 @@ Partial Public Class MainForm
         Call AppModule.RunTransfer(11)
     End Sub
 
-    Private Sub RxbDesB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbDesB.Click
+    Private Sub RxbDesB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DescribeButton.Click
         '出力(「一覧選択」エクスポート)
         AppHelpers.q0Msg = "「一覧選択」エクスポートは、文字36列分／日付12列分／数値12列分／チェック12列分のデータの合計72列分（及び、指定があれば 履歴情報や更新日）を（順序を変更することなく）エクスポートします。"
         AppHelpers.q0Ttl = "■ 「一覧選択」エクスポート ■"
@@ -391,7 +391,7 @@ Partial Public Class MainForm
     '_____
 
 
-    Private Sub RxbDihB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbDihB.Click
+    Private Sub RxbDihB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DihBRibbonButton.Click
         '入力(「履歴入力」インポート)
         AppHelpers.q0Msg = _
         "「履歴入力」インポートは、チェック／日付／文字4列分／数値のデータの合計7列分を（順序を変更することなく）インポートします。" & vbCrLf & vbCrLf & _
@@ -402,7 +402,7 @@ Partial Public Class MainForm
         Call AppModule.RunTransfer(21)
     End Sub
 
-    Private Sub RxbDehB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbDehB.Click
+    Private Sub RxbDehB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DehBRibbonButton.Click
         '出力(「履歴入力」エクスポート)
         AppHelpers.q0Msg = _
         "「履歴入力」エクスポートは、チェック／日付／文字4列分／数値／累積数値のデータの合計8列分を（順序を変更することなく）エクスポートします。"
@@ -415,27 +415,27 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Ctrl+F reaches search through RunSearch(True), while this button calls FindText directly.
     ''' </summary>
-    Private Sub RxbFndB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbFndB.Click
+    Private Sub RxbFndB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindButton.Click
         '次を検索
         Call AppModule.FindText(True)
     End Sub
 
-    Private Sub RxbFneB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbFneB.Click
+    Private Sub RxbFneB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindNextButton.Click
         'すべてを検索
         Call AppModule.FindText(False)
     End Sub
 
-    Private Sub RxbSchF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbSchF.Click
+    Private Sub RxbSchF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchButton.Click
         '検索(条件検索)
         Call FormLauncher.ShowFormByKey("sch1")
     End Sub
 
-    Private Sub RxbChgF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbChgF.Click
+    Private Sub RxbChgF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChgFRibbonButton.Click
         '置換検索
         Call FormLauncher.ShowFormByKey("chg1")
     End Sub
     '_____
-    Private Sub RxbZz1F_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbZz1F.Click
+    Private Sub RxbZz1F_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZipButton.Click
         '住所ヨミ入力(ひらがな)
         Me.MainRibbon.Focus()
 
@@ -445,7 +445,7 @@ Partial Public Class MainForm
         Call AppModule.aZzc_ZipAdr(1, 1)
     End Sub
 
-    Private Sub RxbZa1F_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbZa1F.Click
+    Private Sub RxbZa1F_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnzipButton.Click
         '住所ヨミ入力(カナ)
         Me.MainRibbon.Focus()
 
@@ -453,7 +453,7 @@ Partial Public Class MainForm
         Call AppModule.aZzc_ZipAdr(1, 2)
     End Sub
 
-    Private Sub RxbZz2F_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbZz2F.Click
+    Private Sub RxbZz2F_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Zz2FRibbonButton.Click
         '住所ヨミ入力(ひらがな)
         Me.MainRibbon.Focus()
 
@@ -461,7 +461,7 @@ Partial Public Class MainForm
         Call AppModule.aZzc_ZipAdr(2, 1)
     End Sub
 
-    Private Sub RxbZa2F_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbZa2F.Click
+    Private Sub RxbZa2F_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Za2FRibbonButton.Click
         '住所ヨミ入力(カナ)
         Me.MainRibbon.Focus()
 
@@ -469,79 +469,79 @@ Partial Public Class MainForm
         Call AppModule.aZzc_ZipAdr(2, 2)
     End Sub
     '_____
-    Private Sub RxbMalF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbMalF.Click
+    Private Sub RxbMalF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MailButton.Click
         'メール送信
         Call AppModule.SendMail()
     End Sub
 
-    Private Sub RxbMlxF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbMlxF.Click
+    Private Sub RxbMlxF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MailListButton.Click
         'メール開封
         Call FormLauncher.ShowFormByKey("mlx1")
     End Sub
 
-    Private Sub RxbBrwF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbBrwF.Click
+    Private Sub RxbBrwF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseButton.Click
         'ブラウザ起動
         Call AppModule.OpenWebsite()
     End Sub
 
-    Private Sub RxbMlyF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbMlyF.Click
+    Private Sub RxbMlyF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MlyFRibbonButton.Click
         '葉書詳細入力
         Call FormLauncher.ShowFormByKey("mly1")
     End Sub
     '_____
     '========== MENU  マスタ編集 ==========
 
-    Private Sub RxbMscM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbMscM.Click
+    Private Sub RxbMscM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MassMailSendButton.Click
         'マスタ編集(Scroll型)
         Call RunMasterFunction(1)
     End Sub
 
-    Private Sub RxbMsrM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbMsrM.Click
+    Private Sub RxbMsrM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MassMailSearchButton.Click
         'マスタ編集(Report型)
         Call RunMasterFunction(2)
     End Sub
 
-    Private Sub RxbMseM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbMseM.Click
+    Private Sub RxbMseM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MassMailSelectButton.Click
         'マスタ編集(Entry型)
         Call RunMasterFunction(3)
     End Sub
 
-    Private Sub RxbOboM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbOboM.Click
+    Private Sub RxbOboM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OboMRibbonButton.Click
         '覚書(社内メモ)
         Call FormLauncher.ShowFormByKey("obo1")
     End Sub
 
-    Private Sub RxbExtM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbExtM.Click
+    Private Sub RxbExtM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtMRibbonButton.Click
         '拡張子関連付け
         Call FormLauncher.ShowFormByKey("xpd1")
     End Sub
     '_____
     '========== MENU  表示管理 ==========
 
-    Private Sub RxbImgM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbImgM.Click
+    Private Sub RxbImgM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImgMRibbonButton.Click
         '画像入力
         Call FormLauncher.ShowFormByKey("img1")
     End Sub
 
-    Private Sub RxbPdfM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbPdfM.Click
+    Private Sub RxbPdfM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PdfMRibbonButton.Click
         'PDF入力
         Call FormLauncher.ShowFormByKey("pdf1")
     End Sub
     '_____
     '========== MENU  データ処理 ==========
 
-    Private Sub RxbFolA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbFolA.Click
+    Private Sub RxbFolA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FolderAddButton.Click
         'フォルダーを開く
         Call AppModule.OpenFolder(Me, 1)
     End Sub
 
-    Private Sub RxbFolD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbFolD.Click
+    Private Sub RxbFolD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FolderDeleteButton.Click
         'フォルダー作成＆開く
         Call AppModule.OpenFolder(Me, 2)
     End Sub
     '_____
 
-    Private Sub RxbSrtD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbSrtD.Click
+    Private Sub RxbSrtD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SortButton.Click
         '並び替え
         Select Case AppSettings.AaaKind
             ' Only "aah" gets the srth sort form. List and new modes both use "srts".
@@ -552,27 +552,27 @@ Partial Public Class MainForm
         End Select
     End Sub
 
-    Private Sub RxbGrpD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbGrpD.Click
+    Private Sub RxbGrpD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupDataButton.Click
         'グループ情報移動
         Call FormLauncher.ShowFormByKey("grj1")
     End Sub
 
-    Private Sub RxbSkdD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbSkdD.Click
+    Private Sub RxbSkdD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SkdDRibbonButton.Click
         '全今日移動
         Call RunAdvanceNotice()
     End Sub
     '_____
-    Private Sub RxbImsD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbImsD.Click
+    Private Sub RxbImsD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImsDRibbonButton.Click
         '画像印刷設定
         Call AppModule.aZzc_AabImgSet()
     End Sub
 
-    Private Sub RxbImcD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbImcD.Click
+    Private Sub RxbImcD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImcDRibbonButton.Click
         '画像印刷解除
         Call AppModule.aZzc_AabImgCls()
     End Sub
 
-    Private Sub RxbImdD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbImdD.Click
+    Private Sub RxbImdD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImdDRibbonButton.Click
         '画像表示／登録
         Call AppModule.aZzc_AabImgDsp()
     End Sub
@@ -582,161 +582,161 @@ Partial Public Class MainForm
         Call AppModule.aZzc_Map()
     End Sub
     '_____
-    Private Sub RxbBcdD_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbBcdD.Click
+    Private Sub RxbBcdD_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BcdDRibbonButton.Click
         '資料バーコード印刷
         Call FormLauncher.ShowFormByKey("bcd1")
     End Sub
     '_____
     '========== MENU  移動 ==========
 
-    Private Sub RxbMv1D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbMv1D.Click
+    Private Sub RxbMv1D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewMode1DButton.Click
         '先頭へ　⇒　一覧画面で実行
         Call AppModule.aZzc_NavMov(11)
     End Sub
 
-    Private Sub RxbMv2D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbMv2D.Click
+    Private Sub RxbMv2D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewMode2DButton.Click
         '前へ　　⇒　一覧画面で実行
         Call AppModule.aZzc_NavMov(12)
     End Sub
 
-    Private Sub RxbMv3D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbMv3D.Click
+    Private Sub RxbMv3D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewMode3DButton.Click
         '次へ　　⇒　一覧画面で実行
         Call AppModule.aZzc_NavMov(13)
     End Sub
 
-    Private Sub RxbMv4D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbMv4D.Click
+    Private Sub RxbMv4D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewMode4DButton.Click
         '最後へ　⇒　一覧画面で実行
         Call AppModule.aZzc_NavMov(21)
     End Sub
 
-    Private Sub RxbMv5D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbMv5D.Click
+    Private Sub RxbMv5D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewMode5DButton.Click
         '戻る
         Call AppModule.aZzc_NavMov(22)
     End Sub
 
-    Private Sub RxbMv6D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbMv6D.Click
+    Private Sub RxbMv6D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewMode6DButton.Click
         '進む
         Call AppModule.aZzc_NavMov(23)
     End Sub
     '_____
     '========== MENU  行 ==========
 
-    Private Sub RxbInoR1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbInoR1.Click
+    Private Sub RxbInoR1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InoR1RibbonButton.Click
         '行挿入
         Call RunEditCommand("ins")
     End Sub
 
-    Private Sub RxbCutR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbCutR.Click
+    Private Sub RxbCutR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutRRibbonButton.Click
         '行切り取り
         Call RunEditCommand("cut")
     End Sub
 
-    Private Sub RxbCpyR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbCpyR.Click
+    Private Sub RxbCpyR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CpyRRibbonButton.Click
         '行コピー
         Call RunEditCommand("cpy")
     End Sub
 
-    Private Sub RxbUppR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbUppR.Click
+    Private Sub RxbUppR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UppRRibbonButton.Click
         '上行貼り付け
         Call RunEditCommand("upp")
     End Sub
 
-    Private Sub RxbDwnR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbDwnR.Click
+    Private Sub RxbDwnR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DwnRRibbonButton.Click
         '下行貼り付け
         Call RunEditCommand("dwn")
     End Sub
 
-    Private Sub RxbPstR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbPstR.Click
+    Private Sub RxbPstR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PstRRibbonButton.Click
         '貼り付け
         Call RunEditCommand("pst")
     End Sub
 
-    Private Sub RxbDelR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbDelR.Click
+    Private Sub RxbDelR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DelRRibbonButton.Click
         '行削除
         Call RunEditCommand("del")
     End Sub
 
-    Private Sub RxbRlsR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbRlsR.Click
+    Private Sub RxbRlsR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RlsRRibbonButton.Click
         '行解放
         Call AppModule.aZzc_AahRowLN()
     End Sub
     '_____
     '========== MENU  システム ==========
 
-    Private Sub RxbIniS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbIniS.Click
+    Private Sub RxbIniS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetupInitializeButton.Click
         '初期設定
         Call FormLauncher.ShowFormByKey("ini1")
     End Sub
 
-    Private Sub RxbPrsS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbPrsS.Click
+    Private Sub RxbPrsS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetupPreferencesButton.Click
         '印刷設定
         Call FormLauncher.ShowFormByKey("prs1")
     End Sub
 
-    Private Sub RxbHedS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbHedS.Click
+    Private Sub RxbHedS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetupHeaderButton.Click
         '印刷帳票マスタ編集
         Call FormLauncher.ShowFormByKey("hed1")
     End Sub
     '_____
-    Private Sub RxbMvhS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbMvhS.Click
+    Private Sub RxbMvhS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MvhSRibbonButton.Click
         '保存場所の移動(複写／解除)
         Call RunMoveSelection("mvh")
     End Sub
 
-    Private Sub RxbMvmS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbMvmS.Click
+    Private Sub RxbMvmS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MvmSRibbonButton.Click
         '保存場所の移動(移動／解除)
         Call RunMoveSelection("mvm")
     End Sub
 
-    Private Sub RxbTlnS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbTlnS.Click
+    Private Sub RxbTlnS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TlnSRibbonButton.Click
         'タイトル名設定
         Call AppModule.ConvertPhoneNumbers()
     End Sub
     '_____
-    Private Sub RxbLclS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbLclS.Click
+    Private Sub RxbLclS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetupLocalizeButton.Click
         'Localファイル消去
         Call AppModule.ClearLocalData()
     End Sub
 
-    Private Sub RxbFstS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbFstS.Click
+    Private Sub RxbFstS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstRibbonButton.Click
         '起動ファイル再構築
         Call AppModule.RestoreInitialSelection()
     End Sub
     '_____
     '========== MENU  ヘルプ ==========
 
-    Private Sub RxbHlpH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbHlpH.Click
+    Private Sub RxbHlpH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpButton.Click
         'ヘルプ
         Call AppModule.ShowHelp(FormLauncher.MainWindow, _
                           FormLauncher.MainWindow.ActiveMdiChild.Name)
     End Sub
 
-    Private Sub RxbShtH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbShtH.Click
+    Private Sub RxbShtH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpShortcutButton.Click
         'ショートカットキー一覧
         Call FormLauncher.ShowFormByKey("sht1")
     End Sub
 
-    Private Sub RxbWslH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbWslH.Click
+    Private Sub RxbWslH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpWebsiteButton.Click
         'サイトを開く
         AppHelpers.b0Dmy = AppModule.OpenSite(True, "https://www.vendor.example/")
     End Sub
 
-    Private Sub RxbUpdH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbUpdH.Click
+    Private Sub RxbUpdH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpUpdateButton.Click
         'アップデータを開く
         AppHelpers.b0Dmy = AppModule.OpenSite(True, "https://www.vendor.example/app/KobUpd.html")
     End Sub
 
-    Private Sub RxbQueH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbQueH.Click
+    Private Sub RxbQueH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpQueryButton.Click
         '問い合わせ投稿
         AppHelpers.b0Dmy = AppModule.OpenSite(True, "https://www.vendor.example/qfrm/SslUsr.html")
     End Sub
 
-    Private Sub RxbVerH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbVerH.Click
+    Private Sub RxbVerH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpVersionButton.Click
         'バージョン情報
         Call FormLauncher.ShowFormByKey("ver1")
     End Sub
 
-    Private Sub RxbPrdH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RxbPrdH.Click
+    Private Sub RxbPrdH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpProductButton.Click
         '利用者登録
         Call FormLauncher.ShowFormByKey("apn1")
     End Sub
