@@ -335,7 +335,7 @@ Partial Class MainForm
         'クラス・群変更
         Dim nSel As Integer
         If o1Max.ClaimLimit > 1 Then
-            aZzc_IniSel()
+            ResetSelectionState()
             With Selection
                 .Kind = "claE"
                 .Display = "クラス"
