@@ -37,7 +37,7 @@ Partial Module AccessRowExporter
 
             ' The transaction starts only after the open succeeds. A failed open leaves through L1
             ' with the result still False.
-            If (Not AccessDatabase.bMdb_Open(m_Conn, qSrc, "DB_PASSWORD", nRetErr, qRetErr)) Then GoTo L1
+            If (Not AccessDatabase.bMdb_Open(m_Conn, qSrc, AppSettings.PasswordDatabase, nRetErr, qRetErr)) Then GoTo L1
 
             With m_Cmmd
                 .Connection = m_Conn

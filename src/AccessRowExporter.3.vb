@@ -95,7 +95,7 @@ Loop_Exit:
             Dim oRdr As OleDbDataReader = Nothing
 
             '--- データベースオープン
-            If Not AccessDatabase.bMdb_Open(oCon, qPthFil, "DB_PASSWORD_PLACEHOLDER", nRetErr, qRetErr) Then Exit Function
+            If Not AccessDatabase.bMdb_Open(oCon, qPthFil, AppSettings.PasswordDatabase, nRetErr, qRetErr) Then Exit Function
 
             With oCom
                 .Connection = oCon

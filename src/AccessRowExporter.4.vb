@@ -453,7 +453,7 @@ ReadColumnPair_Exit:
             oRdr = Nothing
 
             '   データベースを開く
-            If AccessDatabase.bMdb_Open(oCnn, qPthFil, "DB_PASSWORD_PLACEHOLDER", nRetErr, qRetErr) = False Then
+            If AccessDatabase.bMdb_Open(oCnn, qPthFil, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then
                 '   データベースが開けない
                 GoTo RemapRecords_Exit
             End If
@@ -684,7 +684,7 @@ RemapRecords_Exit:
             oRdr = Nothing
 
             '   データベースを開く
-            If AccessDatabase.bMdb_Open(oCnn, qSubMst, "DB_PASSWORD_PLACEHOLDER", nRetErr, qRetErr) = False Then
+            If AccessDatabase.bMdb_Open(oCnn, qSubMst, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then
                 '   データベースが開けない
                 GoTo RewriteMasterRows_Exit
             End If

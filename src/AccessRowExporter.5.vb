@@ -42,7 +42,7 @@ Partial Module AccessRowExporter
             Dim cnnUpd As New OleDbConnection
             Dim cmdUpd As New OleDbCommand
 
-            If (Not bMdb_Open(cnnUpd, qFilMdb1, "YOUR_DB_PASSWORD", nRetErr, qRetErr)) Then GoTo SubExit
+            If (Not bMdb_Open(cnnUpd, qFilMdb1, AppSettings.PasswordDatabase, nRetErr, qRetErr)) Then GoTo SubExit
 
             With cmdUpd
                 .Connection = cnnUpd
@@ -271,7 +271,7 @@ SubExit:
             Dim cmd As New OleDbCommand
             Dim rea As OleDbDataReader = Nothing
 
-            If (Not bMdb_Open(cnn, qFilMdb1, "YOUR_DB_PASSWORD", nRetErr, qRetErr)) Then GoTo SubExit
+            If (Not bMdb_Open(cnn, qFilMdb1, AppSettings.PasswordDatabase, nRetErr, qRetErr)) Then GoTo SubExit
 
             With cmd
                 .Connection = cnn
@@ -389,9 +389,9 @@ SubExit:
             Dim cmdPrc As New OleDbCommand
             Dim rea As OleDbDataReader = Nothing
 
-            If (Not bMdb_Open(cnnGrp, qFilMdb1Grp, "YOUR_DB_PASSWORD", _
+            If (Not bMdb_Open(cnnGrp, qFilMdb1Grp, AppSettings.PasswordDatabase, _
                                         nRetErr, qRetErr)) Then GoTo SubExit
-            If (Not bMdb_Open(cnnPrc, qFilMdb1Prc, "YOUR_DB_PASSWORD", _
+            If (Not bMdb_Open(cnnPrc, qFilMdb1Prc, AppSettings.PasswordDatabase, _
                                         nRetErr, qRetErr)) Then GoTo SubExit
 
             If (Not bMdb_Idz(cnnPrc, "TblAax", "[qIdz]", _
@@ -522,7 +522,7 @@ SubExit:
             Dim cmd As New OleDbCommand
 
             If (Not bMdb_Open(cnn, qFilMdb1, _
-                        "YOUR_DB_PASSWORD", nRetErr, qRetErr)) Then GoTo SubExit
+                        AppSettings.PasswordDatabase, nRetErr, qRetErr)) Then GoTo SubExit
 
             With cmd
                 .Connection = cnn
@@ -597,7 +597,7 @@ SubExit:
 
         Try
             Dim cnn As New OleDbConnection
-            If (Not bMdb_Open(cnn, qFilMdb2, "YOUR_DB_PASSWORD", nRetErr, qRetErr)) Then GoTo SubExit
+            If (Not bMdb_Open(cnn, qFilMdb2, AppSettings.PasswordDatabase, nRetErr, qRetErr)) Then GoTo SubExit
 
             If (Not bMdb_Idz(cnn, "TblAax", "[qIdz]", qTblIdx, nRetErr, qRetErr)) Then GoTo SubExit
             jRetIdz = AppHelpers.j_Cchg(qTblIdx)

@@ -46,7 +46,7 @@ Partial Module AccessRowExporter
 
         qCnn = "Provider=Microsoft.JET.OLEDB.4.0;" &
                 "data source=" & qFilMdb & ";" &
-                "Jet OLEDB:Database Password=<db-password>;"
+                "Jet OLEDB:Database Password=" & AppSettings.PasswordDatabase & ";"
 
         ' Both qSql fragments are joined straight after the table name, so together they must form
         ' a valid WHERE part or be empty.
@@ -233,7 +233,7 @@ Partial Module AccessRowExporter
             Dim o1Rds As OleDbDataReader = Nothing
 
             'データベースを開く
-            If AccessDatabase.bMdb_Open(o1Cnn, qFilMdb, "<db-password>", nRetErr, qRetErr) = False Then
+            If AccessDatabase.bMdb_Open(o1Cnn, qFilMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then
                 Exit Function
             End If
 

@@ -50,7 +50,7 @@ Partial Friend Module AccessRowExporter
             Dim oRdrMdb As OleDbDataReader = Nothing
 
             ' コネクション
-            If Not (AccessDatabase.bMdb_Open(oConMdb, qCnnMdb, "<db-password>", _
+            If Not (AccessDatabase.bMdb_Open(oConMdb, qCnnMdb, AppSettings.PasswordDatabase, _
                                              nRetErr, qRetErr)) Then
                 ' Exit Function here returns False. The error details are whatever bMdb_Open left
                 ' in nRetErr and qRetErr.
@@ -244,7 +244,7 @@ Partial Friend Module AccessRowExporter
             Dim oRdrMdb As OleDbDataReader = Nothing
 
             ' コネクション
-            If Not (AccessDatabase.bMdb_Open(oConMdb, qCnnMdb, "<db-password>", _
+            If Not (AccessDatabase.bMdb_Open(oConMdb, qCnnMdb, AppSettings.PasswordDatabase, _
                                              nRetErr, qRetErr)) Then
                 Exit Function
             End If

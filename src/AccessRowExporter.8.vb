@@ -36,7 +36,7 @@ Partial Module AccessRowExporter
             Dim oOleCmd As New OleDb.OleDbCommand
             Dim oOleDtr As OleDb.OleDbDataReader = Nothing
             '------------------------------- 
-            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, "<database-password>", nRetErr, qRetErr) = False Then GoTo ExtFor
+            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then GoTo ExtFor
             '------------------------------- 
             With oOleCmd
                 .Connection = oOleCon
@@ -99,7 +99,7 @@ ExtFor:
             Dim oOleCmd As New OleDb.OleDbCommand
             Dim oOleDtr As OleDb.OleDbDataReader = Nothing
             '------------------------------- 
-            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, "<database-password>", nRetErr, qRetErr) = False Then GoTo ExtFor
+            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then GoTo ExtFor
             '------------------------------- 
             With oOleCmd
                 .Connection = oOleCon
@@ -314,7 +314,7 @@ ExtFor:
             Dim oOleCon As New OleDb.OleDbConnection
             Dim oOleCmd As New OleDb.OleDbCommand
             '------------------------------- 
-            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, "<database-password>", nRetErr, qRetErr) = False Then GoTo ExtFor
+            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then GoTo ExtFor
             '------------------------------- 
             If AccessDatabase.bMdb_Idz(oOleCon, "TblAax", "[qIdz]", qInsIdz, nRetErr, qRetErr) = False Then GoTo ExtFor
             '------------------------------- 
@@ -437,7 +437,7 @@ ExtFor:
             Dim oOleCmd As New OleDb.OleDbCommand
             Dim oOleDtr As OleDb.OleDbDataReader = Nothing
             '------------------------------- 
-            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, "<database-password>", nRetErr, qRetErr) = False Then GoTo ExtFor
+            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then GoTo ExtFor
             '------------------------------- 
             With oOleCmd
                 .Connection = oOleCon
@@ -501,7 +501,7 @@ ExtFor:
             Dim oOleCon As New OleDb.OleDbConnection
             Dim oOleCmd As New OleDb.OleDbCommand
             '------------------------------- 
-            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, "<database-password>", nRetErr, qRetErr) = False Then GoTo ExtFor
+            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then GoTo ExtFor
             '------------------------------- 
             With oOleCmd
                 .Connection = oOleCon
@@ -578,7 +578,7 @@ ExtFor:
             Dim oOleCon As New OleDb.OleDbConnection
             Dim oOleCmd As New OleDb.OleDbCommand
             '------------------------------- 
-            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, "<database-password>", nRetErr, qRetErr) = False Then GoTo ExtFor
+            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then GoTo ExtFor
             '------------------------------- 
             With oOleCmd
                 .Connection = oOleCon
@@ -670,7 +670,7 @@ ExtFor:
             Dim oOleCon As New OleDb.OleDbConnection
             Dim oOleCmd As New OleDb.OleDbCommand
             '------------------------------- 
-            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, "<database-password>", nRetErr, qRetErr) = False Then GoTo ExtFor
+            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then GoTo ExtFor
             '------------------------------- 
             With oOleCmd
                 .Connection = oOleCon

@@ -49,7 +49,7 @@ Partial Friend Module AccessRowExporter
             Dim cmd As OleDbCommand = New OleDbCommand
 
             'オープン成功の場合(1)
-            If AccessDatabase.bMdb_Open(cnn, qPthMdb, "YOUR_DB_PASSWORD", nRetErr, qRetErr) = True Then
+            If AccessDatabase.bMdb_Open(cnn, qPthMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) = True Then
 
                 '両方とも成功の場合(1)
                 With cmd
@@ -237,7 +237,7 @@ LblEnd:
             Dim cmd As OleDbCommand = New OleDbCommand
 
             'オープン成功の場合(1)
-            If AccessDatabase.bMdb_Open(cnn, qPthMdb, "YOUR_DB_PASSWORD", nRetErr, qRetErr) = True Then
+            If AccessDatabase.bMdb_Open(cnn, qPthMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) = True Then
 
                 '両方とも成功の場合(1)
                 With cmd
@@ -346,7 +346,7 @@ LblEnd:
             Dim cmd As OleDbCommand = New OleDbCommand
 
             'オープン成功の場合(1)
-            If AccessDatabase.bMdb_Open(cnn, qPthMdb, "YOUR_DB_PASSWORD", nRetErr, qRetErr) = True Then
+            If AccessDatabase.bMdb_Open(cnn, qPthMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) = True Then
 
                 '両方とも成功の場合(1)
                 With cmd

@@ -160,7 +160,7 @@ Partial Module AccessRowExporter
             With cCmd
                 For nFil As Integer = 1 To o1Max.GroupLimit
                     qMdb = Account.EvrFolder & GetDatabaseFileName(nFil)
-                    If bMdb_Open(cC, qMdb, "<database-password>", nRetErr, qRetErr) Then
+                    If bMdb_Open(cC, qMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) Then
                         .Connection = cC : .CommandText = qSql : .CommandType = System.Data.CommandType.Text
                         o0GrpA(nFil).nFilS = n_Cchg(cCmd.ExecuteScalar().ToString())
                         .Dispose()
@@ -197,7 +197,7 @@ push_Exception:
             qSql = "SELECT COUNT([qIdz]) FROM TblAax"
             Dim cC As New System.Data.OleDb.OleDbConnection
             Dim cCmd As New System.Data.OleDb.OleDbCommand
-            If bMdb_Open(cC, qMdb, "<database-password>", nRetErr, qRetErr) Then
+            If bMdb_Open(cC, qMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) Then
                 With cCmd
                     .Connection = cC : .CommandText = qSql : .CommandType = System.Data.CommandType.Text
                     nRetRowS = n_Cchg(.ExecuteScalar().ToString())

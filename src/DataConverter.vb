@@ -295,7 +295,7 @@ RetryGrp:
                 If (Not AccessDatabase.bMdb_Open(oConOld, qOldFil, z2PwdMdb4, 0, "")) Then
                     GoTo Finish
                 End If
-                If (Not AccessDatabase.bMdb_Open(oConNew, qNewFil, "<MDB6_PASSWORD>", 0, "")) Then
+                If (Not AccessDatabase.bMdb_Open(oConNew, qNewFil, AppSettings.PasswordDatabase, 0, "")) Then
                     GoTo Finish
                 End If
                 ' New rows continue numbering after the highest qIdz already in the target table.
@@ -1046,7 +1046,7 @@ Finish:
                 If (Not AccessDatabase.bMdb_Open(oConOld, qOldFil, z2PwdMdb5, 0, "")) Then
                     GoTo Finish
                 End If
-                If (Not AccessDatabase.bMdb_Open(oConNew, qNewFil, "<MDB6_PASSWORD>", 0, "")) Then
+                If (Not AccessDatabase.bMdb_Open(oConNew, qNewFil, AppSettings.PasswordDatabase, 0, "")) Then
                     GoTo Finish
                 End If
                 If (Not AccessDatabase.bMdb_Idz(oConNew, "TblAax", "[qIdz]", qIdzLast, 0, "")) Then
