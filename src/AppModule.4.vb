@@ -251,7 +251,7 @@ Partial Module AppModule
         Select Case qKnd
             Case "PersonInfoForm"
                 qVal = "kob6aab.html"
-            Case "DataEntryForm"
+            Case "aah1"
                 qVal = "kob6aah.html"
             Case "ItemLookupForm"
                 qVal = "kob6aas.html"
