@@ -6,6 +6,7 @@ Public Class MasterMoveForm
     Private Const z2FrmMsg As String = "　マスターの順序を変更できます。"
     Private Const z2FrmMinHei As Integer = 600
     Private Const z2FrmMinWid As Integer = 640
+    Private Const c1 As Integer = 1
     Dim n2Cla As Integer = 0
     Private Sub MasterMoveForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         n2Cla = Master.[Class]
