@@ -23,9 +23,9 @@ Partial Module AccessRowExporter
         qGrp = AppModule.GetDatabaseFileName(AppModule.Account.nGrpNow)
 
         ' Only "evr" and "sky" select a folder; for any other kind no path is assigned to qSrc.
-        Select Case AppModule.Account.qAcoKnd
-            Case "evr" : qSrc = AppModule.Account.qFolEvr + qGrp
-            Case "sky" : qSrc = AppModule.Account.qFolSkl + qGrp
+        Select Case AppModule.Account.Kind
+            Case "evr" : qSrc = AppModule.Account.EvrFolder + qGrp
+            Case "sky" : qSrc = AppModule.Account.SkeletonFolder + qGrp
         End Select
 
         Dim m_Conn As New OleDbConnection
@@ -37,7 +37,7 @@ Partial Module AccessRowExporter
 
             ' The transaction starts only after the open succeeds. A failed open leaves through L1
             ' with the result still False.
-            If (Not AccessDatabase.bMdb_Open(m_Conn, qSrc, "DB_PASSWORD", nRetErr, qRetErr)) Then GoTo L1
+            If (Not AccessDatabase.bMdb_Open(m_Conn, qSrc, AppSettings.PasswordDatabase, nRetErr, qRetErr)) Then GoTo L1
 
             With m_Cmmd
                 .Connection = m_Conn
@@ -45,7 +45,7 @@ Partial Module AccessRowExporter
                 m_Tran = m_Conn.BeginTransaction
                 .Transaction = m_Tran
 
-                With FormLauncher.AboutWindow.XssAas1.ActiveSheet
+                With FormLauncher.AboutWindow.ResultSpread.ActiveSheet
 
                     ' GetValue is zero-based, so w - 1 reads sheet rows nRowNowS through RowCount
                     ' - 1. For nRowNowS = 2 and RowCount = 5 that is rows 2, 3 and 4. When

@@ -27,7 +27,7 @@ Partial Module AccessRowExporter
 
         Dim qIdzA() As String '--- [変数]：データテーブルレコード配列退避用
 
-        Dim i1Max As Integer = AppModule.o1Max.nGrpS
+        Dim i1Max As Integer = AppModule.o1Max.GroupLimit
 
         '--- メインルーチン
         For i1Gid = 1 To i1Max
@@ -95,7 +95,7 @@ Loop_Exit:
             Dim oRdr As OleDbDataReader = Nothing
 
             '--- データベースオープン
-            If Not AccessDatabase.bMdb_Open(oCon, qPthFil, "DB_PASSWORD_PLACEHOLDER", nRetErr, qRetErr) Then Exit Function
+            If Not AccessDatabase.bMdb_Open(oCon, qPthFil, AppSettings.PasswordDatabase, nRetErr, qRetErr) Then Exit Function
 
             With oCom
                 .Connection = oCon

@@ -453,7 +453,7 @@ ReadColumnPair_Exit:
             oRdr = Nothing
 
             '   データベースを開く
-            If AccessDatabase.bMdb_Open(oCnn, qPthFil, "DB_PASSWORD_PLACEHOLDER", nRetErr, qRetErr) = False Then
+            If AccessDatabase.bMdb_Open(oCnn, qPthFil, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then
                 '   データベースが開けない
                 GoTo RemapRecords_Exit
             End If
@@ -665,11 +665,11 @@ RemapRecords_Exit:
         qLocMst = AppModule.GetDatabaseFileName(0)
 
         ' Any other account kind leaves qSubMst empty, so the open call receives an empty path.
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case "evr"
-                qSubMst = AppModule.Account.qFolEvr & qLocMst
+                qSubMst = AppModule.Account.EvrFolder & qLocMst
             Case "sky"
-                qSubMst = AppModule.Account.qFolSkl & qLocMst
+                qSubMst = AppModule.Account.SkeletonFolder & qLocMst
         End Select
 
         '   データベース操作用
@@ -684,7 +684,7 @@ RemapRecords_Exit:
             oRdr = Nothing
 
             '   データベースを開く
-            If AccessDatabase.bMdb_Open(oCnn, qSubMst, "DB_PASSWORD_PLACEHOLDER", nRetErr, qRetErr) = False Then
+            If AccessDatabase.bMdb_Open(oCnn, qSubMst, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then
                 '   データベースが開けない
                 GoTo RewriteMasterRows_Exit
             End If

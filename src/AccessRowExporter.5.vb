@@ -30,11 +30,11 @@ Partial Module AccessRowExporter
 
         qFilMdb = GetDatabaseFileName(Account.nGrpNow)
 
-        Select Case (Account.qAcoKnd)
+        Select Case (Account.Kind)
             Case "evr"
-                qFilMdb1 = Account.qFolEvr & qFilMdb
+                qFilMdb1 = Account.EvrFolder & qFilMdb
             Case "sky"
-                qFilMdb1 = Account.qFolSkl & qFilMdb
+                qFilMdb1 = Account.SkeletonFolder & qFilMdb
         End Select
 
         Dim trnUpd As OleDbTransaction = Nothing
@@ -42,7 +42,7 @@ Partial Module AccessRowExporter
             Dim cnnUpd As New OleDbConnection
             Dim cmdUpd As New OleDbCommand
 
-            If (Not bMdb_Open(cnnUpd, qFilMdb1, "YOUR_DB_PASSWORD", nRetErr, qRetErr)) Then GoTo SubExit
+            If (Not bMdb_Open(cnnUpd, qFilMdb1, AppSettings.PasswordDatabase, nRetErr, qRetErr)) Then GoTo SubExit
 
             With cmdUpd
                 .Connection = cnnUpd
@@ -256,11 +256,11 @@ SubExit:
 
         qFilMdb = GetDatabaseFileName(nGrpNow)
 
-        Select Case (Account.qAcoKnd)
+        Select Case (Account.Kind)
             Case "evr"
-                qFilMdb1 = Account.qFolEvr & qFilMdb
+                qFilMdb1 = Account.EvrFolder & qFilMdb
             Case "sky"
-                qFilMdb1 = Account.qFolSkl & qFilMdb
+                qFilMdb1 = Account.SkeletonFolder & qFilMdb
         End Select
 
         '///////////////////////////////////////////////////////////////////////
@@ -271,7 +271,7 @@ SubExit:
             Dim cmd As New OleDbCommand
             Dim rea As OleDbDataReader = Nothing
 
-            If (Not bMdb_Open(cnn, qFilMdb1, "YOUR_DB_PASSWORD", nRetErr, qRetErr)) Then GoTo SubExit
+            If (Not bMdb_Open(cnn, qFilMdb1, AppSettings.PasswordDatabase, nRetErr, qRetErr)) Then GoTo SubExit
 
             With cmd
                 .Connection = cnn
@@ -369,13 +369,13 @@ SubExit:
         qFilMdbGrp = GetDatabaseFileName(nGrpNow)
         qFilMdbPrc = GetDatabaseFileName(nGrpPrc)
 
-        Select Case (Account.qAcoKnd)
+        Select Case (Account.Kind)
             Case "evr"
-                qFilMdb1Grp = Account.qFolEvr & qFilMdbGrp
-                qFilMdb1Prc = Account.qFolEvr & qFilMdbPrc
+                qFilMdb1Grp = Account.EvrFolder & qFilMdbGrp
+                qFilMdb1Prc = Account.EvrFolder & qFilMdbPrc
             Case "sky"
-                qFilMdb1Grp = Account.qFolSkl & qFilMdbGrp
-                qFilMdb1Prc = Account.qFolSkl & qFilMdbPrc
+                qFilMdb1Grp = Account.SkeletonFolder & qFilMdbGrp
+                qFilMdb1Prc = Account.SkeletonFolder & qFilMdbPrc
         End Select
 
         '///////////////////////////////////////////////////////////////////////
@@ -389,9 +389,9 @@ SubExit:
             Dim cmdPrc As New OleDbCommand
             Dim rea As OleDbDataReader = Nothing
 
-            If (Not bMdb_Open(cnnGrp, qFilMdb1Grp, "YOUR_DB_PASSWORD", _
+            If (Not bMdb_Open(cnnGrp, qFilMdb1Grp, AppSettings.PasswordDatabase, _
                                         nRetErr, qRetErr)) Then GoTo SubExit
-            If (Not bMdb_Open(cnnPrc, qFilMdb1Prc, "YOUR_DB_PASSWORD", _
+            If (Not bMdb_Open(cnnPrc, qFilMdb1Prc, AppSettings.PasswordDatabase, _
                                         nRetErr, qRetErr)) Then GoTo SubExit
 
             If (Not bMdb_Idz(cnnPrc, "TblAax", "[qIdz]", _
@@ -509,11 +509,11 @@ SubExit:
 
         qFilMdb = GetDatabaseFileName(Account.nGrpNow)
 
-        Select Case (Account.qAcoKnd)
+        Select Case (Account.Kind)
             Case "evr"
-                qFilMdb1 = Account.qFolEvr & qFilMdb
+                qFilMdb1 = Account.EvrFolder & qFilMdb
             Case "sky"
-                qFilMdb1 = Account.qFolSkl & qFilMdb
+                qFilMdb1 = Account.SkeletonFolder & qFilMdb
         End Select
 
         Dim trn As OleDbTransaction = Nothing
@@ -522,7 +522,7 @@ SubExit:
             Dim cmd As New OleDbCommand
 
             If (Not bMdb_Open(cnn, qFilMdb1, _
-                        "YOUR_DB_PASSWORD", nRetErr, qRetErr)) Then GoTo SubExit
+                        AppSettings.PasswordDatabase, nRetErr, qRetErr)) Then GoTo SubExit
 
             With cmd
                 .Connection = cnn
@@ -588,16 +588,16 @@ SubExit:
         Dim qFilMdb2 As String = ""
 
         qFilMdb = GetDatabaseFileName(nGrpNow)
-        Select Case (Account.qAcoKnd)
+        Select Case (Account.Kind)
             Case "evr"
-                qFilMdb2 = Account.qFolEvr & qFilMdb
+                qFilMdb2 = Account.EvrFolder & qFilMdb
             Case "sky"
-                qFilMdb2 = Account.qFolSkl & qFilMdb
+                qFilMdb2 = Account.SkeletonFolder & qFilMdb
         End Select
 
         Try
             Dim cnn As New OleDbConnection
-            If (Not bMdb_Open(cnn, qFilMdb2, "YOUR_DB_PASSWORD", nRetErr, qRetErr)) Then GoTo SubExit
+            If (Not bMdb_Open(cnn, qFilMdb2, AppSettings.PasswordDatabase, nRetErr, qRetErr)) Then GoTo SubExit
 
             If (Not bMdb_Idz(cnn, "TblAax", "[qIdz]", qTblIdx, nRetErr, qRetErr)) Then GoTo SubExit
             jRetIdz = AppHelpers.j_Cchg(qTblIdx)

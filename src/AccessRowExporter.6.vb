@@ -37,20 +37,20 @@ Partial Module AccessRowExporter
 
         qMdb = AppModule.GetDatabaseFileName(AppModule.Account.nGrpNow)
         ' Only the "evr" and "sky" account kinds set a database path.
-        Select Case AppModule.Account.qAcoKnd
-            Case "evr" : qFilMdb = AppModule.Account.qFolEvr & qMdb
-            Case "sky" : qFilMdb = AppModule.Account.qFolSkl & qMdb
+        Select Case AppModule.Account.Kind
+            Case "evr" : qFilMdb = AppModule.Account.EvrFolder & qMdb
+            Case "sky" : qFilMdb = AppModule.Account.SkeletonFolder & qMdb
         End Select
 
         qSrt = qZzf_SrtStr()
 
         qCnn = "Provider=Microsoft.JET.OLEDB.4.0;" &
                 "data source=" & qFilMdb & ";" &
-                "Jet OLEDB:Database Password=<db-password>;"
+                "Jet OLEDB:Database Password=" & AppSettings.PasswordDatabase & ";"
 
         ' Both qSql fragments are joined straight after the table name, so together they must form
         ' a valid WHERE part or be empty.
-        qSQL = "SELECT * FROM TblAax" & AppModule.SearchCurrent.qSql & AppModule.ScheduleCurrent.qSql &
+        qSQL = "SELECT * FROM TblAax" & AppModule.SearchCurrent.Sql & AppModule.ScheduleCurrent.Sql &
                 " ORDER BY " & qSrt & ";"
 
         Try
@@ -215,13 +215,13 @@ Partial Module AccessRowExporter
         Dim o1Axs As AaxStr = Nothing
 
         qMdb = AppModule.GetDatabaseFileName(AppModule.Account.nGrpNow)
-        Select Case AppModule.Account.qAcoKnd
-            Case "evr" : qFilMdb = AppModule.Account.qFolEvr & qMdb
-            Case "sky" : qFilMdb = AppModule.Account.qFolSkl & qMdb
+        Select Case AppModule.Account.Kind
+            Case "evr" : qFilMdb = AppModule.Account.EvrFolder & qMdb
+            Case "sky" : qFilMdb = AppModule.Account.SkeletonFolder & qMdb
         End Select
 
         qIdz = SpreadHelper.qXss_Idz(FormLauncher.AboutWindow.ResultSpread, 0, 0)
-        FormLauncher.MainWindow.LblIdz1.Text = qIdz
+        FormLauncher.MainWindow.StatusIdLabel.Text = qIdz
 
         ' OLE DB binds "?" by position, so the parameter order matters, not the name given in
         ' AddWithValue.
@@ -233,7 +233,7 @@ Partial Module AccessRowExporter
             Dim o1Rds As OleDbDataReader = Nothing
 
             'データベースを開く
-            If AccessDatabase.bMdb_Open(o1Cnn, qFilMdb, "<db-password>", nRetErr, qRetErr) = False Then
+            If AccessDatabase.bMdb_Open(o1Cnn, qFilMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then
                 Exit Function
             End If
 

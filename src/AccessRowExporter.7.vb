@@ -23,7 +23,7 @@ Partial Friend Module AccessRowExporter
         Dim qSqlSel As String = ""
 
         ' クラス数
-        nClaS = AppModule.o1Max.nClaS
+        nClaS = AppModule.o1Max.ClaimLimit
         ' With a class count of zero, class 1 is still read, so Headers(1) is always requested.
         If (nClaS = 0) Then
             nClaS = 1
@@ -34,11 +34,11 @@ Partial Friend Module AccessRowExporter
         With AppModule.Account
             ' Only "evr" and "sky" pick a folder. Any other account kind leaves the path empty,
             ' and the open is given that empty path.
-            Select Case .qAcoKnd
+            Select Case .Kind
                 Case "evr"
-                    qCnnMdb = .qFolEvr & qFilMdb
+                    qCnnMdb = .EvrFolder & qFilMdb
                 Case "sky"
-                    qCnnMdb = .qFolSkl & qFilMdb
+                    qCnnMdb = .SkeletonFolder & qFilMdb
             End Select
         End With
 
@@ -50,7 +50,7 @@ Partial Friend Module AccessRowExporter
             Dim oRdrMdb As OleDbDataReader = Nothing
 
             ' コネクション
-            If Not (AccessDatabase.bMdb_Open(oConMdb, qCnnMdb, "<db-password>", _
+            If Not (AccessDatabase.bMdb_Open(oConMdb, qCnnMdb, AppSettings.PasswordDatabase, _
                                              nRetErr, qRetErr)) Then
                 ' Exit Function here returns False. The error details are whatever bMdb_Open left
                 ' in nRetErr and qRetErr.
@@ -225,11 +225,11 @@ Partial Friend Module AccessRowExporter
         ' フォルダパスに繋げるファイル名を取得
         qFilMdb = AppModule.GetDatabaseFileName(0)
         With AppModule.Account
-            Select Case .qAcoKnd
+            Select Case .Kind
                 Case "evr"
-                    qCnnMdb = .qFolEvr & qFilMdb
+                    qCnnMdb = .EvrFolder & qFilMdb
                 Case "sky"
-                    qCnnMdb = .qFolSkl & qFilMdb
+                    qCnnMdb = .SkeletonFolder & qFilMdb
             End Select
         End With
 
@@ -244,7 +244,7 @@ Partial Friend Module AccessRowExporter
             Dim oRdrMdb As OleDbDataReader = Nothing
 
             ' コネクション
-            If Not (AccessDatabase.bMdb_Open(oConMdb, qCnnMdb, "<db-password>", _
+            If Not (AccessDatabase.bMdb_Open(oConMdb, qCnnMdb, AppSettings.PasswordDatabase, _
                                              nRetErr, qRetErr)) Then
                 Exit Function
             End If

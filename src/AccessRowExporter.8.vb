@@ -14,18 +14,18 @@ Partial Module AccessRowExporter
         qFilMdb = AppModule.GetDatabaseFileName(0)
         ' Only "evr" and "sky" accounts get a folder. Any other kind leaves qDirMdb empty, and
         ' that empty path goes on to bMdb_Open.
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case Is = "evr"
-                qDirMdb = AppModule.Account.qFolEvr & qFilMdb
+                qDirMdb = AppModule.Account.EvrFolder & qFilMdb
             Case Is = "sky"
-                qDirMdb = AppModule.Account.qFolSkl & qFilMdb
+                qDirMdb = AppModule.Account.SkeletonFolder & qFilMdb
         End Select
         '-------------------------------
         qSetFil = " AND [nCla]=" & Master.[Class].ToString
         ' The class filter applies unless a positive class limit exists and the current class is
         ' above it. In that case all rows of this kind are read, whatever their class.
-        If AppModule.o1Max.nClaS > 0 Then
-            If Master.[Class] > AppModule.o1Max.nClaS Then
+        If AppModule.o1Max.ClaimLimit > 0 Then
+            If Master.[Class] > AppModule.o1Max.ClaimLimit Then
                 qSetFil = ""
             End If
         End If
@@ -36,7 +36,7 @@ Partial Module AccessRowExporter
             Dim oOleCmd As New OleDb.OleDbCommand
             Dim oOleDtr As OleDb.OleDbDataReader = Nothing
             '------------------------------- 
-            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, "<database-password>", nRetErr, qRetErr) = False Then GoTo ExtFor
+            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then GoTo ExtFor
             '------------------------------- 
             With oOleCmd
                 .Connection = oOleCon
@@ -86,11 +86,11 @@ ExtFor:
         Dim qDirMdb As String = ""
         '------------------------------- 
         qFilMdb = AppModule.GetDatabaseFileName(0)
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case Is = "evr"
-                qDirMdb = AppModule.Account.qFolEvr & qFilMdb
+                qDirMdb = AppModule.Account.EvrFolder & qFilMdb
             Case Is = "sky"
-                qDirMdb = AppModule.Account.qFolSkl & qFilMdb
+                qDirMdb = AppModule.Account.SkeletonFolder & qFilMdb
         End Select
         '------------------------------- 
         Try
@@ -99,7 +99,7 @@ ExtFor:
             Dim oOleCmd As New OleDb.OleDbCommand
             Dim oOleDtr As OleDb.OleDbDataReader = Nothing
             '------------------------------- 
-            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, "<database-password>", nRetErr, qRetErr) = False Then GoTo ExtFor
+            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then GoTo ExtFor
             '------------------------------- 
             With oOleCmd
                 .Connection = oOleCon
@@ -170,11 +170,11 @@ ExtFor:
         Dim qSql_Ins As String = ""
         '------------------------------- 
         qFilMdb = AppModule.GetDatabaseFileName(AppModule.Account.nGrpNow)
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case Is = "evr"
-                qDirMdb = AppModule.Account.qFolEvr & qFilMdb
+                qDirMdb = AppModule.Account.EvrFolder & qFilMdb
             Case Is = "sky"
-                qDirMdb = AppModule.Account.qFolSkl & qFilMdb
+                qDirMdb = AppModule.Account.SkeletonFolder & qFilMdb
         End Select
         '------------------------------- 
         Dim oOleCur As OleDb.OleDbTransaction = Nothing
@@ -314,7 +314,7 @@ ExtFor:
             Dim oOleCon As New OleDb.OleDbConnection
             Dim oOleCmd As New OleDb.OleDbCommand
             '------------------------------- 
-            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, "<database-password>", nRetErr, qRetErr) = False Then GoTo ExtFor
+            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then GoTo ExtFor
             '------------------------------- 
             If AccessDatabase.bMdb_Idz(oOleCon, "TblAax", "[qIdz]", qInsIdz, nRetErr, qRetErr) = False Then GoTo ExtFor
             '------------------------------- 
@@ -385,11 +385,11 @@ ExtFor:
         Dim bNumSme As Boolean = False
         '------------------------------- 
         qFilMdb = AppModule.GetDatabaseFileName(AppModule.Account.nGrpNow)
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case Is = "evr"
-                qDirMdb = AppModule.Account.qFolEvr & qFilMdb
+                qDirMdb = AppModule.Account.EvrFolder & qFilMdb
             Case Is = "sky"
-                qDirMdb = AppModule.Account.qFolSkl & qFilMdb
+                qDirMdb = AppModule.Account.SkeletonFolder & qFilMdb
         End Select
         '------------------------------- 
         With FormLauncher.AboutWindow
@@ -437,7 +437,7 @@ ExtFor:
             Dim oOleCmd As New OleDb.OleDbCommand
             Dim oOleDtr As OleDb.OleDbDataReader = Nothing
             '------------------------------- 
-            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, "<database-password>", nRetErr, qRetErr) = False Then GoTo ExtFor
+            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then GoTo ExtFor
             '------------------------------- 
             With oOleCmd
                 .Connection = oOleCon
@@ -487,11 +487,11 @@ ExtFor:
         Dim qDirMdb As String = ""
         '------------------------------- 
         qFilMdb = AppModule.GetDatabaseFileName(AppModule.Account.nGrpNow)
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case Is = "evr"
-                qDirMdb = AppModule.Account.qFolEvr & qFilMdb
+                qDirMdb = AppModule.Account.EvrFolder & qFilMdb
             Case Is = "sky"
-                qDirMdb = AppModule.Account.qFolSkl & qFilMdb
+                qDirMdb = AppModule.Account.SkeletonFolder & qFilMdb
         End Select
         '------------------------------- 
         Dim oOleCur As OleDb.OleDbTransaction = Nothing
@@ -501,7 +501,7 @@ ExtFor:
             Dim oOleCon As New OleDb.OleDbConnection
             Dim oOleCmd As New OleDb.OleDbCommand
             '------------------------------- 
-            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, "<database-password>", nRetErr, qRetErr) = False Then GoTo ExtFor
+            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then GoTo ExtFor
             '------------------------------- 
             With oOleCmd
                 .Connection = oOleCon
@@ -565,11 +565,11 @@ ExtFor:
         Dim c As Integer = 86
         '------------------------------- 
         qFilMdb = AppModule.GetDatabaseFileName(AppModule.Account.nGrpNow)
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case Is = "evr"
-                qDirMdb = AppModule.Account.qFolEvr & qFilMdb
+                qDirMdb = AppModule.Account.EvrFolder & qFilMdb
             Case Is = "sky"
-                qDirMdb = AppModule.Account.qFolSkl & qFilMdb
+                qDirMdb = AppModule.Account.SkeletonFolder & qFilMdb
         End Select
         '------------------------------- 
         Dim oOleCur As OleDb.OleDbTransaction = Nothing
@@ -578,7 +578,7 @@ ExtFor:
             Dim oOleCon As New OleDb.OleDbConnection
             Dim oOleCmd As New OleDb.OleDbCommand
             '------------------------------- 
-            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, "<database-password>", nRetErr, qRetErr) = False Then GoTo ExtFor
+            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then GoTo ExtFor
             '------------------------------- 
             With oOleCmd
                 .Connection = oOleCon
@@ -645,14 +645,14 @@ ExtFor:
         Dim qDirMdb As String = ""
         Dim qSql_Ins As String = ""
         '------------------------------- 
-        nClaS = AppModule.o1Max.nClaS
+        nClaS = AppModule.o1Max.ClaimLimit
         ' A class limit of 0 still writes one header row.
         If nClaS = 0 Then nClaS = 1
         '------------------------------- 
         qFilMdb = AppModule.GetDatabaseFileName(0)
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case Is = "evr"
-                qDirMdb = AppModule.Account.qFolEvr & qFilMdb
+                qDirMdb = AppModule.Account.EvrFolder & qFilMdb
             Case Is = "sky"
                 ' bCnv only matters for "sky" accounts, where it points at the temporary folder;
                 ' "evr" accounts always use their own folder.
@@ -660,7 +660,7 @@ ExtFor:
                     Case Is = True
                         qDirMdb = AppModule.Account.qFolTmp & qFilMdb
                     Case Else
-                        qDirMdb = AppModule.Account.qFolSkl & qFilMdb
+                        qDirMdb = AppModule.Account.SkeletonFolder & qFilMdb
                 End Select
         End Select
         '------------------------------- 
@@ -670,7 +670,7 @@ ExtFor:
             Dim oOleCon As New OleDb.OleDbConnection
             Dim oOleCmd As New OleDb.OleDbCommand
             '------------------------------- 
-            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, "<database-password>", nRetErr, qRetErr) = False Then GoTo ExtFor
+            If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then GoTo ExtFor
             '------------------------------- 
             With oOleCmd
                 .Connection = oOleCon

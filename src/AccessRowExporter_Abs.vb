@@ -158,9 +158,9 @@ Partial Module AccessRowExporter
             Dim cC As New System.Data.OleDb.OleDbConnection
             Dim cCmd As New System.Data.OleDb.OleDbCommand
             With cCmd
-                For nFil As Integer = 1 To o1Max.nGrpS
-                    qMdb = Account.qFolEvr & GetDatabaseFileName(nFil)
-                    If bMdb_Open(cC, qMdb, "<database-password>", nRetErr, qRetErr) Then
+                For nFil As Integer = 1 To o1Max.GroupLimit
+                    qMdb = Account.EvrFolder & GetDatabaseFileName(nFil)
+                    If bMdb_Open(cC, qMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) Then
                         .Connection = cC : .CommandText = qSql : .CommandType = System.Data.CommandType.Text
                         o0GrpA(nFil).nFilS = n_Cchg(cCmd.ExecuteScalar().ToString())
                         .Dispose()
@@ -189,15 +189,15 @@ push_Exception:
         Dim qFil As String = "" : Dim qMdb As String = "" : Dim qSql As String = ""
         qFil = GetDatabaseFileName(nGrp)
         ' Folder
-        Select Case Account.qAcoKnd
-            Case "evr" : qMdb = Account.qFolEvr & qFil
-            Case "sky" : qMdb = Account.qFolSkl & qFil
+        Select Case Account.Kind
+            Case "evr" : qMdb = Account.EvrFolder & qFil
+            Case "sky" : qMdb = Account.SkeletonFolder & qFil
         End Select
         Try
             qSql = "SELECT COUNT([qIdz]) FROM TblAax"
             Dim cC As New System.Data.OleDb.OleDbConnection
             Dim cCmd As New System.Data.OleDb.OleDbCommand
-            If bMdb_Open(cC, qMdb, "<database-password>", nRetErr, qRetErr) Then
+            If bMdb_Open(cC, qMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) Then
                 With cCmd
                     .Connection = cC : .CommandText = qSql : .CommandType = System.Data.CommandType.Text
                     nRetRowS = n_Cchg(.ExecuteScalar().ToString())
@@ -224,7 +224,7 @@ push_Exception:
         Dim nRowS As Integer = 0
         If Not PasteClipboardRows(qClp, nRowS, nRetErr, qRetErr) Then GoTo push_Exception
         If Not ExportRowToDatabase(nRowS, nRetErr, qRetErr) Then
-            AboutWindow.XssAas1.ActiveSheet.RowCount = nRowS
+            AboutWindow.ResultSpread.ActiveSheet.RowCount = nRowS
             GoTo push_Exception
         End If
         ImportClipboardData = True
@@ -241,7 +241,7 @@ push_Exception:
         If Not GetNextIdBase(Account.nGrpNow, dRetIdz, nRetErr, qRetErr) Then GoTo push_Exception
         a_ClpAryRow(qClp, nRowS, qRow) ' nRowS = コピー行数
         If qRow(nRowS) = "" Then nRowS -= 1 ' 最終行の（""の場合、対象行数を１つマイナス
-        With AboutWindow.XssAas1 : .SuspendLayout() : With .ActiveSheet
+        With AboutWindow.ResultSpread : .SuspendLayout() : With .ActiveSheet
             nRetRowS = .RowCount
             .RowCount += nRowS
             ' 最大行数を超える場合

@@ -194,9 +194,9 @@ Cpy0:
                                 End Select
                         End Select
                         aZzc_NavDsp()
-                        ' The completion notice is shown only when Ini.bChkDiaFin is on. The work
+                        ' The completion notice is shown only when Ini.DialogFinishEnabled is on. The work
                         ' is already done either way.
-                        If Ini.bChkDiaFin = True Then
+                        If Ini.DialogFinishEnabled = True Then
                             q0Msg = "顧客ファイルを コピーしました。"
                             q0Ttl = "■ 顧客ファイルコピー ■"
                             n0Dmy = My.Forms.MessageDialog.n_MsgBox(1, q0Msg, q0Ttl, 10, True)
@@ -253,7 +253,7 @@ Fin:
                 End If
 
                 aZzc_NavDsp()
-                If Ini.bChkDiaFin = True Then
+                If Ini.DialogFinishEnabled = True Then
                     q0Msg = "顧客ファイルを 削除しました。"
                     q0Ttl = "■ 顧客ファイル削除 ■"
                     n0Dmy = My.Forms.MessageDialog.n_MsgBox(1, q0Msg, q0Ttl, 10, True)
@@ -415,7 +415,7 @@ Mve0:
                                 End Select
                         End Select
                         aZzc_NavDsp()
-                        If Ini.bChkDiaFin = True Then
+                        If Ini.DialogFinishEnabled = True Then
                             q0Msg = "顧客ファイルを 移動しました。"
                             q0Ttl = "■ 顧客ファイル移動 ■"
                             n0Dmy = My.Forms.MessageDialog.n_MsgBox(1, q0Msg, q0Ttl, 10, True)
@@ -469,8 +469,8 @@ Fin:
             End If
 
             qFnd = FindCurrent.FindKey1
-            ' Ini.bChkFndFzy is passed on to n_Instr for every cell compared.
-            bIsDia1 = Ini.bChkFndFzy
+            ' Ini.FindFuzzyEnabled is passed on to n_Instr for every cell compared.
+            bIsDia1 = Ini.FindFuzzyEnabled
             Select Case AaaKind                 '起動フォーム
                 Case Is = "aas"
                     With AboutWindow.ResultSpread.ActiveSheet
@@ -622,7 +622,7 @@ Fin:
         ' next start.
         Account.HasPassword = False
         Call aZza_RegSetPas()
-        If Ini.bChkDiaFin = True Then
+        If Ini.DialogFinishEnabled = True Then
             q0Msg = "『顧客番 6.0』起動直後の「初期選択」ウインドウを復活させました。" & vbCrLf & vbCrLf & "次回『顧客番 6.0』起動時に、復活しているかご確認ください。"
             q0Ttl = "■ 「初期選択」復活 ■"
             n0Dmy = My.Forms.MessageDialog.n_MsgBox(1, q0Msg, q0Ttl, 10, True)
@@ -715,7 +715,7 @@ Fin:
                         ' The name array is sized 37 for every header kind, but only indexes 1 to
                         ' 12 are filled here.
                         ReDim qRetNmeA(37)
-                        Call a_ClpAryRow(Headers(nCla).qClpDteNme, i1, qClpStr1A)
+                        Call a_ClpAryRow(Headers(nCla).ClipDateName, i1, qClpStr1A)
                         For i2 = 1 To i1
                             If i2 > 12 Then Exit For
                             qRetNmeA(i2) = qClpStr1A(i2)
@@ -734,7 +734,7 @@ Fin:
                 Select Case nKndGet
                     Case 2, 12, 1245
                         ReDim qRetNmeA(37)
-                        Call a_ClpAryRow(Headers(nCla).qClpNumNme, i1, qClpStr1A)
+                        Call a_ClpAryRow(Headers(nCla).ClipAmountName, i1, qClpStr1A)
                         For i2 = 1 To i1
                             If i2 > 12 Then Exit For
                             qRetNmeA(i2) = qClpStr1A(i2)
@@ -743,7 +743,7 @@ Fin:
                 Select Case nKndGet
                     Case 45, 1245
                         ReDim nRetKtaA(37)
-                        Call a_ClpAryRow(Headers(nCla).qClpNumKta, i1, qClpStr1A)
+                        Call a_ClpAryRow(Headers(nCla).ClipAmountKey, i1, qClpStr1A)
                         For i2 = 1 To i1
                             If i2 > 12 Then Exit For
                             nRetKtaA(i2) = n_Cchg(qClpStr1A(i2))
@@ -751,7 +751,7 @@ Fin:
                         ' Comma flags are read in the same call as digits, because codes 45 and
                         ' 1245 always return both.
                         ReDim bRetCmaA(13)
-                        Call a_ClpAryRow(Headers(nCla).qClpNumCma, i1, qClpStr1A)
+                        Call a_ClpAryRow(Headers(nCla).ClipAmountComma, i1, qClpStr1A)
                         For i2 = 1 To i1
                             If i2 > 12 Then Exit For
                             bRetCmaA(i2) = b_Cchg(qClpStr1A(i2))
@@ -770,7 +770,7 @@ Fin:
                 Select Case nKndGet
                     Case 2, 12
                         ReDim qRetNmeA(37)
-                        Call a_ClpAryRow(Headers(nCla).qClpChkNme, i1, qClpStr1A)
+                        Call a_ClpAryRow(Headers(nCla).ClipFlagName, i1, qClpStr1A)
                         For i2 = 1 To i1
                             If i2 > 12 Then Exit For
                             qRetNmeA(i2) = qClpStr1A(i2)

@@ -21,8 +21,8 @@ Partial Module AppModule
 
         ' This fuzzy flag is the one ConfigureQuickFindHeader stores from the header info of the
         ' chosen column.
-        Dim v As Boolean = Ini.bChkIpfFzy
-        Dim w As Int32 = Local.nIpfHed
+        Dim v As Boolean = Ini.ImportFuzzyEnabled
+        Dim w As Int32 = Local.ImportHeaderIndex
 
         Dim x As String = AboutWindow.TxtIpf1.Text.TrimEnd
 
@@ -71,7 +71,7 @@ Partial Module AppModule
 
         If e = ak Then
             '自動並替え
-            If Ini.bChkIpfAab Then
+            If Ini.ImportGroupEnabled Then
                 ' Auto-sort runs only after a hit, never after a miss.
                 MainWindow.SetMode("aab")
 
@@ -109,7 +109,7 @@ Partial Module AppModule
             With Selection
                 .Kind = "ipf"
                 .Display = "一発検索項目"
-                .Selected = Local.nIpfHed
+                .Selected = Local.ImportHeaderIndex
                 .SelectionCount = 60	'RoWSの最大桁数
 
                 .Clipboard = Headers(o).qClpStrNme & vbNewLine & _
@@ -126,7 +126,7 @@ Partial Module AppModule
                 ' unchanged.
                 If Not .Enabled Then Exit Sub
 
-                Local.nIpfHed = .Selected
+                Local.ImportHeaderIndex = .Selected
 
             End With
 
@@ -135,7 +135,7 @@ Partial Module AppModule
 		With AboutWindow
 
 			'一発検索の 検索
-			AppHelpers.q0Dmy = GetHeaderInfo(Local.nIpfHed, s, e, 0, False)		'ヘッダー情報取得
+			AppHelpers.q0Dmy = GetHeaderInfo(Local.ImportHeaderIndex, s, e, 0, False)		'ヘッダー情報取得
 
 			.QuickSearchLabel.Text = s
 
@@ -150,7 +150,7 @@ Partial Module AppModule
 		End With
 
 		'終了
-		Ini.bChkIpfFzy = e
+		Ini.ImportFuzzyEnabled = e
 
 	End Sub
 
@@ -171,7 +171,7 @@ Partial Module AppModule
 		AppHelpers.a_FolDelMak(Account.qFolTmp)
 
 		' The completion dialog is optional; the folder has already been cleared either way.
-		If Ini.bChkDiaFin = False Then Exit Sub
+		If Ini.DialogFinishEnabled = False Then Exit Sub
 
 		'処理後
 		AppHelpers.q0Msg = "ローカルの暫定データを クリアしました。"
@@ -299,10 +299,10 @@ Partial Module AppModule
         With Master
             .Price = nPrc
 
-            ' Kind codes: XssAab1 and XssStr1 share 1000 + row, XssAah1 uses 2000 + (column - 2),
+            ' Kind codes: MainSpread and XssStr1 share 1000 + row, XssAah1 uses 2000 + (column - 2),
             ' so columns 3 to 6 give 2001 to 2004, and XssXpd1 uses 3000 + row.
             Select Case oXss.Name
-                Case "XssAab1"
+                Case "MainSpread"
                     .Kind = 1000 + nRow
                     .KindText = SpreadHelper.qXss_GetTxt(oXss, 1, nRow)	'表項目
                     ' nRow is 1-based and the sheet is 0-based, hence nRow - 1.
@@ -509,7 +509,7 @@ S0:
 
             If AccessRowExporter.SaveData("mas", False, Nothing) = False Then GoTo S0
 
-            If Ini.bChkDiaFin Then
+            If Ini.DialogFinishEnabled Then
                 AppHelpers.q0Msg = "マスター登録いたしました。"
                 AppHelpers.q0Ttl = "■ マスター登録 ■"
                 AppHelpers.n0Dmy = My.Forms.MessageDialog.n_MsgBox(1, AppHelpers.q0Msg, AppHelpers.q0Ttl, 10, True)
@@ -580,7 +580,7 @@ S0:
                 If AppHelpers.b_FilDiv(ac(u), z, w, y, "", s, v) Then
                     ' The remote name is built from the parts returned by b_FilDiv, with the
                     ' extension ".mdx".
-                    If SkyManager.UploadFile(True, Account.SkyNumber, SkyManager.ServerInfos(Account.SkyNumber).qFtpDat & Account.SkyAppName & "/", SkyManager.ServerInfos(Account.SkyNumber).qFtpLgi, SkyManager.ServerInfos(Account.SkyNumber).qFtpPwd, w, Account.SkeletonFolder, ac(u), 2, AppHelpers.q_AddYen(z) & y & ".mdx", s, v) = False Then
+                    If SkyManager.UploadFile(True, Account.SkyNumber, SkyManager.ServerInfos(Account.SkyNumber).qFtpDat & Account.SkyAppName & "/", SkyManager.ServerInfos(Account.SkyNumber).FtpLogin, SkyManager.ServerInfos(Account.SkyNumber).FtpPassword, w, Account.SkeletonFolder, ac(u), 2, AppHelpers.q_AddYen(z) & y & ".mdx", s, v) = False Then
                         e = True
                     End If
                 Else
@@ -799,7 +799,7 @@ S0:
             Case 1   ' プリント
 
                 Try
-                    If Local.bPrnChg Then   ' 初期プリンターチェンジ確認
+                    If Local.PrintChanged Then   ' 初期プリンターチェンジ確認
                         ' A failed printer change ends the print job without printing.
                         o = ChangePrinter(1)
                         If o = False Then Exit Try
@@ -819,10 +819,10 @@ S0:
                         .DefaultPageSettings.Color = Not Local.bPrnMono 		'モノクロ印刷解除によるカラーにする
                     End With
 
-                    oPs.Copies = CurrentRange.nCpyS
+                    oPs.Copies = CurrentRange.CopyStart
                     oXpd.Print(oPs, True)
                     ' The default printer is restored only when it was actually changed above.
-                    If Local.bPrnChg Then
+                    If Local.PrintChanged Then
                         If o Then
                             o = ChangePrinter(2)  ' 初期プリンター戻し
                         End If
@@ -832,7 +832,7 @@ S0:
 
             Case 2   ' ＰＤＦ作成
                 e = Ini.bChkPdfDetail
-                If AppHelpers.b_DiaFilSve(31, Local.qFolDio, "顧客.pdf", u, "") = False Then Exit Sub
+                If AppHelpers.b_DiaFilSve(31, Local.FolderPath, "顧客.pdf", u, "") = False Then Exit Sub
                 ' Repeats until the PDF is written or the user declines a retry. Declining also
                 ' skips the completion message.
                 Do				' PDF作成
@@ -841,7 +841,7 @@ S0:
                         Exit Sub
                     End If
                 Loop
-                If Ini.bChkDiaFin Then
+                If Ini.DialogFinishEnabled Then
                     AppHelpers.q0Msg = "処理を終了いたしました。"
                     AppHelpers.q0Ttl = "■ PDF出力 ■"
                     AppHelpers.n0Dmy = My.Forms.MessageDialog.n_MsgBox(1, AppHelpers.q0Msg, AppHelpers.q0Ttl, 10, True)
@@ -865,7 +865,7 @@ S0:
 			End With
 			.Orientation = FarPoint.Win.Spread.PrintOrientation.Landscape				' 印刷の向き
 			.ShowColor = Not Local.bPrvMono							' 白黒印刷統一
-			.UseSmartPrint = Local.bPrvSmt							' スマート印刷
+			.UseSmartPrint = Local.PreviewSmooth							' スマート印刷
             .PrintType = FarPoint.Win.Spread.PrintType.All      		               ' 印刷の種類
 
 		End With
@@ -890,7 +890,7 @@ S0:
 			End With
 			.Orientation = FarPoint.Win.Spread.PrintOrientation.Landscape				' 印刷の向き
 			.ShowColor = Not Local.bPrvMono							' 白黒印刷統一
-			.UseSmartPrint = Local.bPrvSmt							' スマート印刷
+			.UseSmartPrint = Local.PreviewSmooth							' スマート印刷
             .PrintType = FarPoint.Win.Spread.PrintType.All      			           ' 印刷の種類
 
 		End With
@@ -919,11 +919,11 @@ S0:
 			End With
 			.Orientation = FarPoint.Win.Spread.PrintOrientation.Landscape				' 印刷の向き
 			.ShowColor = Not Local.bPrvMono							' 白黒印刷統一
-			.UseSmartPrint = Local.bPrvSmt							' スマート印刷
+			.UseSmartPrint = Local.PreviewSmooth							' スマート印刷
 			.PrintType = FarPoint.Win.Spread.PrintType.CellRange							' 印刷の種類
 			' The range is 1-based and the sheet is 0-based, so both ends are shifted and then
 			' clamped. A range of 1 to 100 on 40 rows prints rows 0 to 39.
-			.RowStart = CurrentRange.nStt - 1								' 印刷開始行
+			.RowStart = CurrentRange.StartPage - 1								' 印刷開始行
 			If .RowStart < 0 Then
 				.RowStart = 0
 			End If

@@ -301,7 +301,7 @@ Partial Module AppModule
                 bRetCma = True
             Case 74
                 qFld = "nAahChkS"
-                qRetNme = AccessRowExporter.Headers(nCla).qHstChkS
+                qRetNme = AccessRowExporter.Headers(nCla).HistoryFlagCountText
                 nRetKta = 0
                 bRetCma = True
             Case 75
@@ -312,11 +312,11 @@ Partial Module AppModule
                 '累計
                 qFld = "dAahSum"
                 qRetNme = AccessRowExporter.Headers(nCla).qHstSum
-                nRetKta = AccessRowExporter.Headers(nCla).nKtaAahSum
-                bRetCma = AccessRowExporter.Headers(nCla).bCmaAahSum
+                nRetKta = AccessRowExporter.Headers(nCla).SummaryTotalKey
+                bRetCma = AccessRowExporter.Headers(nCla).SummaryTotalComma
             Case 77
                 qFld = "qUpdDte"
-                qRetNme = AccessRowExporter.Headers(nCla).qUpd
+                qRetNme = AccessRowExporter.Headers(nCla).UpdateText
             Case 78
                 qFld = "qClpObo1"
                 qRetNme = "覚書入力"
@@ -331,25 +331,25 @@ Partial Module AppModule
                 bRetIme = AccessRowExporter.Headers(nCla).bImeXpdStr
             Case 81
                 qFld = "qClpXpdDte"
-                qRetNme = AccessRowExporter.Headers(nCla).qXpdDte
+                qRetNme = AccessRowExporter.Headers(nCla).ExpandDate
             Case 82
                 qFld = "qClpAahDte"
-                qRetNme = AccessRowExporter.Headers(nCla).qAahDte
+                qRetNme = AccessRowExporter.Headers(nCla).SummaryDateText
             Case 83
                 qFld = "qClpAahStr1"
-                qRetNme = AccessRowExporter.Headers(nCla).qAahStr1
+                qRetNme = AccessRowExporter.Headers(nCla).SummaryText1
                 bRetIme = AccessRowExporter.Headers(nCla).bImeAahStr1
             Case 84
                 qFld = "qClpAahStr2"
-                qRetNme = AccessRowExporter.Headers(nCla).qAahStr2
+                qRetNme = AccessRowExporter.Headers(nCla).SummaryText2
                 bRetIme = AccessRowExporter.Headers(nCla).bImeAahStr2
             Case 85
                 qFld = "qClpAahStr3"
-                qRetNme = AccessRowExporter.Headers(nCla).qAahStr3
+                qRetNme = AccessRowExporter.Headers(nCla).SummaryText3
                 bRetIme = AccessRowExporter.Headers(nCla).bImeAahStr3
             Case 86
                 qFld = "qClpAahStr4"
-                qRetNme = AccessRowExporter.Headers(nCla).qAahStr4
+                qRetNme = AccessRowExporter.Headers(nCla).SummaryText4
                 bRetIme = AccessRowExporter.Headers(nCla).bImeAahStr4
         End Select
 
@@ -368,7 +368,7 @@ Partial Module AppModule
         oRet = Nothing
         ' The control on MainWindow is shared, so the CodeType, CheckSumEnabled and Text set here
         ' stay on it after the call; clearing o below drops only the local reference.
-        o = MainWindow.BcdBcd1
+        o = MainWindow.BarCodeControl
 
         'バーコード種類
         Select Case nKnd
@@ -387,7 +387,7 @@ Partial Module AppModule
         Try
             ' Any exception here is ignored, and the image is drawn with whatever check digit
             ' setting the control already had.
-            o.CheckSumEnabled = AccessRowExporter.Ini.bChkBcdCD
+            o.CheckSumEnabled = AccessRowExporter.Ini.BarcodeCheckDigit
         Catch ex As Exception
 
         End Try
@@ -489,7 +489,7 @@ Partial Module AppModule
         Do
 
             Try
-                Using writer As New System.IO.StreamWriter(AccessRowExporter.Local.qFilDio, _
+                Using writer As New System.IO.StreamWriter(AccessRowExporter.Local.FilePath, _
                                                            False, _
                                                            System.Text.Encoding.GetEncoding("shift_jis"))
 
@@ -545,7 +545,7 @@ Partial Module AppModule
             Try
                 ' The whole file is read as Shift-JIS before anything is parsed; when b_ErrRetry
                 ' returns False the function returns False and the sheet is left as it was.
-                Using reader As New System.IO.StreamReader(AccessRowExporter.Local.qFilDio, System.Text.Encoding.GetEncoding("shift_jis"))
+                Using reader As New System.IO.StreamReader(AccessRowExporter.Local.FilePath, System.Text.Encoding.GetEncoding("shift_jis"))
                     '内容（文字列全体）を取得する
                     qClp = reader.ReadToEnd()
                 End Using
@@ -639,7 +639,7 @@ Partial Module AppModule
         qClp = ""
 
         'シートオブジェクトの取得
-        ctlSheetView = AboutWindow.XssAas1.ActiveSheet
+        ctlSheetView = AboutWindow.ResultSpread.ActiveSheet
 
         '項目名出力
         If (AccessRowExporter.Local.bAddHed = True) Then
@@ -702,7 +702,7 @@ Partial Module AppModule
         Do
 
             Try
-                Using writer As New System.IO.StreamWriter(AccessRowExporter.Local.qFilDio, _
+                Using writer As New System.IO.StreamWriter(AccessRowExporter.Local.FilePath, _
                                                            False, _
                                                            System.Text.Encoding.GetEncoding("shift_jis"))
 
@@ -742,7 +742,7 @@ Partial Module AppModule
 
         Do
             Try
-                Using reader As New System.IO.StreamReader(AccessRowExporter.Local.qFilDio, System.Text.Encoding.GetEncoding("shift_jis"))
+                Using reader As New System.IO.StreamReader(AccessRowExporter.Local.FilePath, System.Text.Encoding.GetEncoding("shift_jis"))
                     '内容（文字列全体）を取得する
                     qClp = reader.ReadToEnd()
                 End Using
@@ -819,7 +819,7 @@ Partial Module AppModule
             Return nRet
         End If
 
-        With AboutWindow.XssAas1.ActiveSheet
+        With AboutWindow.ResultSpread.ActiveSheet
             '
             For nRow = 0 To .RowCount - 1
                 '同じidz文字列があった場合

@@ -2,11 +2,11 @@ Public Class ItemLookupForm
 
     ''' <summary>
     ''' 85 matches the sheet's ColumnCount. Mode 2 here and mode 1 in aAas_Prp use the same key
-    ''' Local.qClpAasCW, so change them together.
+    ''' Local.ClipGroupWidth, so change them together.
     ''' </summary>
     Private Sub ItemLookupForm_Disposed(sender As Object, e As System.EventArgs) Handles Me.Disposed
         '列幅記録
-        aXss_ColWidFil(ResultSpread, 2, 85, Local.qClpAasCW)
+        aXss_ColWidFil(ResultSpread, 2, 85, Local.ClipGroupWidth)
     End Sub
 
     Private Sub ItemLookupForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -56,7 +56,7 @@ Public Class ItemLookupForm
 
         ' Any account kind other than "evr" or "sky" leaves bFlg1 False, so the main window is
         ' closed.
-        Select Case Account.qAcoKnd
+        Select Case Account.Kind
             Case "evr"
                 'すぐにグループ選択へ
                 bFlg1 = SelectGroupOnEvr()
@@ -71,7 +71,7 @@ Public Class ItemLookupForm
         End Select
 
         'グループ名をセット
-        MainWindow.LblGrp1.Text = o0GrpA(Account.nGrpNow).qGrp
+        MainWindow.GroupLabel.Text = o0GrpA(Account.nGrpNow).qGrp
 
         ' The group label is already set even when selection failed; the main window then closes
         ' with FlowState "abt".
@@ -110,7 +110,7 @@ Public Class ItemLookupForm
 
     Private Sub ResultSpread_CellDoubleClick(sender As Object, e As FarPoint.Win.Spread.CellClickEventArgs) Handles ResultSpread.CellDoubleClick
         '詳細画面へ
-        MainWindow.aAaa_Aaa("")
+        MainWindow.SetMode("")
     End Sub
 
     Private Sub ResultSpread_ColumnWidthChanged(sender As Object, e As FarPoint.Win.Spread.ColumnWidthChangedEventArgs) Handles ResultSpread.ColumnWidthChanged
@@ -122,7 +122,7 @@ Public Class ItemLookupForm
         ' Enter opens the same detail view as a double-click, with the same empty argument.
         If e.KeyCode = Keys.Enter Then
             'エンターキーを押した場合
-            MainWindow.aAaa_Aaa("")
+            MainWindow.SetMode("")
         End If
     End Sub
 
@@ -145,11 +145,11 @@ Public Class ItemLookupForm
         'アカウントの種類ごとに
         Dim bFlg1 As Boolean = False
 
-        Select Case Account.qAcoKnd
+        Select Case Account.Kind
             Case "evr"
-                bFlg1 = (Account.nEvrKnd = 0)
+                bFlg1 = (Account.EvrKind = 0)
             Case "sky"
-                bFlg1 = Not (Account.nSkyKnd = 1)
+                bFlg1 = Not (Account.SkyKind = 1)
         End Select
 
         ' This only ever disables. It runs after aAas_Prp in Load, so it can turn off a button
@@ -160,10 +160,10 @@ Public Class ItemLookupForm
         End If
 
         '一発検索の有無
-        QuickSearchGroup.Visible = FeatureFlags.bIpf
+        QuickSearchGroup.Visible = FeatureFlags.InputFile
 
         'バーコード照合の有無
-        BarcodeGroup.Visible = FeatureFlags.bBcd
+        BarcodeGroup.Visible = FeatureFlags.Barcode
 
     End Sub
 
@@ -187,10 +187,10 @@ Public Class ItemLookupForm
         aXss_RowAlternation(ResultSpread, SelectColor1, SelectColor2)
 
         'グループボタン 複数グループのみ有効
-        BtnGrp1.Enabled = (o1Max.nGrpS > 1)
+        BtnGrp1.Enabled = (o1Max.GroupLimit > 1)
 
         '列幅記録フラグ1
-        aXss_ColWidFil(ResultSpread, 1, 85, Local.qClpAasCW)
+        aXss_ColWidFil(ResultSpread, 1, 85, Local.ClipGroupWidth)
 
     End Sub
 

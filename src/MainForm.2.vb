@@ -307,7 +307,7 @@ Partial Class MainForm
             Dim Xss1 As FarPoint.Win.Spread.FpSpread = Txt1.Parent
             aXss_CelNow(Xss1, nCol, nRow)
             Select Case Xss1.Name
-                Case "XssAab1"
+                Case "MainSpread"
                     ' The cursor is moved to the key column (4 here, 2 for XssAah1) for the call,
                     ' then returned to its original column.
                     aXss_CelMve(Xss1, 4, nRow, True, False, False)
@@ -334,8 +334,8 @@ Partial Class MainForm
     Private Sub RunMoveSelection(ByVal qKnd As String)
         'クラス・群変更
         Dim nSel As Integer
-        If o1Max.nClaS > 1 Then
-            aZzc_IniSel()
+        If o1Max.ClaimLimit > 1 Then
+            ResetSelectionState()
             With Selection
                 .Kind = "claE"
                 .Display = "クラス"
@@ -343,7 +343,7 @@ Partial Class MainForm
                 ' to 1.
                 .Selected = o0GrpA(Account.nGrpNow).nCla
                 Select Case .Selected
-                    Case 1 To o1Max.nClaS
+                    Case 1 To o1Max.ClaimLimit
                     Case Else
                         .Selected = 1
                 End Select
@@ -356,10 +356,10 @@ Partial Class MainForm
                 nSel = .Selected
             End With
             ' Stored before the move screen opens, which reads the chosen class.
-            Master.nCla = nSel
+            Master.[Class] = nSel
         Else
             '１クラス運用
-            Master.nCla = 1
+            Master.[Class] = 1
         End If
         Select Case qKnd
             Case "mvh"
@@ -372,7 +372,7 @@ Partial Class MainForm
     End Sub
     Private Sub CreateNew()
         Dim bSch As Boolean = False
-        If SearchCurrent.qSql <> "" Then
+        If SearchCurrent.Sql <> "" Then
             bSch = True
         End If
         If ScheduleCurrent.Sql <> "" Then
@@ -526,7 +526,7 @@ Partial Class MainForm
         Dim nCla As Integer = o0GrpA(Account.nGrpNow).nCla
         ' A class of 0 is treated as class 1 when reading the header settings.
         If nCla = 0 Then nCla = 1
-        Select Case Headers(nCla).nHedSkd
+        Select Case Headers(nCla).HeaderSchedule
             Case 0
                 q0Msg = "事前お知らせ項目が設定されていません。" & vbCrLf & vbCrLf & _
                         "先に、「" & "項目設定" & "」で 事前お知らせ項目を設定してください。"
@@ -534,7 +534,7 @@ Partial Class MainForm
                 n0Dmy = MessageDialog.n_MsgBox(3, q0Msg, q0Ttl, 10, True)
             Case Else
                 Dim tmpMsg As String = ""
-                If SearchCurrent.qSql <> "" Then
+                If SearchCurrent.Sql <> "" Then
                     tmpMsg = "「条件検索」が実行されています。" & vbCrLf & vbCrLf & _
                              "「条件検索」を解除して、"
                 End If
@@ -558,7 +558,7 @@ Partial Class MainForm
                     With ScheduleCurrent
                         ' The header setting 1 to 12 picks the date column [nDte01] to [nDte12].
                         ' Any other value exits after the filters have already been reset.
-                        Select Case Headers(nCla).nHedSkd
+                        Select Case Headers(nCla).HeaderSchedule
                             Case 1
                                 qTodayItemName = "[nDte01]"
                             Case 2

@@ -6,9 +6,10 @@ Public Class MasterMoveForm
     Private Const z2FrmMsg As String = "　マスターの順序を変更できます。"
     Private Const z2FrmMinHei As Integer = 600
     Private Const z2FrmMinWid As Integer = 640
+    Private Const c1 As Integer = 1
     Dim n2Cla As Integer = 0
     Private Sub MasterMoveForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        n2Cla = Master.nCla
+        n2Cla = Master.[Class]
         ' A class number of zero is treated as class 1.
         If (n2Cla = cZ0) Then
             n2Cla = c1
@@ -231,8 +232,8 @@ Public Class MasterMoveForm
             If (UploadFile(True,
                              Account.SkyNumber,
                              ServerInfos(Account.SkyNumber).qFtpDat + Account.SkyAppName + "/",
-                             ServerInfos(Account.SkyNumber).qFtpLgi,
-                             ServerInfos(Account.SkyNumber).qFtpPwd,
+                             ServerInfos(Account.SkyNumber).FtpLogin,
+                             ServerInfos(Account.SkyNumber).FtpPassword,
                              q0FilNam,
                              .SkeletonFolder,
                              .SkeletonFolder + q0FilNam,

@@ -263,7 +263,7 @@ Public Class OneShotMailForm
 
       '----------------------------------------------------------------------------------------
 
-      Select Case Account.qAcoKnd
+      Select Case Account.Kind
          Case "evr"                          ' 雅蘭文庫
             ServerSendButton.Enabled = False
             ServerSendLabel.Visible = False
@@ -297,7 +297,7 @@ Public Class OneShotMailForm
       Dim q2Fil As String = ""
 
       ' A cancelled dialog leaves the cell as it was.
-      If Not b_DiaFilOpn(0, Local.qFolDio, "", q2Fil, False, "") Then Exit Sub
+      If Not b_DiaFilOpn(0, Local.FolderPath, "", q2Fil, False, "") Then Exit Sub
       Call aXss_SetTxt(MailGrid, 1, nRow, q2Fil)
    End Sub
 
@@ -318,18 +318,18 @@ Public Class OneShotMailForm
 
       With MailGrid
          .SuspendLayout()
-         aXss_SetTxt(MailGrid, 1, 7, Ini.qMlxMal)
-         aXss_SetTxt(MailGrid, 1, 8, Ini.qMlxNme)
-         aXss_SetTxt(MailGrid, 1, 9, Ini.qMlxTtl)
+         aXss_SetTxt(MailGrid, 1, 7, Ini.MailAddress)
+         aXss_SetTxt(MailGrid, 1, 8, Ini.MailName)
+         aXss_SetTxt(MailGrid, 1, 9, Ini.MailTitle)
 
-         aXss_SetTxt(MailGrid, 1, 11, Ini.qMlxSmtp)
+         aXss_SetTxt(MailGrid, 1, 11, Ini.MailSmtpServer)
          aXss_SetTxt(MailGrid, 1, 12, Ini.qMlxPort)
-         aXss_SetTxt(MailGrid, 1, 13, Ini.qMlxUsr)
-         aXss_SetTxt(MailGrid, 1, 14, Ini.qMlxPwd)
+         aXss_SetTxt(MailGrid, 1, 13, Ini.MailUser)
+         aXss_SetTxt(MailGrid, 1, 14, Ini.MailPassword)
          .ResumeLayout()
       End With
 
-      If Account.qAcoKnd = "sky" Then
+      If Account.Kind = "sky" Then
          ' If the quota lookup fails, the label is hidden.
          If SyncMailQuota(0, 0, nTot, nEnd, nIdx, "") Then
             ServerSendLabel.Text = q_Dte(-1, False, 11) & "  弊社サーバー一括送信： " & nTot.ToString & " / " & nEnd.ToString
@@ -340,7 +340,7 @@ Public Class OneShotMailForm
          ServerSendLabel.Visible = False
       End If
 
-      BodyTextBox.Text = Ini.qMlxBdy
+      BodyTextBox.Text = Ini.MailBody
 
    End Sub
 
@@ -412,7 +412,7 @@ Public Class OneShotMailForm
       With Headers(nCla)
          ' 0 means no mail column is set; otherwise the address column is 1 + nHedMal in the
          ' result sheet.
-         If .nHedMal = 0 Then
+         If .HeaderMail = 0 Then
             q0Msg = "「項目設定」で、メール項目が指定されていません。" & vbCrLf & vbCrLf &
                     "「項目設定」一般タブで、メール項目を指定してください。"
             q0Ttl = "■ メール項目未指定 ■"
@@ -474,22 +474,22 @@ Public Class OneShotMailForm
          End If
       End If
 
-      If FeatureFlags.bSir Then
-         If Ini.bChkMlxNme Then
-            If Local.bChkSirCop Then
+      If FeatureFlags.Signature Then
+         If Ini.MailNameEnabled Then
+            If Local.CopyTitleEnabled Then
                For nIdx = 1 To 3
                   Select Case nIdx
-                     Case 1 : q2Sir(nIdx) = Ini.qSirCop1
-                     Case 2 : q2Sir(nIdx) = Ini.qSirCop2
-                     Case 3 : q2Sir(nIdx) = Ini.qSirCop3
+                     Case 1 : q2Sir(nIdx) = Ini.CopyTitle1
+                     Case 2 : q2Sir(nIdx) = Ini.CopyTitle2
+                     Case 3 : q2Sir(nIdx) = Ini.CopyTitle3
                   End Select
                Next nIdx
             Else
                For nIdx = 1 To 3
                   Select Case nIdx
-                     Case 1 : q2Sir(nIdx) = Ini.qSirPer1
-                     Case 2 : q2Sir(nIdx) = Ini.qSirPer2
-                     Case 3 : q2Sir(nIdx) = Ini.qSirPer3
+                     Case 1 : q2Sir(nIdx) = Ini.PersonTitle1
+                     Case 2 : q2Sir(nIdx) = Ini.PersonTitle2
+                     Case 3 : q2Sir(nIdx) = Ini.PersonTitle3
                   End Select
                Next nIdx
             End If
@@ -505,7 +505,7 @@ Public Class OneShotMailForm
 
             ' Lets the window repaint and respond once every 10 rows, e.g. at rows 10, 20 and 30.
             If nRow Mod 10 = 0 Then a_DoEvents()   ' 10件に１度
-            q0Mal = qXss_GetTxt(.ResultSpread, 1 + Headers(nCla).nHedMal, nRow)   ' メールアドレス
+            q0Mal = qXss_GetTxt(.ResultSpread, 1 + Headers(nCla).HeaderMail, nRow)   ' メールアドレス
             ' Rows with a missing or invalid address are skipped silently and are not counted as
             ' errors.
             If Not b_MailChk(q0Mal) Then Continue For   ' アドレス漏れor存在しない ⇒ 何もせず次へ
@@ -513,23 +513,23 @@ Public Class OneShotMailForm
             '-------------------------------------------------------------------------------------------
             q2Ccw = ""                          ' 本文（Cc_word用）
 
-            ' The name block depends on Ini.bChkMlxNme, not on a value read from the grid here.
-            If Ini.bChkMlxNme Then
+            ' The name block depends on Ini.MailNameEnabled, not on a value read from the grid here.
+            If Ini.MailNameEnabled Then
                ' Worked example: names A and B with suffixes s1 and s2 give CRLF, "As1" CRLF,
                ' "Bs2" CRLF, CRLF, then the body. An empty name drops its line along with its
                ' suffix.
                q2Ccw = vbCrLf
                '-----------------------------------------------------------<挨拶文の生成>
-               If Headers(nCla).nHedNme1 > 0 Then
-                  q1Nme = qXss_GetTxt(.ResultSpread, 1 + Headers(nCla).nHedNme1, nRow)
+               If Headers(nCla).HeaderName1 > 0 Then
+                  q1Nme = qXss_GetTxt(.ResultSpread, 1 + Headers(nCla).HeaderName1, nRow)
                   If q1Nme <> "" Then q2Ccw += q1Nme & q2Sir(1) & vbCrLf
                End If
-               If Headers(nCla).nHedNme2 > 0 Then
-                  q1Nme = qXss_GetTxt(.ResultSpread, 1 + Headers(nCla).nHedNme2, nRow)
+               If Headers(nCla).HeaderName2 > 0 Then
+                  q1Nme = qXss_GetTxt(.ResultSpread, 1 + Headers(nCla).HeaderName2, nRow)
                   If q1Nme <> "" Then q2Ccw += q1Nme & q2Sir(2) & vbCrLf
                End If
-               If Headers(nCla).nHedNme3 > 0 Then
-                  q1Nme = qXss_GetTxt(.ResultSpread, 1 + Headers(nCla).nHedNme3, nRow)
+               If Headers(nCla).HeaderName3 > 0 Then
+                  q1Nme = qXss_GetTxt(.ResultSpread, 1 + Headers(nCla).HeaderName3, nRow)
                   If q1Nme <> "" Then q2Ccw += q1Nme & q2Sir(3) & vbCrLf
                End If
                q2Ccw += vbCrLf
@@ -568,7 +568,7 @@ RtnSndMlA:
 
       b2Chg = False                             ' 変更を保存し終わった
 
-      If Ini.bChkDiaFin Then
+      If Ini.DialogFinishEnabled Then
          q0Msg = "送信しました。"
          q0Ttl = "■ 一発メール ■"
          n0Dmy = MessageBoxes.n_MsgBox(1, q0Msg, q0Ttl, 10, True)

@@ -252,9 +252,9 @@ Public Class PdfManagerForm
         Dim sPdfPth As String = ""
 
         ' ダイアログ選択
-        Static qFolDio As String = AccessRowExporter.Local.qFolDio
+        Static qFolDio As String = AccessRowExporter.Local.FolderPath
         ' A Static local keeps its value between calls. It starts from
-        ' AccessRowExporter.Local.qFolDio, and after that it follows the last folder a PDF was
+        ' AccessRowExporter.Local.FolderPath, and after that it follows the last folder a PDF was
         ' picked from.
         If Not AppHelpers.b_DiaFilOpn(31, qFolDio, sPdfPth, sPdfPth, False, "") Then Exit Sub
 
@@ -394,7 +394,7 @@ Public Class PdfManagerForm
         End With
 
         ' ファイル名
-        s0FilNme = AppModule.Account.qFolPdf & sCoSerial & "_" & sSerial & ".pdf"
+        s0FilNme = AppModule.Account.PdfFolder & sCoSerial & "_" & sSerial & ".pdf"
 
         Return s0FilNme
 
@@ -416,7 +416,7 @@ Public Class PdfManagerForm
         End With
 
         ' ファイル名
-        s0FilNme = AppModule.Account.qFolPdf & sCoSerial & "_p.tsv"
+        s0FilNme = AppModule.Account.PdfFolder & sCoSerial & "_p.tsv"
 
         Return s0FilNme
 

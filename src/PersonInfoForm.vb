@@ -5,7 +5,7 @@ Public Class PersonInfoForm
     Private WithEvents oDataModel1 As DefaultSheetDataModel
 
     Private Sub PersonInfoForm_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
-        Call SpreadHelper.aXss_ColWidFil(MainSpread, 2, 9, AccessRowExporter.Local.qClpAabCW)
+        Call SpreadHelper.aXss_ColWidFil(MainSpread, 2, 9, AccessRowExporter.Local.ClipBarcodeWidth)
     End Sub
 
     Private Sub PersonInfoForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
@@ -168,9 +168,9 @@ Public Class PersonInfoForm
 
             ' From here on, indexes are zero-based. Index 10 is the row that aAab_Btn handles as
             ' 11.
-            If AppModule.FeatureFlags.bMal = False Then .Rows(10).Visible = False
-            If AppModule.FeatureFlags.bMlx = False Then .Rows(11).Visible = False
-            If AppModule.FeatureFlags.bBrw = False Then .Rows(12).Visible = False
+            If AppModule.FeatureFlags.Mail = False Then .Rows(10).Visible = False
+            If AppModule.FeatureFlags.MailList = False Then .Rows(11).Visible = False
+            If AppModule.FeatureFlags.Browse = False Then .Rows(12).Visible = False
 
             '画像管理はmaxテーブルの件数を見て非表示にする
             If AppModule.o1Max.nImgS = 0 Then
@@ -182,7 +182,7 @@ Public Class PersonInfoForm
 
             If AppModule.FeatureFlags.bMap = False Then .Rows(18).Visible = False
 
-            If AppModule.FeatureFlags.bBcd = False Then .Rows(19).Visible = False
+            If AppModule.FeatureFlags.Barcode = False Then .Rows(19).Visible = False
 
         End With
     End Sub
@@ -239,7 +239,7 @@ Public Class PersonInfoForm
         End With
 
         ' Uses the same setting key as the mode-2 call in the Disposed handler.
-        Call SpreadHelper.aXss_ColWidFil(MainSpread, 1, 9, AccessRowExporter.Local.qClpAabCW)
+        Call SpreadHelper.aXss_ColWidFil(MainSpread, 1, 9, AccessRowExporter.Local.ClipBarcodeWidth)
 
         ' ClearPanel stays hidden unless the index is "x10", because the designer sets it
         ' invisible.

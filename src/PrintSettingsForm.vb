@@ -301,7 +301,7 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
         q0Msg = "現在表示の設定値に対して、外部の設定値ファイルから設定値を入力します。" & vbCrLf & vbCrLf & "（既存設定値は上書きされますので、ご注意ください）" & vbCrLf & vbCrLf & "よろしいですか？"
         q0Ttl = "■ 入力処理 ■"
         If My.Forms.MessageDialog.n_MsgBox(2, q0Msg, q0Ttl, 30, True) <> 1 Then Exit Sub
-        If Not b_DiaFilOpn(11, AccessRowExporter.Local.qFolDio, qFilNam, qFilImp, False, "") Then Exit Sub
+        If Not b_DiaFilOpn(11, AccessRowExporter.Local.FolderPath, qFilNam, qFilImp, False, "") Then Exit Sub
         '
         Do While Not (b_FilDioI(qFilImp, qEdt, nMode, qForm))
             If Not My.Forms.MessageDialog.b_ErrRetry(nMode, "ファイルエラー", qForm) Then Exit Sub
@@ -314,7 +314,7 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
         ' Pasting sets only text. The colour cells are repainted from their RGB text afterwards.
         aPrs_ClrPaint(-1)
         b2Chg = True
-        If AccessRowExporter.Ini.bChkDiaFin Then
+        If AccessRowExporter.Ini.DialogFinishEnabled Then
             q0Msg = "現在表示の設定値に対して、外部設定値を入力・反映しました。"
             q0Ttl = "■ 入力処理 ■"
             n0Dmy = My.Forms.MessageDialog.n_MsgBox(1, q0Msg, q0Ttl, 10, True)
@@ -336,13 +336,13 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
         q0Msg = "現在表示の設定値を、設定値ファイルとして出力します。" & vbCrLf & vbCrLf & "よろしいですか？"
         q0Ttl = "■ 出力処理 ■"
         If My.Forms.MessageDialog.n_MsgBox(2, q0Msg, q0Ttl, 30, True) <> 1 Then Exit Sub
-        If Not b_DiaFilSve(11, AccessRowExporter.Local.qFolDio, qFilNam, qFilImp, "") Then Exit Sub
+        If Not b_DiaFilSve(11, AccessRowExporter.Local.FolderPath, qFilNam, qFilImp, "") Then Exit Sub
         '
         Do While Not (b_FilDioO(qFilImp, qEdt, nMode, qForm))
             If Not My.Forms.MessageDialog.b_ErrRetry(nMode, "ファイルエラー", qForm) Then Exit Sub
         Loop
         '
-        If AccessRowExporter.Ini.bChkDiaFin Then
+        If AccessRowExporter.Ini.DialogFinishEnabled Then
             q0Msg = "現在表示の設定値を、設定値ファイルとして出力しました。" & vbCrLf & vbCrLf & "出力ファイル名： 「" & qFilImp & "」"
             q0Ttl = "■ 出力処理 ■"
             n0Dmy = My.Forms.MessageDialog.n_MsgBox(1, q0Msg, q0Ttl, 10, True)
@@ -468,11 +468,11 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
         '
         '   区分により編集を無効化
         '
-        Select Case AppModule.Account.qAcoKnd
+        Select Case AppModule.Account.Kind
             Case "evr"
-                b2EliF = (AppModule.Account.nEvrKnd = 0)
+                b2EliF = (AppModule.Account.EvrKind = 0)
             Case "sky"
-                b2EliF = (AppModule.Account.nSkyKnd <> 1)
+                b2EliF = (AppModule.Account.SkyKind <> 1)
         End Select
         If b2EliF = True Then
             BtnDioI.Enabled = False
@@ -484,7 +484,7 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
         With FormatSpread.ActiveSheet
             ' Zero-based row 90 is the one-based row 91 formatted below. It is shown only when the
             ' barcode option is on.
-            .Rows(90).Visible = AppModule.FeatureFlags.bBcd
+            .Rows(90).Visible = AppModule.FeatureFlags.Barcode
         End With
     End Sub
     '
@@ -607,7 +607,7 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
         Dim nRow As Integer = 0
         Dim qRowE As Double = 0
         '
-        qRowE = FormLauncher.AboutWindow.XssAas1.ActiveSheet.RowCount
+        qRowE = FormLauncher.AboutWindow.ResultSpread.ActiveSheet.RowCount
         '
         '   フォーム
         '
@@ -725,7 +725,7 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
     '   プレビュー
     '
     Private Sub aPrs_Prv()
-        Dim nRow As Integer = FormLauncher.AboutWindow.XssAas1.ActiveSheet.ActiveRowIndex + 1
+        Dim nRow As Integer = FormLauncher.AboutWindow.ResultSpread.ActiveSheet.ActiveRowIndex + 1
         '
         aPrs_SetPrf(True, n2Prf)
         aPrs_SetDat(AccessRowExporter.ParsedTempCache)
@@ -769,7 +769,7 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
         Call aPrs_SetPrf(False, FormatComboBox.SelectedIndex + 1)
         '
         b2Chg = True
-        If AccessRowExporter.Ini.bChkDiaFin Then
+        If AccessRowExporter.Ini.DialogFinishEnabled Then
             q0Msg = "現在表示の設定値を、既定の設定値にリセットしました。"
             q0Ttl = "■ リセット処理 ■"
             n0Dmy = My.Forms.MessageDialog.n_MsgBox(1, q0Msg, q0Ttl, 10, True)
@@ -785,7 +785,7 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
         ReDim q2ClpPrfA(21)
         aPrs_Ary(1, AccessRowExporter.CurrentPrs)
         '
-        With FormLauncher.AboutWindow.XssAas1.ActiveSheet
+        With FormLauncher.AboutWindow.ResultSpread.ActiveSheet
             ' The default range runs from the active row to the last row.
             aXss_SetTxt(PreviewSpread, 1, 1, .ActiveRowIndex + 1)
             aXss_SetTxt(PreviewSpread, 3, 1, .RowCount)
@@ -793,7 +793,7 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
         '
         With FormatComboBox
             '   選択欄
-            For nPrf = 1 To AppModule.o1Max.nPrfS
+            For nPrf = 1 To AppModule.o1Max.ProfileLimit
                 .Items.Add("書式" & nPrf.ToString)
             Next
             ' Going from -1 to 0 raises SelectedIndexChanged, which loads format 1 into the grid.
@@ -866,7 +866,7 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
             '   ［ﾌｧｲﾙ保存完了メッセージ］
             Call AppModule.LoadProfileNames()
             b2Chg = False
-            If AccessRowExporter.Ini.bChkDiaFin Then
+            If AccessRowExporter.Ini.DialogFinishEnabled Then
                 q0Msg = "保存しました。"
                 q0Ttl = "■ ファイル保存 ■"
                 n0Dmy = My.Forms.MessageDialog.n_MsgBox(1, q0Msg, q0Ttl, 10, True)
