@@ -1,0 +1,81 @@
+' Stand-in for System.Data.OleDb.OleDbCommand (Jet 4.0 OLE DB provider) over SQLite through
+' Mono.Data.Sqlite. The parameters are bound to the "?" marks by position, whatever their names, and
+' the Jet SQL that SQLite lacks is rewritten first (see q_JetSql).
+Imports System.Text.RegularExpressions
+Imports Mono.Data.Sqlite
+
+Namespace Global.System.Data.OleDb
+
+    Public Class OleDbCommand
+        Implements IDisposable
+
+        Public Property Connection As OleDbConnection
+        Public Property CommandText As String = ""
+        Public Property CommandType As CommandType = CommandType.Text
+        Public Property Transaction As OleDbTransaction
+        Public ReadOnly Property Parameters As New OleDbParameterCollection
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(ByVal qSql As String, ByVal oCon As OleDbConnection)
+            CommandText = qSql
+            Connection = oCon
+        End Sub
+
+        Public Function ExecuteNonQuery() As Integer
+            Using oCmd As SqliteCommand = oSqlCmd()
+                Return oCmd.ExecuteNonQuery()
+            End Using
+        End Function
+
+        ' Jet gives COUNT(...) as a Long, that is an Int32.
+        Public Function ExecuteScalar() As Object
+            Using oCmd As SqliteCommand = oSqlCmd()
+                Dim oVal As Object = oCmd.ExecuteScalar()
+                If TypeOf oVal Is Long AndAlso CLng(oVal) >= Integer.MinValue AndAlso CLng(oVal) <= Integer.MaxValue Then Return CInt(oVal)
+                Return oVal
+            End Using
+        End Function
+
+        Public Function ExecuteReader() As OleDbDataReader
+            Return New OleDbDataReader(Connection, oSqlCmd())
+        End Function
+
+        ' The command stays usable after Dispose, as the program reuses it.
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
+
+        ' A SQLite command for one execution, its parameters unnamed so that SQLite binds them in
+        ' order. A parameter without a value is refused, as Jet refuses it.
+        Friend Function oSqlCmd() As SqliteCommand
+            Dim oCmd As New SqliteCommand(q_JetSql(CommandText), Connection.oSqlOpn)
+            For Each oPrm As OleDbParameter In Parameters.oPrmLst
+                If oPrm.Value Is Nothing Then
+                    oCmd.Dispose()
+                    Throw New InvalidOperationException("No value given for one or more required parameters.")
+                End If
+                oCmd.Parameters.Add(New SqliteParameter With {.Value = oPrm.Value})
+            Next
+            Return oCmd
+        End Function
+
+        ' Outside string literals, Jet's "a MOD b" becomes "a % b". In a LIKE pattern, Jet's escapes
+        ' [%] [_] [[] become \% \_ [ with ESCAPE '\'.
+        Private Shared Function q_JetSql(ByVal qSql As String) As String
+            Return Regex.Replace(qSql, "(\bLIKE\s*)('(?:[^']|'')*')|'(?:[^']|'')*'|\bMOD\b",
+                Function(oMat As Match) As String
+                    If oMat.Groups(2).Success Then
+                        Dim qPtn As String = oMat.Groups(2).Value
+                        If qPtn.IndexOf("["c) < 0 Then Return oMat.Value
+                        qPtn = Regex.Replace(qPtn.Replace("\", "\\"), "\[([%_\[])\]", "\$1")
+                        Return oMat.Groups(1).Value & qPtn & " ESCAPE '\'"
+                    End If
+                    If oMat.Value.StartsWith("'") Then Return oMat.Value
+                    Return "%"
+                End Function, RegexOptions.IgnoreCase)
+        End Function
+
+    End Class
+
+End Namespace
