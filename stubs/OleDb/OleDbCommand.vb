@@ -60,15 +60,16 @@ Namespace Global.System.Data.OleDb
             Return oCmd
         End Function
 
-        ' Outside string literals, Jet's "a MOD b" becomes "a % b". In a LIKE pattern, Jet's escapes
-        ' [%] [_] [[] become \% \_ [ with ESCAPE '\'.
+        ' Outside string literals, Jet's "a MOD b" becomes "a % b". In a LIKE pattern, Jet's one-character
+        ' lists such as [%] [_] [[] [?] become that character, escaped with ESCAPE '\' where needed.
         Private Shared Function q_JetSql(ByVal qSql As String) As String
             Return Regex.Replace(qSql, "(\bLIKE\s*)('(?:[^']|'')*')|'(?:[^']|'')*'|\bMOD\b",
                 Function(oMat As Match) As String
                     If oMat.Groups(2).Success Then
                         Dim qPtn As String = oMat.Groups(2).Value
                         If qPtn.IndexOf("["c) < 0 Then Return oMat.Value
-                        qPtn = Regex.Replace(qPtn.Replace("\", "\\"), "\[([%_\[])\]", "\$1")
+                        qPtn = Regex.Replace(qPtn.Replace("\", "\\"), "\[([^\]])\]",
+                                             Function(oChr As Match) If("%_".Contains(oChr.Groups(1).Value), "\", "") & oChr.Groups(1).Value)
                         Return oMat.Groups(1).Value & qPtn & " ESCAPE '\'"
                     End If
                     If oMat.Value.StartsWith("'") Then Return oMat.Value
