@@ -7,7 +7,7 @@ Namespace Global.System.Data.OleDb
 
     Public Class OleDbDataAdapter
 
-        Public Property SelectCommand As OleDbCommand
+        Private ReadOnly SelectCommand As OleDbCommand
 
         Public Sub New(ByVal qSql As String, ByVal oCon As OleDbConnection)
             SelectCommand = New OleDbCommand(qSql, oCon)

@@ -4,7 +4,6 @@
 Namespace Global.System.Data.OleDb
 
     Public Class OleDbParameter
-        Public Property ParameterName As String = ""
         Public Property Value As Object
     End Class
 
@@ -13,7 +12,7 @@ Namespace Global.System.Data.OleDb
         Friend ReadOnly oPrmLst As New List(Of OleDbParameter)
 
         Public Function AddWithValue(ByVal qName As String, ByVal oValue As Object) As OleDbParameter
-            Dim oPrm As New OleDbParameter With {.ParameterName = qName, .Value = oValue}
+            Dim oPrm As New OleDbParameter With {.Value = oValue}
             oPrmLst.Add(oPrm)
             Return oPrm
         End Function
@@ -21,12 +20,6 @@ Namespace Global.System.Data.OleDb
         Public Sub Clear()
             oPrmLst.Clear()
         End Sub
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return oPrmLst.Count
-            End Get
-        End Property
 
     End Class
 
