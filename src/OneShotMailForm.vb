@@ -2,6 +2,7 @@ Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.Model
 Imports GrapeCity.Win.Spread
 
+Imports MessageBoxes = CustomerFiles.MessageDialog
 Imports System.IO
 
 ''' <summary>
