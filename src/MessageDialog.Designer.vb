@@ -48,12 +48,10 @@ Partial Class MessageDialog
         '
         'LblMsg1
         '
-        Me.LblMsg1.AutoSize = True
         Me.LblMsg1.Font = New System.Drawing.Font("メイリオ", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.LblMsg1.Location = New System.Drawing.Point(60, 16)
-        Me.LblMsg1.MaximumSize = New System.Drawing.Size(460, 0)
         Me.LblMsg1.Name = "LblMsg1"
-        Me.LblMsg1.Size = New System.Drawing.Size(22, 20)
+        Me.LblMsg1.Size = New System.Drawing.Size(460, 20)
         Me.LblMsg1.TabIndex = 1
         Me.LblMsg1.Text = "　"
         '

@@ -159,6 +159,8 @@ Public Class MessageDialog
 
         Me.Text = q2Ttl
         LblMsg1.Text = q2Msg
+        ' The label is sized from the measured text, wrapped at its width.
+        LblMsg1.Height = TextRenderer.MeasureText(q2Msg & " ", LblMsg1.Font, New Size(LblMsg1.Width, 0), TextFormatFlags.WordBreak).Height
 
         Select Case n2Knd
             Case 2

@@ -37,7 +37,7 @@ Partial Class zz4inp
         Me.LblMsg1.Font = New System.Drawing.Font("メイリオ", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.LblMsg1.Location = New System.Drawing.Point(16, 12)
         Me.LblMsg1.Name = "LblMsg1"
-        Me.LblMsg1.Size = New System.Drawing.Size(448, 120)
+        Me.LblMsg1.Size = New System.Drawing.Size(448, 156)
         Me.LblMsg1.TabIndex = 0
         Me.LblMsg1.Text = "　"
         Me.LblMsg1.AutoSize = False
@@ -45,7 +45,7 @@ Partial Class zz4inp
         'LblInp1
         '
         Me.LblInp1.Font = New System.Drawing.Font("メイリオ", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.LblInp1.Location = New System.Drawing.Point(16, 140)
+        Me.LblInp1.Location = New System.Drawing.Point(16, 176)
         Me.LblInp1.Name = "LblInp1"
         Me.LblInp1.Size = New System.Drawing.Size(448, 20)
         Me.LblInp1.TabIndex = 1
@@ -54,7 +54,7 @@ Partial Class zz4inp
         'TxtInp1
         '
         Me.TxtInp1.Font = New System.Drawing.Font("メイリオ", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.TxtInp1.Location = New System.Drawing.Point(16, 164)
+        Me.TxtInp1.Location = New System.Drawing.Point(16, 200)
         Me.TxtInp1.Name = "TxtInp1"
         Me.TxtInp1.Size = New System.Drawing.Size(448, 27)
         Me.TxtInp1.TabIndex = 2
@@ -62,7 +62,7 @@ Partial Class zz4inp
         'BtnEnt1
         '
         Me.BtnEnt1.Font = New System.Drawing.Font("メイリオ", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.BtnEnt1.Location = New System.Drawing.Point(256, 204)
+        Me.BtnEnt1.Location = New System.Drawing.Point(256, 240)
         Me.BtnEnt1.Name = "BtnEnt1"
         Me.BtnEnt1.Size = New System.Drawing.Size(100, 36)
         Me.BtnEnt1.TabIndex = 3
@@ -72,7 +72,7 @@ Partial Class zz4inp
         'BtnEsc1
         '
         Me.BtnEsc1.Font = New System.Drawing.Font("メイリオ", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.BtnEsc1.Location = New System.Drawing.Point(364, 204)
+        Me.BtnEsc1.Location = New System.Drawing.Point(364, 240)
         Me.BtnEsc1.Name = "BtnEsc1"
         Me.BtnEsc1.Size = New System.Drawing.Size(100, 36)
         Me.BtnEsc1.TabIndex = 4
@@ -83,7 +83,7 @@ Partial Class zz4inp
         '
         Me.StaStr1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.StatusLabel})
         Me.StaStr1.BackColor = System.Drawing.Color.DarkSlateGray
-        Me.StaStr1.Location = New System.Drawing.Point(0, 252)
+        Me.StaStr1.Location = New System.Drawing.Point(0, 288)
         Me.StaStr1.Name = "StaStr1"
         Me.StaStr1.Size = New System.Drawing.Size(480, 25)
         Me.StaStr1.SizingGrip = False
@@ -101,7 +101,7 @@ Partial Class zz4inp
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(480, 277)
+        Me.ClientSize = New System.Drawing.Size(480, 313)
         Me.Controls.Add(Me.LblMsg1)
         Me.Controls.Add(Me.LblInp1)
         Me.Controls.Add(Me.TxtInp1)
