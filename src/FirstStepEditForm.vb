@@ -51,11 +51,11 @@ Public Class FirstStepEditForm
         LblTtl1.Text = z1AppTtlEvr
         ApplyFormStyle(Me, StatusLabel, z2FrmTtl, z2FrmMsg)
         a_TolTip(HelpButton, "表示しているウインドウのヘルプを表示します", 500, 5000)
-        ' The edition chosen last time (kept in the registry) is the default button.
+        ' The edition chosen last time (kept in the registry) has the focus.
         If Account.EvrEdition = "lit" Then
-            Me.AcceptButton = BtnLit1
+            Me.ActiveControl = BtnLit1
         Else
-            Me.AcceptButton = BtnHyp1
+            Me.ActiveControl = BtnHyp1
         End If
     End Sub
     ''' <summary>
