@@ -1,3 +1,0 @@
-' Stand-in for the C1 library (see README.md): filled in by its own issue.
-Namespace C1
-End Namespace
