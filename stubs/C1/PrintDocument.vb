@@ -47,6 +47,15 @@ Namespace C1.C1Preview
     Public MustInherit Class RenderObject
         Public Property Bounds As RectangleF
         Friend MustOverride Sub Draw(ByVal g As Graphics)
+        Friend MustOverride Sub DrawPdf(ByVal g As PdfSharp.Drawing.XGraphics)
+        Protected Shared Function XClr(ByVal oClr As Color) As PdfSharp.Drawing.XColor
+            Return PdfSharp.Drawing.XColor.FromArgb(oClr.ToArgb)
+        End Function
+        Protected ReadOnly Property XBounds As PdfSharp.Drawing.XRect
+            Get
+                Return New PdfSharp.Drawing.XRect(Bounds.X, Bounds.Y, Bounds.Width, Bounds.Height)
+            End Get
+        End Property
     End Class
 
     Public Class RenderText
@@ -69,6 +78,12 @@ Namespace C1.C1Preview
                 g.DrawString(Text, oFnt, oBr, Bounds, oFmt)
             End Using
         End Sub
+        Friend Overrides Sub DrawPdf(ByVal g As PdfSharp.Drawing.XGraphics)
+            Dim oFnt As New PdfSharp.Drawing.XFont(FontName, FontSize * 25.4 / 72, CType(CInt(FontStyle), PdfSharp.Drawing.XFontStyleEx))
+            Dim nAl As Integer = CInt(Math.Log(CInt(Alignment), 2))
+            Dim oFmt As New PdfSharp.Drawing.XStringFormat With {.Alignment = CType(nAl Mod 4, PdfSharp.Drawing.XStringAlignment), .LineAlignment = CType(nAl \ 4, PdfSharp.Drawing.XLineAlignment)}
+            g.DrawString(Text, oFnt, New PdfSharp.Drawing.XSolidBrush(XClr(TextColor)), XBounds, oFmt)
+        End Sub
     End Class
 
     Public Class RenderRectangle
@@ -88,6 +103,10 @@ Namespace C1.C1Preview
                 End Using
             End If
         End Sub
+        Friend Overrides Sub DrawPdf(ByVal g As PdfSharp.Drawing.XGraphics)
+            If Not FillColor.IsEmpty Then g.DrawRectangle(New PdfSharp.Drawing.XSolidBrush(XClr(FillColor)), XBounds)
+            If Not LineColor.IsEmpty AndAlso LineWidth > 0 Then g.DrawRectangle(New PdfSharp.Drawing.XPen(XClr(LineColor), LineWidth), XBounds)
+        End Sub
     End Class
 
     ''' <summary>A line from the top left to the bottom right corner of Bounds (Width/Height may be negative).</summary>
@@ -100,20 +119,31 @@ Namespace C1.C1Preview
                 g.DrawLine(oPen, Bounds.Left, Bounds.Top, Bounds.Left + Bounds.Width, Bounds.Top + Bounds.Height)
             End Using
         End Sub
+        Friend Overrides Sub DrawPdf(ByVal g As PdfSharp.Drawing.XGraphics)
+            g.DrawLine(New PdfSharp.Drawing.XPen(XClr(LineColor), LineWidth), Bounds.Left, Bounds.Top, Bounds.Left + Bounds.Width, Bounds.Top + Bounds.Height)
+        End Sub
     End Class
 
     Public Class RenderImage
         Inherits RenderObject
         Public Property Image As Image
         Public Property Stretch As Boolean
-        Friend Overrides Sub Draw(ByVal g As Graphics)
+        ''' <summary>Bounds, or with Stretch off the largest box of the image's proportions centred in it.</summary>
+        Private Function Fit() As RectangleF
             Dim oRct As RectangleF = Bounds
-            If Not Stretch Then
-                ' Keep the proportions, centred in the box.
-                Dim s As Single = Math.Min(oRct.Width / Image.Width, oRct.Height / Image.Height)
-                oRct = New RectangleF(oRct.X + (oRct.Width - Image.Width * s) / 2, oRct.Y + (oRct.Height - Image.Height * s) / 2, Image.Width * s, Image.Height * s)
-            End If
-            g.DrawImage(Image, oRct)
+            If Stretch Then Return oRct
+            Dim s As Single = Math.Min(oRct.Width / Image.Width, oRct.Height / Image.Height)
+            Return New RectangleF(oRct.X + (oRct.Width - Image.Width * s) / 2, oRct.Y + (oRct.Height - Image.Height * s) / 2, Image.Width * s, Image.Height * s)
+        End Function
+        Friend Overrides Sub Draw(ByVal g As Graphics)
+            g.DrawImage(Image, Fit())
+        End Sub
+        Friend Overrides Sub DrawPdf(ByVal g As PdfSharp.Drawing.XGraphics)
+            Dim oMs As New IO.MemoryStream
+            Image.Save(oMs, Imaging.ImageFormat.Png)
+            oMs.Position = 0
+            Dim oRct As RectangleF = Fit()
+            g.DrawImage(PdfSharp.Drawing.XImage.FromStream(oMs), oRct.X, oRct.Y, oRct.Width, oRct.Height)
         End Sub
     End Class
 
@@ -123,7 +153,7 @@ Namespace C1.C1Preview
         Public Property Height As Double
     End Class
 
-    Public Class C1PrintDocument
+    Partial Public Class C1PrintDocument
         Inherits Component
 
         ''' <summary>Raised by EndDoc, so that a preview showing the document draws it again.</summary>
@@ -177,8 +207,8 @@ Namespace C1.C1Preview
             Pages(nPge).Objects.Add(oObj)
         End Sub
 
-        Public Sub RenderDirectText(ByVal sX As Single, ByVal sY As Single, ByVal sWidth As Single, ByVal sHeight As Single, ByVal qText As String, ByVal oFont As Font, ByVal oColor As Color, ByVal eAlign As ContentAlignment)
-            RenderDirect(New RenderText With {.Bounds = New RectangleF(sX, sY, sWidth, sHeight), .Text = qText, .FontName = oFont.Name, .FontSize = oFont.SizeInPoints, .FontStyle = oFont.Style, .TextColor = oColor, .Alignment = eAlign})
+        Public Sub RenderDirectText(ByVal sX As Single, ByVal sY As Single, ByVal sWidth As Single, ByVal sHeight As Single, ByVal qText As String, ByVal qFontName As String, ByVal sPoints As Single, ByVal eStyle As FontStyle, ByVal oColor As Color, ByVal eAlign As ContentAlignment)
+            RenderDirect(New RenderText With {.Bounds = New RectangleF(sX, sY, sWidth, sHeight), .Text = qText, .FontName = qFontName, .FontSize = sPoints, .FontStyle = eStyle, .TextColor = oColor, .Alignment = eAlign})
         End Sub
 
         Public Sub RenderDirectRectangle(ByVal sX As Single, ByVal sY As Single, ByVal sWidth As Single, ByVal sHeight As Single, ByVal oLine As Color, ByVal sLineWidth As Single, ByVal oFill As Color)
