@@ -246,8 +246,20 @@ Namespace C1.C1Preview
                 AddHandler oDoc.PrintPage,
                     Sub(sender As Object, e As Printing.PrintPageEventArgs)
                         ' The graphics start at the printer's hard margin in 1/100 inch; the pages start at the paper's corner.
+                        ' Each page goes as a 200 dpi picture: Mono's printer graphics misplace aligned and measured text.
                         e.Graphics.TranslateTransform(-e.PageSettings.HardMarginX, -e.PageSettings.HardMarginY)
-                        If nPge < Pages.Count Then DrawPage(e.Graphics, nPge, 100.0! / 25.4!)
+                        If nPge < Pages.Count Then
+                            With Pages(nPge)
+                                Using oBmp As New Bitmap(CInt(.Width / 25.4 * 200), CInt(.Height / 25.4 * 200))
+                                    oBmp.SetResolution(200, 200)
+                                    Using g As Graphics = Graphics.FromImage(oBmp)
+                                        g.Clear(Color.White)
+                                        DrawPage(g, nPge, 200.0! / 25.4!)
+                                    End Using
+                                    e.Graphics.DrawImage(oBmp, 0.0!, 0.0!, CSng(.Width / 0.254), CSng(.Height / 0.254))
+                                End Using
+                            End With
+                        End If
                         nPge += 1
                         e.HasMorePages = nPge < Pages.Count
                     End Sub
