@@ -267,7 +267,7 @@ Namespace C1.Win.C1Ribbon
             mCaption.Text = Text
         End Sub
 
-        ''' <summary>Places the items in columns of up to three small ones; a large one or a separator takes a column.</summary>
+        ''' <summary>Places the items top to bottom in columns as high as the group; a separator takes a column of its own.</summary>
         Friend Sub LayoutItems(ByVal nHeight As Integer)
             Dim nX As Integer = 3, nY As Integer = 3, nColW As Integer = 0
             For Each oItem As RibbonItem In Items
@@ -278,12 +278,15 @@ Namespace C1.Win.C1Ribbon
                     Panel.Controls.Add(oView)
                 End If
                 If Not oItem.Visible Then Continue For
-                If nY + oView.Height > nHeight - 18 AndAlso nY > 3 Then
+                Dim bSep As Boolean = TypeOf oItem Is RibbonSeparator
+                If bSep Then oView.Height = nHeight - 24
+                If (nY + oView.Height > nHeight - 18 OrElse bSep) AndAlso nY > 3 Then
                     nX += nColW + 3 : nY = 3 : nColW = 0
                 End If
                 oView.Location = New Point(nX, nY)
                 nColW = Math.Max(nColW, oView.Width)
                 nY += oView.Height + 2
+                If bSep Then nY = nHeight
             Next
             Panel.Size = New Size(Math.Max(nX + nColW + 4, TextRenderer.MeasureText(Text, mCaption.Font).Width + 8), nHeight)
         End Sub
@@ -293,7 +296,7 @@ Namespace C1.Win.C1Ribbon
         Inherits RibbonItem
 
         Public ReadOnly Property Groups As RibbonCollection(Of RibbonGroup)
-        Friend ReadOnly Page As New TabPage With {.BackColor = Color.AliceBlue}
+        Friend ReadOnly Page As New TabPage With {.BackColor = Color.AliceBlue, .AutoScroll = True}
 
         Public Sub New()
             Groups = New RibbonCollection(Of RibbonGroup)(AddressOf Changed)
@@ -350,14 +353,15 @@ Namespace C1.Win.C1Ribbon
         Public Property VisualStyle As VisualStyle
         Private mQat As RibbonQat
         Private mInit As Boolean
-        Private ReadOnly mQatRow As New FlowLayoutPanel With {.Dock = DockStyle.Top, .Height = 26, .WrapContents = False}
+        ' The quick-access row sits at the right end of the tab headers' line.
+        Private ReadOnly mQatRow As New FlowLayoutPanel With {.AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink, .WrapContents = False, .Anchor = AnchorStyles.Top Or AnchorStyles.Right}
         Private ReadOnly mTabCtl As New TabControl With {.Dock = DockStyle.Fill}
 
         Public Sub New()
             Tabs = New RibbonCollection(Of RibbonTab)(AddressOf RibbonLayout)
             Dock = DockStyle.Top
-            Controls.Add(mTabCtl)
             Controls.Add(mQatRow)
+            Controls.Add(mTabCtl)
         End Sub
 
         Public Property QatHolder As RibbonQat
@@ -400,7 +404,7 @@ Namespace C1.Win.C1Ribbon
                 For Each oGrp As RibbonGroup In oTab.Groups
                     oGrp.Ribbon = Me
                     If oGrp.Panel.Parent IsNot oTab.Page Then oTab.Page.Controls.Add(oGrp.Panel)
-                    oGrp.LayoutItems(Math.Max(mTabCtl.DisplayRectangle.Height - 4, 60))
+                    oGrp.LayoutItems(Math.Max(mTabCtl.DisplayRectangle.Height - SystemInformation.HorizontalScrollBarHeight - 4, 60))
                     If Not oGrp.Visible Then Continue For
                     oGrp.Panel.Location = New Point(nX, 2)
                     nX += oGrp.Panel.Width + 3
@@ -416,9 +420,12 @@ Namespace C1.Win.C1Ribbon
                     mQatRow.Controls.Remove(oView)
                 Next
                 For Each oItem As RibbonItem In mQat.ItemLinks
-                    mQatRow.Controls.Add(oItem.NewView(True))
+                    Dim oView As Control = oItem.NewView(True)
+                    oView.Margin = Padding.Empty
+                    mQatRow.Controls.Add(oView)
                 Next
             End If
+            mQatRow.Location = New Point(Width - mQatRow.Width, 0)
         End Sub
 
         Protected Overrides Sub OnSizeChanged(ByVal e As EventArgs)
