@@ -1,6 +1,6 @@
 ' Stand-in for the C1 barcode control (C1.Win.BarCode.C1BarCode, C1.BarCode.CodeType). The encoding is
-' handed on to the ZXing.Net package; the Japanese postal code, which ZXing.Net lacks, is drawn plainly as
-' its text.
+' handed on to the ZXing.Net package; the Japanese postal customer code, which ZXing.Net lacks, is drawn
+' here as its four kinds of bars.
 
 Namespace C1.BarCode
     Public Enum CodeType
@@ -57,15 +57,7 @@ Namespace C1.Win.BarCode
         Public ReadOnly Property Image As Image
             Get
                 Dim oBmp As Bitmap
-                If mCodeType = C1.BarCode.CodeType.JapanesePostal Then
-                    Dim oSz As Size = TextRenderer.MeasureText(Text, Font)
-                    oBmp = New Bitmap(Math.Max(oSz.Width, 1), Math.Max(oSz.Height, 1))
-                    Using g As Graphics = Graphics.FromImage(oBmp)
-                        g.Clear(BackColor)
-                        TextRenderer.DrawText(g, Text, Font, Point.Empty, ForeColor)
-                    End Using
-                    Return oBmp
-                End If
+                If mCodeType = C1.BarCode.CodeType.JapanesePostal Then Return PostalImage()
                 Dim oMtx As ZXing.Common.BitMatrix = Nothing
                 Try
                     oMtx = Encode()
@@ -120,6 +112,44 @@ Namespace C1.Win.BarCode
             Dim oHints As New Dictionary(Of ZXing.EncodeHintType, Object) From {{ZXing.EncodeHintType.MARGIN, 0}}
             If eFmt = ZXing.BarcodeFormat.QR_CODE Then oHints.Add(ZXing.EncodeHintType.CHARACTER_SET, "UTF-8")
             Return New ZXing.MultiFormatWriter().encode(qTxt, eFmt, 0, 0, oHints)
+        End Function
+
+        ' Bars of each postal symbol: 1 long, 2 upper half, 3 lower half, 4 timing. Digits 0-9, then "-",
+        ' then the control codes CC1-CC8 (values 10-18).
+        Private Shared ReadOnly qPostBars() As String = {"144", "114", "132", "312", "123", "141", "321", "213", "231", "411",
+            "414", "324", "342", "234", "432", "243", "423", "441", "111"}
+
+        ''' <summary>The customer code: start, 20 symbols (letters as CC1-CC3 and a digit, CC4 fills), check, stop.</summary>
+        Private Function PostalImage() As Bitmap
+            Dim nSym As New List(Of Integer)
+            For Each c As Char In Text.ToUpperInvariant
+                Select Case c
+                    Case "0"c To "9"c : nSym.Add(AscW(c) - 48)
+                    Case "-"c : nSym.Add(10)
+                    Case "A"c To "Z"c
+                        Dim n As Integer = AscW(c) - 65
+                        nSym.Add(11 + n \ 10)
+                        nSym.Add(n Mod 10)
+                End Select
+            Next
+            If nSym.Count > 20 Then nSym.RemoveRange(20, nSym.Count - 20)
+            Do While nSym.Count < 20
+                nSym.Add(14)
+            Loop
+            nSym.Add((19 - nSym.Sum Mod 19) Mod 19)
+            Dim qBars As String = "13" & String.Concat(nSym.Select(Function(n) qPostBars(n))) & "31"
+            Dim nH As Integer = Math.Max(Height, 12), nQl As Integer = CInt(QuietZone.Left)
+            Dim oBmp As New Bitmap(qBars.Length * 4 + nQl + CInt(QuietZone.Right), nH)
+            Using g As Graphics = Graphics.FromImage(oBmp), oBr As New SolidBrush(ForeColor)
+                g.Clear(BackColor)
+                For i As Integer = 0 To qBars.Length - 1
+                    ' Long 0-100 %, upper 0-61 %, lower 39-100 %, timing 39-61 %.
+                    Dim sUp As Single = If(qBars(i) = "1"c Or qBars(i) = "2"c, 0, 0.39!)
+                    Dim sDown As Single = If(qBars(i) = "1"c Or qBars(i) = "3"c, 1, 0.61!)
+                    g.FillRectangle(oBr, nQl + i * 4, sUp * nH, 2, (sDown - sUp) * nH)
+                Next
+            End Using
+            Return oBmp
         End Function
 
         Private Shared Function Code39Check(ByVal qTxt As String) As String
