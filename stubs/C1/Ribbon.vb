@@ -280,6 +280,7 @@ Namespace C1.Win.C1Ribbon
                 If Not oItem.Visible Then Continue For
                 Dim bSep As Boolean = TypeOf oItem Is RibbonSeparator
                 If bSep Then oView.Height = nHeight - 24
+                If oView.Height > nHeight - 23 Then oView.Height = nHeight - 23
                 If (nY + oView.Height > nHeight - 18 OrElse bSep) AndAlso nY > 3 Then
                     nX += nColW + 3 : nY = 3 : nColW = 0
                 End If
@@ -353,15 +354,14 @@ Namespace C1.Win.C1Ribbon
         Public Property VisualStyle As VisualStyle
         Private mQat As RibbonQat
         Private mInit As Boolean
-        ' The quick-access row sits at the right end of the tab headers' line.
-        Private ReadOnly mQatRow As New FlowLayoutPanel With {.AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink, .WrapContents = False, .Anchor = AnchorStyles.Top Or AnchorStyles.Right}
+        Private ReadOnly mQatRow As New FlowLayoutPanel With {.Dock = DockStyle.Top, .Height = 24, .WrapContents = False}
         Private ReadOnly mTabCtl As New TabControl With {.Dock = DockStyle.Fill}
 
         Public Sub New()
             Tabs = New RibbonCollection(Of RibbonTab)(AddressOf RibbonLayout)
             Dock = DockStyle.Top
-            Controls.Add(mQatRow)
             Controls.Add(mTabCtl)
+            Controls.Add(mQatRow)
         End Sub
 
         Public Property QatHolder As RibbonQat
@@ -400,15 +400,9 @@ Namespace C1.Win.C1Ribbon
             For Each oTab As RibbonTab In Tabs
                 oTab.Ribbon = Me
                 If Not mTabCtl.TabPages.Contains(oTab.Page) Then mTabCtl.TabPages.Add(oTab.Page)
-                Dim nX As Integer = 2
-                For Each oGrp As RibbonGroup In oTab.Groups
-                    oGrp.Ribbon = Me
-                    If oGrp.Panel.Parent IsNot oTab.Page Then oTab.Page.Controls.Add(oGrp.Panel)
-                    oGrp.LayoutItems(Math.Max(mTabCtl.DisplayRectangle.Height - SystemInformation.HorizontalScrollBarHeight - 4, 60))
-                    If Not oGrp.Visible Then Continue For
-                    oGrp.Panel.Location = New Point(nX, 2)
-                    nX += oGrp.Panel.Width + 3
-                Next
+                ' Groups wider than the page scroll sideways, and then leave room for the scroll bar.
+                Dim nH As Integer = Height - mQatRow.Height - 34
+                If LayoutTab(oTab, nH) > Width - 8 Then LayoutTab(oTab, nH - SystemInformation.HorizontalScrollBarHeight)
             Next
             For Each oPage As TabPage In mTabCtl.TabPages.Cast(Of TabPage).ToList
                 If Not Tabs.Any(Function(t) t.Page Is oPage) Then mTabCtl.TabPages.Remove(oPage)
@@ -425,8 +419,21 @@ Namespace C1.Win.C1Ribbon
                     mQatRow.Controls.Add(oView)
                 Next
             End If
-            mQatRow.Location = New Point(Width - mQatRow.Width, 0)
         End Sub
+
+        ''' <summary>Lays the groups of a tab side by side at height nHeight; gives the width they take.</summary>
+        Private Function LayoutTab(ByVal oTab As RibbonTab, ByVal nHeight As Integer) As Integer
+            Dim nX As Integer = 2
+            For Each oGrp As RibbonGroup In oTab.Groups
+                oGrp.Ribbon = Me
+                If oGrp.Panel.Parent IsNot oTab.Page Then oTab.Page.Controls.Add(oGrp.Panel)
+                oGrp.LayoutItems(Math.Max(nHeight, 60))
+                If Not oGrp.Visible Then Continue For
+                oGrp.Panel.Location = New Point(nX + oTab.Page.AutoScrollPosition.X, 2)
+                nX += oGrp.Panel.Width + 3
+            Next
+            Return nX
+        End Function
 
         Protected Overrides Sub OnSizeChanged(ByVal e As EventArgs)
             MyBase.OnSizeChanged(e)
