@@ -44,6 +44,8 @@ Public Module PrintPreviewHelpers
             If Not bPaperCtl Then
                 Try
                     With New System.Drawing.Printing.PrinterSettings().DefaultPageSettings
+                        ' 種類の分からない用紙（Custom）は印刷時に合わせられないので書式の用紙
+                        If .PaperSize.Kind = Printing.PaperKind.Custom Then Exit Try
                         oXpd.PageLayout.PageSettings.PaperKind = .PaperSize.Kind
                         oXpd.PageLayout.PageSettings.PaperWidth = .PaperSize.Width * 0.254
                         oXpd.PageLayout.PageSettings.PaperHeight = .PaperSize.Height * 0.254
