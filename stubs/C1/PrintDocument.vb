@@ -238,6 +238,7 @@ Namespace C1.C1Preview
         ''' <summary>Prints every page on the printer that oSettings names, with its copies and paper.</summary>
         Public Sub Print(ByVal oSettings As Printing.PrinterSettings, ByVal bShowProgress As Boolean)
             Dim nPge As Integer = 0
+            If Pages.Count = 0 Then Return
             Using oDoc As New Printing.PrintDocument
                 oDoc.PrinterSettings = oSettings
                 oDoc.DefaultPageSettings = oSettings.DefaultPageSettings
