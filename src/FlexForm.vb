@@ -145,8 +145,6 @@ Public Class FlexForm
         If nRowS > 0 Then
             qClp = qXss_GetClp(AboutWindow.ResultSpread, 2, 1, z2ColS, nRowS, False)
             aXss_SetClp(FlexGrid, 2, 1, z2ColS, nRowS, qClp, False, True)
-            ' The list's current row starts ticked.
-            aXss_SetChk(FlexGrid, z2ColChk, oAas.ActiveRowIndex + 1, True)
             aXss_CelMve(FlexGrid, z2ColChk, oAas.ActiveRowIndex + 1, True, False, False)
         End If
         FlexGrid.ResumeLayout()
