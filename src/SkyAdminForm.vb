@@ -27,9 +27,10 @@ Public Class SkyAdminForm
         Me.Cursor = Cursors.WaitCursor
         ' スカイ管理開始; without it nothing may be edited.
         b2Mnt = SkyManager.UpdateSkyInfo(1, Account.SkyAppName, qSkx_SkyFil())
-        If b2Mnt Then b2Mnt = bSkx_SetCon()
+        Dim bSet As Boolean = b2Mnt AndAlso bSkx_SetCon()
         Me.Cursor = Cursors.Default
-        If Not b2Mnt Then Me.Close()
+        ' Closing also ends the maintenance when it was started.
+        If Not bSet Then Me.Close()
     End Sub
 
     Private Sub SkyAdminForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
