@@ -49,7 +49,10 @@ Public Class SkyStatusForm
             Exit Sub
         End If
 
+        ' Every PC row ends with CRLF; the last one would count as an empty row.
+        If qClpSnd.EndsWith(vbCrLf) Then qClpSnd = qClpSnd.Substring(0, qClpSnd.Length - 2)
         a_ClpAryRow(qClpSnd, nRowS, qRowA)
+        If qClpSnd = "" Then nRowS = 0
         With PcGrid
             .SuspendLayout()
             .ActiveSheet.RowCount = nRowS
