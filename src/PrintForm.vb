@@ -14,6 +14,12 @@ Public Class PrintForm
 
     Private Sub PrintForm_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         a_FrmCtr(Me, False)
+        ' The work runs once the dialog's message loop is going, so the Close at its end takes
+        ' effect (a Close from inside Shown leaves the modal form open on Mono).
+        Me.BeginInvoke(New MethodInvoker(AddressOf aPri_Prn))
+    End Sub
+
+    Private Sub aPri_Prn()
         Me.Refresh()
 
         PrintLayout.PrintAndCheckPages(PreviewControl, PreviewDocument)
@@ -25,6 +31,7 @@ Public Class PrintForm
         End If
 
         Me.Cursor = Cursors.Default
-        Me.Close()
+        ' Ends ShowDialog; after the printer's status window a plain Close is not enough on Mono.
+        Me.DialogResult = DialogResult.OK
     End Sub
 End Class

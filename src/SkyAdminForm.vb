@@ -30,7 +30,7 @@ Public Class SkyAdminForm
         Dim bSet As Boolean = b2Mnt AndAlso bSkx_SetCon()
         Me.Cursor = Cursors.Default
         ' Closing also ends the maintenance when it was started.
-        If Not bSet Then Me.Close()
+        If Not bSet Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
     End Sub
 
     Private Sub SkyAdminForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
