@@ -362,6 +362,7 @@ Namespace FarPoint.Win.Spread.CellType
         Public Property Text As String = ""
         Public Property TextAlign As ButtonTextAlign
         Public Property Picture As Image
+        Public Property ButtonColor2 As Color
 
         Friend Overrides ReadOnly Property HasEditor As Boolean
             Get

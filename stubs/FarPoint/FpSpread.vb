@@ -334,6 +334,15 @@ Namespace FarPoint.Win.Spread
             If oEditor IsNot Nothing Then oEditor.Bounds = EditorBounds()
         End Sub
 
+        ''' <summary>Visible columns in screen order: frozen ones first, then from the scroll position.</summary>
+        Private Function ColumnOrder() As List(Of Integer)
+            Dim s = Sheet()
+            Dim nFrozen = Math.Min(s.FrozenColumnCount, s.ColumnCount)
+            Dim oRet = Enumerable.Range(0, nFrozen).ToList
+            oRet.AddRange(Enumerable.Range(Math.Max(nLeftCol, nFrozen), Math.Max(0, s.ColumnCount - Math.Max(nLeftCol, nFrozen))))
+            Return oRet.Where(Function(c) s.oCols(c).Visible).ToList
+        End Function
+
         Private Function FullRows() As Integer
             Dim s = Sheet(), y = HeaderHeight(), n = 0
             For r As Integer = nTopRow To s.RowCount - 1
@@ -348,13 +357,14 @@ Namespace FarPoint.Win.Spread
         ''' <summary>The screen rectangle of a cell (spans included), or Empty when it is scrolled away.</summary>
         Friend Function CellBounds(nRow As Integer, nCol As Integer) As Rectangle
             Dim s = Sheet()
-            If nRow < nTopRow OrElse nCol < nLeftCol OrElse nRow >= s.RowCount OrElse nCol >= s.ColumnCount Then Return Rectangle.Empty
+            Dim oOrder = ColumnOrder()
+            If nRow < nTopRow OrElse Not oOrder.Contains(nCol) OrElse nRow >= s.RowCount Then Return Rectangle.Empty
             Dim y = HeaderHeight(), x = HeaderWidth()
             For r As Integer = nTopRow To nRow - 1
                 If s.oRows(r).Visible Then y += CInt(s.oRows(r).Size)
             Next
-            For c As Integer = nLeftCol To nCol - 1
-                If s.oCols(c).Visible Then x += CInt(s.oCols(c).Size)
+            For Each c In oOrder.TakeWhile(Function(n) n <> nCol)
+                x += CInt(s.oCols(c).Size)
             Next
             Dim d = s.oData.Data(nRow, nCol, False)
             Dim nRS = If(d Is Nothing, 1, d.RowSpan), nCS = If(d Is Nothing, 1, d.ColumnSpan)
@@ -383,8 +393,7 @@ Namespace FarPoint.Win.Spread
             If Not v.Contains(pt) Then Return HitArea.None
             Dim hh = HeaderHeight(), hw = HeaderWidth()
             Dim x = hw
-            For c As Integer = nLeftCol To s.ColumnCount - 1
-                If Not s.oCols(c).Visible Then Continue For
+            For Each c In ColumnOrder()
                 x += CInt(s.oCols(c).Size)
                 If pt.X < x Then nCol = c : Exit For
             Next
@@ -428,14 +437,25 @@ Namespace FarPoint.Win.Spread
                 End If
             End If
             If nCol >= 0 AndAlso nCol < s.ColumnCount Then
-                If nCol < nLeftCol Then nLeftCol = nCol
-                Do While nLeftCol < nCol AndAlso CellBounds(nRow.Clamp(0, s.RowCount - 1), nCol).Right > ViewRect().Width
-                    nLeftCol += 1
-                Loop
+                If nCol >= s.FrozenColumnCount Then
+                    If nCol < nLeftCol OrElse nLeftCol < s.FrozenColumnCount Then nLeftCol = Math.Max(s.FrozenColumnCount, Math.Min(nCol, nLeftCol))
+                    Do While nLeftCol < nCol AndAlso ColumnRight(nCol) > ViewRect().Width
+                        nLeftCol += 1
+                    Loop
+                End If
             End If
             UpdateScrollBars()
             Invalidate()
         End Sub
+
+        Private Function ColumnRight(nCol As Integer) As Integer
+            Dim x = HeaderWidth()
+            For Each c In ColumnOrder()
+                x += CInt(Sheet().oCols(c).Size)
+                If c = nCol Then Return x
+            Next
+            Return Integer.MaxValue
+        End Function
 
         ' ================= drawing =================
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
@@ -451,8 +471,7 @@ Namespace FarPoint.Win.Spread
                 If y >= v.Height Then Exit For
             Next
             Dim x = HeaderWidth()
-            For c As Integer = nLeftCol To s.ColumnCount - 1
-                If Not s.oCols(c).Visible Then Continue For
+            For Each c In ColumnOrder()
                 oColsShown.Add(c) : x += CInt(s.oCols(c).Size)
                 If x >= v.Width Then Exit For
             Next
@@ -465,8 +484,11 @@ Namespace FarPoint.Win.Spread
         ''' <summary>Draws the given rows and columns (with headers) at the origin; used on screen and in print.</summary>
         Friend Sub PaintSheet(g As Graphics, s As SheetView, oRowList As List(Of Integer), oColList As List(Of Integer),
                               bColHead As Boolean, bRowHead As Boolean, bScreen As Boolean, bColor As Boolean, k As Single)
-            Dim oHeadBack = If(Skin IsNot Nothing, Skin.HeaderBack, SystemColors.Control)
-            Dim oGrid = Color.LightGray
+            Dim oHeadBack = If(Not s.ColumnHeader.DefaultStyle.BackColor.IsEmpty, s.ColumnHeader.DefaultStyle.BackColor,
+                               If(Skin IsNot Nothing, Skin.HeaderBack, SystemColors.Control))
+            Dim oHeadFore = If(s.ColumnHeader.DefaultStyle.ForeColor.IsEmpty, SystemColors.ControlText, s.ColumnHeader.DefaultStyle.ForeColor)
+            Dim oActiveHead = If(s.ActiveHeaderBackColor.IsEmpty, ControlPaint.Dark(oHeadBack, 0.05F), s.ActiveHeaderBackColor)
+            Dim oGrid = If(bColor, s.GridLineColor, Color.Gray)
             Dim hh = If(bColHead, s.ColumnHeader.oArea.oOwn.Where(Function(a) a.Visible).Sum(Function(a) CInt(a.Size * k)), 0)
             Dim hw = If(bRowHead, s.RowHeader.oArea.oOwn.Where(Function(a) a.Visible).Sum(Function(a) CInt(a.Size * k)), 0)
             Dim oFont As Font = If(bScreen, Font, New Font(Font.FontFamily, Font.Size * k))
@@ -511,7 +533,7 @@ Namespace FarPoint.Win.Spread
                         End If
                         If bScreen AndAlso (s.IsSelected(r, c) OrElse (s.OperationMode = SheetView.OperationModes.RowMode AndAlso r = s.nActiveRow)) _
                                 AndAlso Not (r = s.nActiveRow AndAlso c = s.nActiveCol AndAlso s.OperationMode <> SheetView.OperationModes.RowMode) Then
-                            Using b As New SolidBrush(Color.FromArgb(70, SystemColors.Highlight))
+                            Using b As New SolidBrush(Color.FromArgb(70, s.SelectionBackColor))
                                 g.FillRectangle(b, rc)
                             End Using
                         End If
@@ -540,8 +562,9 @@ Namespace FarPoint.Win.Spread
                             Else
                                 q = ""
                             End If
-                            PaintHeader(g, New Rectangle(xs(c), yh, fnW(c, nSpan), h), q, If(d IsNot Nothing AndAlso d.Font IsNot Nothing, d.Font, oFont), oHeadBack,
-                                        bScreen AndAlso c = s.nActiveCol)
+                            Dim oBack = If(d IsNot Nothing AndAlso Not d.BackColor.IsEmpty, d.BackColor, If(bScreen AndAlso c = s.nActiveCol, oActiveHead, oHeadBack))
+                            PaintHeader(g, New Rectangle(xs(c), yh, fnW(c, nSpan), h), q, If(d IsNot Nothing AndAlso d.Font IsNot Nothing, d.Font, oFont), oBack,
+                                        If(d IsNot Nothing AndAlso Not d.ForeColor.IsEmpty, d.ForeColor, oHeadFore))
                         Next
                         yh += h
                     Next
@@ -556,29 +579,32 @@ Namespace FarPoint.Win.Spread
                         For Each r In oRowList
                             Dim d = s.RowHeader.oArea.Data(r, hc, False)
                             Dim q = If(d IsNot Nothing AndAlso d.Value IsNot Nothing, d.Value.ToString, If(hc = s.RowHeader.ColumnCount - 1, CStr(r + 1), ""))
-                            PaintHeader(g, New Rectangle(xh, ys(r), w, CInt(s.oRows(r).Size * k)), q, oFont, oHeadBack, bScreen AndAlso r = s.nActiveRow)
+                            Dim oBack = If(d IsNot Nothing AndAlso Not d.BackColor.IsEmpty, d.BackColor, If(bScreen AndAlso r = s.nActiveRow, oActiveHead, oHeadBack))
+                            PaintHeader(g, New Rectangle(xh, ys(r), w, CInt(s.oRows(r).Size * k)), q, oFont, oBack,
+                                        If(d IsNot Nothing AndAlso Not d.ForeColor.IsEmpty, d.ForeColor, oHeadFore))
                         Next
                         xh += w
                     Next
                 End If
-                If bColHead AndAlso bRowHead Then PaintHeader(g, New Rectangle(0, 0, hw, hh), "", oFont, oHeadBack, False)
+                If bColHead AndAlso bRowHead Then PaintHeader(g, New Rectangle(0, 0, hw, hh), "", oFont,
+                    If(s.SheetCornerStyle.BackColor.IsEmpty, oHeadBack, s.SheetCornerStyle.BackColor), oHeadFore)
             End Using
             ' the active cell
             If bScreen AndAlso s.RowCount > 0 AndAlso s.ColumnCount > 0 AndAlso ys.ContainsKey(s.nActiveRow) AndAlso xs.ContainsKey(s.nActiveCol) Then
                 Dim rc = CellBounds(s.nActiveRow, s.nActiveCol)
                 If s.OperationMode = SheetView.OperationModes.RowMode Then rc = New Rectangle(hw, rc.Y, nRight - hw, rc.Height)
-                Using p As New Pen(If(Focused OrElse oEditor IsNot Nothing, Color.Black, Color.Gray), 2)
+                Using p As New Pen(If(Focused OrElse oEditor IsNot Nothing, s.ActiveCellColor, Color.Gray), 2)
                     g.DrawRectangle(p, rc.X + 1, rc.Y + 1, rc.Width - 2, rc.Height - 2)
                 End Using
             End If
         End Sub
 
-        Private Shared Sub PaintHeader(g As Graphics, rc As Rectangle, qText As String, oFont As Font, oBack As Color, bActive As Boolean)
-            Using b As New SolidBrush(If(bActive, ControlPaint.Dark(oBack, 0.05F), oBack))
+        Private Shared Sub PaintHeader(g As Graphics, rc As Rectangle, qText As String, oFont As Font, oBack As Color, oFore As Color)
+            Using b As New SolidBrush(oBack)
                 g.FillRectangle(b, rc)
             End Using
             ControlPaint.DrawBorder(g, rc, SystemColors.ControlDark, ButtonBorderStyle.Solid)
-            BaseCellType.DrawText(g, rc, qText, oFont, SystemColors.ControlText, CellHorizontalAlignment.Center, CellVerticalAlignment.Center, True)
+            BaseCellType.DrawText(g, rc, qText, oFont, oFore, CellHorizontalAlignment.Center, CellVerticalAlignment.Center, True)
         End Sub
 
         Private Shared Function ColumnLetter(c As Integer) As String
@@ -785,8 +811,7 @@ Namespace FarPoint.Win.Spread
         Private Function ResizeColumnAt(x As Integer) As Integer
             Dim s = Sheet()
             Dim xc = HeaderWidth()
-            For c As Integer = nLeftCol To s.ColumnCount - 1
-                If Not s.oCols(c).Visible Then Continue For
+            For Each c In ColumnOrder()
                 xc += CInt(s.oCols(c).Size)
                 If Math.Abs(x - xc) <= 3 AndAlso s.oCols(c).Resizable Then Return c
                 If xc > x + 3 Then Exit For

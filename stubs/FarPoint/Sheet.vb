@@ -7,6 +7,7 @@ Namespace FarPoint.Win.Spread
 
     Public Enum CellHorizontalAlignment
         General
+        [Default] = General
         Left
         Center
         Right
@@ -14,6 +15,7 @@ Namespace FarPoint.Win.Spread
 
     Public Enum CellVerticalAlignment
         General
+        [Default] = General
         Top
         Center
         Bottom
@@ -626,6 +628,12 @@ Namespace FarPoint.Win.Spread
         Public Property SheetName As String = "Sheet1"
         Public Property ReferenceStyle As ReferenceStyle
         Public Property GrayAreaBackColor As Color = Color.Gray
+        Public Property SelectionBackColor As Color = SystemColors.Highlight
+        Public Property GridLineColor As Color = Color.LightGray
+        Public Property ActiveHeaderBackColor As Color = Color.Empty
+        Public Property ActiveCellColor As Color = Color.Black
+        ''' <summary>Leading columns that stay in place when the sheet scrolls sideways.</summary>
+        Public Property FrozenColumnCount As Integer
         Public Property Protect As Boolean = True
         Public Property PrintInfo As New PrintInfo
         Public Property AutoGenerateColumns As Boolean = True
