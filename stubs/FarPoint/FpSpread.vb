@@ -175,6 +175,7 @@ Namespace FarPoint.Win.Spread
     ''' <summary>The grid control.</summary>
     Public Class FpSpread
         Inherits Control
+        Implements System.ComponentModel.ISupportInitialize
 
         Private ReadOnly oSheets As SheetViewCollection
         Private nActiveSheet As Integer
@@ -217,6 +218,12 @@ Namespace FarPoint.Win.Spread
             AddHandler oHBar.Scroll, Sub()
                                          nLeftCol = oHBar.Value : Invalidate()
                                      End Sub
+        End Sub
+
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+            SheetChanged(True)
         End Sub
 
         Public Property HorizontalScrollBarPolicy As ScrollBarPolicy
@@ -578,9 +585,14 @@ Namespace FarPoint.Win.Spread
                         Dim w = CInt(ah.Size * k)
                         For Each r In oRowList
                             Dim d = s.RowHeader.oArea.Data(r, hc, False)
+                            If oCovered.Contains(-(CLng(r) << 20 Or hc) - (1L << 40)) Then Continue For
+                            Dim nSpan = If(d Is Nothing, 1, d.RowSpan)
+                            For rr As Integer = r + 1 To r + nSpan - 1
+                                oCovered.Add(-(CLng(rr) << 20 Or hc) - (1L << 40))
+                            Next
                             Dim q = If(d IsNot Nothing AndAlso d.Value IsNot Nothing, d.Value.ToString, If(hc = s.RowHeader.ColumnCount - 1, CStr(r + 1), ""))
                             Dim oBack = If(d IsNot Nothing AndAlso Not d.BackColor.IsEmpty, d.BackColor, If(bScreen AndAlso r = s.nActiveRow, oActiveHead, oHeadBack))
-                            PaintHeader(g, New Rectangle(xh, ys(r), w, CInt(s.oRows(r).Size * k)), q, oFont, oBack,
+                            PaintHeader(g, New Rectangle(xh, ys(r), w, fnH(r, nSpan)), q, oFont, oBack,
                                         If(d IsNot Nothing AndAlso Not d.ForeColor.IsEmpty, d.ForeColor, oHeadFore))
                         Next
                         xh += w
@@ -897,7 +909,9 @@ Namespace FarPoint.Win.Spread
                 Case Keys.Down : Navigate(1, 0, bShift)
                 Case Keys.Left : Navigate(0, -1, bShift)
                 Case Keys.Right : Navigate(0, 1, bShift)
-                Case Keys.Enter : Navigate(If(bShift, -1, 1), 0, False)
+                Case Keys.Enter
+                    ' in a list (row mode) grid Enter is the forms' "open" key and stays put
+                    If s.OperationMode <> SheetView.OperationModes.RowMode Then Navigate(If(bShift, -1, 1), 0, False)
                 Case Keys.Tab : TabMove(bShift)
                 Case Keys.PageDown : Navigate(Math.Max(1, FullRows() - 1), 0, bShift)
                 Case Keys.PageUp : Navigate(-Math.Max(1, FullRows() - 1), 0, bShift)

@@ -1009,7 +1009,9 @@ Namespace FarPoint.Win.Spread
                 Dim t = BoundTable()
                 If t Is Nothing Then Return
                 For Each r In oRows
-                    r.Cells.Clear()
+                    For Each d In r.Cells.Values
+                        d.Value = Nothing
+                    Next
                 Next
                 RowCount = t.Rows.Count
                 If AutoGenerateColumns Then
