@@ -571,8 +571,10 @@ Public Module SpreadHelper
                         If TypeOf oTyp Is CheckBoxCellType Then
                             If Not TypeOf oVal Is Boolean Then .SetValue(nRow, nCol, bXss_GetChk(oXss, nCol + 1, nRow + 1))
                         ElseIf TypeOf oTyp Is ComboBoxCellType Then
-                            If oVal IsNot Nothing AndAlso Not CType(oTyp, ComboBoxCellType).Editable AndAlso
-                                    nXss_GetCboIdx(oXss, nCol + 1, nRow + 1) = 0 Then .SetValue(nRow, nCol, Nothing)
+                            With CType(oTyp, ComboBoxCellType)
+                                If oVal IsNot Nothing AndAlso Not .Editable AndAlso .Items.Length > 0 AndAlso
+                                        nXss_GetCboIdx(oXss, nCol + 1, nRow + 1) = 0 Then oXss.ActiveSheet.SetValue(nRow, nCol, Nothing)
+                            End With
                         End If
                     Next
                 Next

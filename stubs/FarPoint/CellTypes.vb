@@ -314,7 +314,7 @@ Namespace FarPoint.Win.Spread.CellType
         End Function
 
         Friend Function ValueOf(nIndex As Integer, qText As String) As Object
-            If nIndex < 0 Then Return If(Editable AndAlso EditorValue = EditorValue.String AndAlso qText <> "", qText, Nothing)
+            If nIndex < 0 Then Return If(EditorValue = EditorValue.String AndAlso qText <> "", qText, Nothing)
             Select Case EditorValue
                 Case EditorValue.Index : Return nIndex
                 Case EditorValue.ItemData : Return If(ItemData IsNot Nothing AndAlso nIndex < ItemData.Length, ItemData(nIndex), Nothing)
