@@ -37,16 +37,11 @@ Namespace FarPoint.Win
 
     ''' <summary>An image with how to draw it.</summary>
     Public Class Picture
-        Public Property Image As Image
-        Public Property Style As RenderStyle
-        Public Property TransparencyColor As Color
-        Public Property TransparencyTolerance As Integer
-        Public Property AlignHorz As HorizontalAlignment
-        Public Property AlignVert As VerticalAlignment
+        Public ReadOnly Property Image As Image
+        Public ReadOnly Property Style As RenderStyle
         Public Sub New(oImage As Image, eStyle As RenderStyle, oTransparency As Color, nTolerance As Integer,
                        eHorz As HorizontalAlignment, eVert As VerticalAlignment)
-            Image = oImage : Style = eStyle : TransparencyColor = oTransparency : TransparencyTolerance = nTolerance
-            AlignHorz = eHorz : AlignVert = eVert
+            Image = oImage : Style = eStyle
         End Sub
     End Class
 
@@ -152,7 +147,6 @@ Namespace FarPoint.Win.Spread.CellType
     Public Class TextCellType
         Inherits BaseCellType
         Public Property Multiline As Boolean
-        Public Property WordWrap As Boolean
         Public Property MaxLength As Integer = 32767
         Public Property PasswordChar As Char = ChrW(0)
         Public Property [ReadOnly] As Boolean
@@ -165,7 +159,7 @@ Namespace FarPoint.Win.Spread.CellType
 
         Friend Overrides Sub Paint(g As Graphics, r As Rectangle, oValue As Object, oFont As Font, oFore As Color,
                                    eH As CellHorizontalAlignment, eV As CellVerticalAlignment)
-            DrawText(g, r, Format(oValue), oFont, oFore, If(eH = CellHorizontalAlignment.General, CellHorizontalAlignment.Left, eH), eV, Multiline OrElse WordWrap)
+            DrawText(g, r, Format(oValue), oFont, oFore, If(eH = CellHorizontalAlignment.General, CellHorizontalAlignment.Left, eH), eV, Multiline)
         End Sub
 
         Friend Overrides Function CreateEditor(oValue As Object, oFont As Font) As Control
@@ -183,12 +177,10 @@ Namespace FarPoint.Win.Spread.CellType
         Inherits BaseCellType
         Public Property DecimalPlaces As Integer = 2
         Public Property ShowSeparator As Boolean
-        Public Property Separator As String = ","
         Public Property FixedPoint As Boolean = True
         Public Property MinimumValue As Double = -99999999999999.0
         Public Property MaximumValue As Double = 99999999999999.0
         Public Property SpinButton As Boolean
-        Public Property NegativeRed As Boolean
 
         Friend Overrides ReadOnly Property NaturalAlign As CellHorizontalAlignment
             Get
@@ -245,7 +237,6 @@ Namespace FarPoint.Win.Spread.CellType
     Public Class CheckBoxCellType
         Inherits BaseCellType
         Public Property Caption As String = ""
-        Public Property ThreeState As Boolean
 
         Friend Overrides ReadOnly Property HasEditor As Boolean
             Get
@@ -296,7 +287,6 @@ Namespace FarPoint.Win.Spread.CellType
         Public Property ButtonAlign As ButtonAlign = ButtonAlign.Right
         Public Property AcceptsArrowKeys As SuperEdit.AcceptsArrowKeys
         Public Property AllowEditorVerticalAlign As Boolean
-        Public Property ListWidth As Integer
 
         ''' <summary>The item index that a stored value stands for; -1 if none.</summary>
         Friend Function IndexOf(oValue As Object) As Integer

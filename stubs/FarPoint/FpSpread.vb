@@ -67,22 +67,6 @@ Namespace FarPoint.Win.Spread
 
     Public Class SelectionChangedEventArgs
         Inherits EventArgs
-        Public ReadOnly Property Range As CellRange
-        Public Sub New(oRange As CellRange)
-            Range = oRange
-        End Sub
-    End Class
-
-    Public Class LeaveCellEventArgs
-        Inherits EventArgs
-        Public ReadOnly Property Row As Integer
-        Public ReadOnly Property Column As Integer
-        Public ReadOnly Property NewRow As Integer
-        Public ReadOnly Property NewColumn As Integer
-        Public Property Cancel As Boolean
-        Public Sub New(nRow As Integer, nCol As Integer, nNewRow As Integer, nNewCol As Integer)
-            Row = nRow : Column = nCol : NewRow = nNewRow : NewColumn = nNewCol
-        End Sub
     End Class
 
     Public Class PrintPreviewShowingEventArgs
@@ -166,10 +150,6 @@ Namespace FarPoint.Win.Spread
         Public Property PrintType As PrintType
         Public Property RowStart As Integer
         Public Property RowEnd As Integer
-        Public Property ColStart As Integer
-        Public Property ColEnd As Integer
-        Public Property ShowColumnHeader As Boolean = True
-        Public Property ShowRowHeader As Boolean = True
     End Class
 
     ''' <summary>The grid control.</summary>
@@ -197,11 +177,9 @@ Namespace FarPoint.Win.Spread
         Public Event CellDoubleClick As EventHandler(Of CellClickEventArgs)
         Public Event EditModeOn As EventHandler
         Public Event EditModeOff As EventHandler
-        Public Event EditChange As EventHandler(Of EditorNotifyEventArgs)
         Public Event SubEditorOpening As EventHandler(Of SubEditorOpeningEventArgs)
         Public Event ColumnWidthChanged As EventHandler(Of ColumnWidthChangedEventArgs)
         Public Event SelectionChanged As EventHandler(Of SelectionChangedEventArgs)
-        Public Event LeaveCell As EventHandler(Of LeaveCellEventArgs)
         Public Event PrintPreviewShowing As EventHandler(Of PrintPreviewShowingEventArgs)
 
         Public Sub New()
@@ -240,7 +218,7 @@ Namespace FarPoint.Win.Spread
             End Get
         End Property
 
-        Public Property ActiveSheetIndex As Integer
+        Private Property ActiveSheetIndex As Integer
             Get
                 Return nActiveSheet
             End Get
@@ -268,21 +246,8 @@ Namespace FarPoint.Win.Spread
             End Get
         End Property
 
-        Public Property EditMode As Boolean
-            Get
-                Return oEditor IsNot Nothing
-            End Get
-            Set(v As Boolean)
-                If v Then StartEdit(Nothing) Else EndEdit(True)
-            End Set
-        End Property
-
         Public Sub StopCellEditing()
             EndEdit(True)
-        End Sub
-
-        Public Sub CancelCellEditing()
-            EndEdit(False)
         End Sub
 
         Friend Sub SheetChanged(bLayout As Boolean)
@@ -535,9 +500,6 @@ Namespace FarPoint.Win.Spread
                             ct.Paint(g, rc, s.GetValue(r, c), oCellFont, oFore, st.HAlign, st.VAlign)
                         End If
                         If bScreen AndAlso r = nButtonRow AndAlso c = nButtonCol Then ControlPaint.DrawBorder3D(g, rc, Border3DStyle.Sunken)
-                        If Not String.IsNullOrEmpty(st.Note) Then
-                            g.FillPolygon(Brushes.Red, {New Point(rc.Right - 6, rc.Y), New Point(rc.Right, rc.Y), New Point(rc.Right, rc.Y + 6)})
-                        End If
                         If bScreen AndAlso (s.IsSelected(r, c) OrElse (s.OperationMode = SheetView.OperationModes.RowMode AndAlso r = s.nActiveRow)) _
                                 AndAlso Not (r = s.nActiveRow AndAlso c = s.nActiveCol AndAlso s.OperationMode <> SheetView.OperationModes.RowMode) Then
                             Using b As New SolidBrush(Color.FromArgb(70, s.SelectionBackColor))
@@ -643,11 +605,6 @@ Namespace FarPoint.Win.Spread
             nRow = Math.Max(0, Math.Min(nRow, s.RowCount - 1))
             nCol = Math.Max(0, Math.Min(nCol, s.ColumnCount - 1))
             EndEdit(True)
-            If nRow <> s.nActiveRow OrElse nCol <> s.nActiveCol Then
-                Dim e As New LeaveCellEventArgs(s.nActiveRow, s.nActiveCol, nRow, nCol)
-                RaiseEvent LeaveCell(Me, e)
-                If e.Cancel Then Return False
-            End If
             s.nActiveRow = nRow : s.nActiveCol = nCol
             If Not bExtend Then nAnchorRow = nRow : nAnchorCol = nCol
             s.oSelections.Clear()
@@ -660,7 +617,7 @@ Namespace FarPoint.Win.Spread
                 End If
             End If
             ScrollTo(nRow, nCol, VerticalPosition.Nearest)
-            RaiseEvent SelectionChanged(Me, New SelectionChangedEventArgs(New CellRange(nRow, nCol, 1, 1)))
+            RaiseEvent SelectionChanged(Me, New SelectionChangedEventArgs)
             Return True
         End Function
 
@@ -701,7 +658,7 @@ Namespace FarPoint.Win.Spread
             Dim r = s.nActiveRow, c = s.nActiveCol
             Dim st = s.Style(r, c)
             Dim ct = TryCast(st.CellType, BaseCellType)
-            If ct Is Nothing OrElse Not ct.HasEditor OrElse (s.Protect AndAlso st.Locked.GetValueOrDefault) Then Return
+            If ct Is Nothing OrElse Not ct.HasEditor OrElse (st.Locked.GetValueOrDefault) Then Return
             ScrollTo(r, c, VerticalPosition.Nearest)
             nEditRow = r : nEditCol = c
             oEditor = ct.CreateEditor(s.GetValue(r, c), If(st.Font, Font))
@@ -715,7 +672,6 @@ Namespace FarPoint.Win.Spread
             If t IsNot Nothing Then
                 If qInitial IsNot Nothing Then t.Text = qInitial
                 t.SelectionStart = t.TextLength
-                AddHandler t.TextChanged, Sub() RaiseEvent EditChange(Me, New EditorNotifyEventArgs(nEditRow, nEditCol, oEditor))
             End If
             Invalidate()
             RaiseEvent EditModeOn(Me, EventArgs.Empty)
@@ -806,7 +762,7 @@ Namespace FarPoint.Win.Spread
                     If Not MoveActive(r, c, (ModifierKeys And Keys.Shift) = Keys.Shift) Then Return
                     bDragging = True
                     Dim st = s.Style(r, c)
-                    Dim bLocked = s.Protect AndAlso st.Locked.GetValueOrDefault
+                    Dim bLocked = st.Locked.GetValueOrDefault
                     If s.OperationMode = SheetView.OperationModes.ReadOnly OrElse s.OperationMode = SheetView.OperationModes.RowMode Then Return
                     If TypeOf st.CellType Is CheckBoxCellType Then
                         If Not bLocked Then ToggleCheck(r, c)
@@ -901,7 +857,7 @@ Namespace FarPoint.Win.Spread
             If e.Handled OrElse oSheets.Count = 0 Then Return
             Dim s = Sheet()
             Dim bShift = e.Shift
-            Dim bLocked = s.Protect AndAlso s.IsLocked(s.nActiveRow, s.nActiveCol)
+            Dim bLocked = s.IsLocked(s.nActiveRow, s.nActiveCol)
             Dim bEdit = s.OperationMode = SheetView.OperationModes.Normal
             e.Handled = True
             Select Case e.KeyCode
@@ -958,7 +914,7 @@ Namespace FarPoint.Win.Spread
             Dim s = Sheet(), rc = SelectedRange()
             For r As Integer = rc.Top To Math.Min(rc.Bottom, s.RowCount) - 1
                 For c As Integer = rc.Left To Math.Min(rc.Right, s.ColumnCount) - 1
-                    If Not (s.Protect AndAlso s.IsLocked(r, c)) AndAlso s.GetValue(r, c) IsNot Nothing Then s.SetValue(r, c, Nothing)
+                    If Not (s.IsLocked(r, c)) AndAlso s.GetValue(r, c) IsNot Nothing Then s.SetValue(r, c, Nothing)
                 Next
             Next
         End Sub
@@ -992,7 +948,7 @@ Namespace FarPoint.Win.Spread
                 Dim oParts = oLines(i).Split(ChrW(9))
                 For j As Integer = 0 To oParts.Length - 1
                     Dim r = s.nActiveRow + i, c = s.nActiveCol + j
-                    If r < s.RowCount AndAlso c < s.ColumnCount AndAlso Not (s.Protect AndAlso s.IsLocked(r, c)) Then s.SetText(r, c, oParts(j))
+                    If r < s.RowCount AndAlso c < s.ColumnCount AndAlso Not (s.IsLocked(r, c)) Then s.SetText(r, c, oParts(j))
                 Next
             Next
         End Sub
@@ -1024,7 +980,6 @@ Namespace FarPoint.Win.Spread
             Dim r0 = 0, r1 = s.RowCount - 1, c0 = 0, c1 = s.ColumnCount - 1
             If pi.PrintType = PrintType.CellRange Then
                 r0 = Math.Max(0, pi.RowStart) : r1 = Math.Min(r1, pi.RowEnd)
-                If pi.ColEnd > 0 Then c0 = Math.Max(0, pi.ColStart) : c1 = Math.Min(c1, pi.ColEnd)
             End If
             Dim oRowList = Enumerable.Range(r0, Math.Max(0, r1 - r0 + 1)).Where(Function(r) s.oRows(r).Visible).ToList
             Dim oColList = Enumerable.Range(c0, Math.Max(0, c1 - c0 + 1)).Where(Function(c) s.oCols(c).Visible).ToList
@@ -1038,8 +993,8 @@ Namespace FarPoint.Win.Spread
             AddHandler oDoc.PrintPage,
                 Sub(sender, e)
                     Dim b = e.MarginBounds
-                    Dim hw = If(pi.ShowRowHeader AndAlso s.RowHeader.Visible, s.RowHeader.oArea.oOwn.Sum(Function(a) a.Size), 0)
-                    Dim hh = If(pi.ShowColumnHeader AndAlso s.ColumnHeader.Visible, s.ColumnHeader.oArea.oOwn.Sum(Function(a) a.Size), 0)
+                    Dim hw = If(s.RowHeader.Visible, s.RowHeader.oArea.oOwn.Sum(Function(a) a.Size), 0)
+                    Dim hh = If(s.ColumnHeader.Visible, s.ColumnHeader.oArea.oOwn.Sum(Function(a) a.Size), 0)
                     Dim k As Single = 1
                     If pi.UseSmartPrint Then
                         Dim w = hw + oColList.Sum(Function(c) s.oCols(c).Size)
@@ -1103,12 +1058,5 @@ Namespace FarPoint.Win.Spread
             If oGrid IsNot Nothing Then oGrid.BeginInvoke(Sub() If oGrid.EditingControl Is Me Then oGrid.EndEdit(True))
         End Sub
     End Class
-
-    Friend Module Extensions
-        <Runtime.CompilerServices.Extension>
-        Friend Function Clamp(n As Integer, nMin As Integer, nMax As Integer) As Integer
-            Return Math.Max(nMin, Math.Min(n, nMax))
-        End Function
-    End Module
 
 End Namespace

@@ -24,8 +24,6 @@ Namespace FarPoint.Win.Spread
     ' One cell's (or one row's, column's, style's) own settings; Nothing/Empty = inherited.
     Friend Class CellData
         Public Value As Object
-        Public Note As String
-        Public Tag As Object
         Public CellType As ICellType
         Public Locked As Boolean?
         Public CanFocus As Boolean?
@@ -45,7 +43,6 @@ Namespace FarPoint.Win.Spread
         Public Size As Single
         Public Visible As Boolean = True
         Public Resizable As Boolean = True
-        Public Tag As Object
         Public Style As New CellData
         Public Cells As New Dictionary(Of Integer, CellData)
         Public Head As New Dictionary(Of Integer, CellData)
@@ -122,16 +119,6 @@ Namespace FarPoint.Win.Spread
             Next
             If Not bValue Then oArea.Changed(nR1, nC1, False)
         End Sub
-        Public ReadOnly Property Row As Row
-            Get
-                Return New Row(oArea.Sheet, nR1)
-            End Get
-        End Property
-        Public ReadOnly Property Column As Column
-            Get
-                Return New Column(oArea.Sheet, nC1)
-            End Get
-        End Property
         Public Property Value As Object
             Get
                 Return First().Value
@@ -156,22 +143,6 @@ Namespace FarPoint.Win.Spread
                 Else
                     Value = v
                 End If
-            End Set
-        End Property
-        Public Property Note As String
-            Get
-                Return First().Note
-            End Get
-            Set(v As String)
-                SetAll(Sub(d) d.Note = v)
-            End Set
-        End Property
-        Public Property Tag As Object
-            Get
-                Return First().Tag
-            End Get
-            Set(v As Object)
-                SetAll(Sub(d) d.Tag = v)
             End Set
         End Property
         Public Property CellType As ICellType
@@ -294,11 +265,6 @@ Namespace FarPoint.Win.Spread
         Friend Function Data() As AxisData
             Return oList(nIndex)
         End Function
-        Public ReadOnly Property Index As Integer
-            Get
-                Return nIndex
-            End Get
-        End Property
         Public Property Visible As Boolean
             Get
                 Return Data().Visible
@@ -313,14 +279,6 @@ Namespace FarPoint.Win.Spread
             End Get
             Set(v As Boolean)
                 Data().Resizable = v
-            End Set
-        End Property
-        Public Property Tag As Object
-            Get
-                Return Data().Tag
-            End Get
-            Set(v As Object)
-                Data().Tag = v
             End Set
         End Property
         Public Property CellType As ICellType
@@ -591,7 +549,7 @@ Namespace FarPoint.Win.Spread
     End Class
 
     ''' <summary>A rectangle of cells (selections).</summary>
-    Public Class CellRange
+    Friend Class CellRange
         Public ReadOnly Row, Column, RowCount, ColumnCount As Integer
         Public Sub New(nRow As Integer, nCol As Integer, nRowCount As Integer, nColCount As Integer)
             Row = nRow : Column = nCol : RowCount = nRowCount : ColumnCount = nColCount
@@ -634,7 +592,6 @@ Namespace FarPoint.Win.Spread
         Public Property ActiveCellColor As Color = Color.Black
         ''' <summary>Leading columns that stay in place when the sheet scrolls sideways.</summary>
         Public Property FrozenColumnCount As Integer
-        Public Property Protect As Boolean = True
         Public Property PrintInfo As New PrintInfo
         Public Property AutoGenerateColumns As Boolean = True
         Private oModels As DocumentModels
@@ -650,7 +607,7 @@ Namespace FarPoint.Win.Spread
 
         Public Class DocumentModels
             Friend Sub New(oSheet As SheetView)
-                Data = New DefaultSheetDataModel(oSheet)
+                Data = New DefaultSheetDataModel
             End Sub
             Public ReadOnly Property Data As DefaultSheetDataModel
         End Class
@@ -698,11 +655,6 @@ Namespace FarPoint.Win.Spread
         Public ReadOnly Property Rows As Rows
             Get
                 Return New Rows(Me, oRows)
-            End Get
-        End Property
-        Public ReadOnly Property FpSpread As FpSpread
-            Get
-                Return oOwner
             End Get
         End Property
 
@@ -787,7 +739,7 @@ Namespace FarPoint.Win.Spread
             If Not s.Locked.HasValue Then s.Locked = DefaultStyle.Locked
             If s.BackColor.IsEmpty Then s.BackColor = DefaultStyle.BackColor
             If s.ForeColor.IsEmpty Then s.ForeColor = DefaultStyle.ForeColor
-            If d IsNot Nothing Then s.ColumnSpan = d.ColumnSpan : s.RowSpan = d.RowSpan : s.Note = d.Note
+            If d IsNot Nothing Then s.ColumnSpan = d.ColumnSpan : s.RowSpan = d.RowSpan
             Return s
         End Function
 
@@ -819,32 +771,12 @@ Namespace FarPoint.Win.Spread
             SetValue(nRow, nCol, GetCellType(nRow, nCol).Parse(qText))
         End Sub
 
-        Public Function GetNote(nRow As Integer, nCol As Integer) As String
-            Return Cells(nRow, nCol).Note
-        End Function
-        Public Sub SetNote(nRow As Integer, nCol As Integer, qNote As String)
-            Cells(nRow, nCol).Note = qNote
-        End Sub
-        Public Function GetTag(nRow As Integer, nCol As Integer) As Object
-            Return Cells(nRow, nCol).Tag
-        End Function
-        Public Sub SetTag(nRow As Integer, nCol As Integer, oTag As Object)
-            Cells(nRow, nCol).Tag = oTag
-        End Sub
-
-        Public Function GetColumnLabel(nRow As Integer, nCol As Integer) As String
-            Return ColumnHeader.Cells(nRow, nCol).Text
-        End Function
-        Public Function GetRowLabel(nRow As Integer, nCol As Integer) As String
-            Return RowHeader.Cells(nRow, nCol).Text
-        End Function
-
         ' ---- rows and columns
         Public Sub AddRows(nRow As Integer, nCount As Integer)
             For i As Integer = 1 To nCount
                 oRows.Insert(Math.Min(nRow, oRows.Count), New AxisData(oDefaultRow(0).Size))
             Next
-            Models.Data.RaiseChanged(nRow, -1, nCount, 0, SheetDataModelEventType.RowsAdded)
+            Models.Data.RaiseChanged(nRow, -1)
             Repaint(True)
         End Sub
 
@@ -853,39 +785,8 @@ Namespace FarPoint.Win.Spread
             If nCount <= 0 Then Return
             oRows.RemoveRange(nRow, nCount)
             ClampActive()
-            Models.Data.RaiseChanged(nRow, -1, nCount, 0, SheetDataModelEventType.RowsRemoved)
+            Models.Data.RaiseChanged(nRow, -1)
             Repaint(True)
-        End Sub
-
-        Public Sub AddColumns(nCol As Integer, nCount As Integer)
-            For Each r In oRows
-                r.Cells = r.Cells.ToDictionary(Function(k) If(k.Key >= nCol, k.Key + nCount, k.Key), Function(k) k.Value)
-            Next
-            For i As Integer = 1 To nCount
-                oCols.Insert(Math.Min(nCol, oCols.Count), New AxisData(oDefaultCol(0).Size))
-            Next
-            Repaint(True)
-        End Sub
-
-        Public Sub RemoveColumns(nCol As Integer, nCount As Integer)
-            nCount = Math.Min(nCount, oCols.Count - nCol)
-            If nCount <= 0 Then Return
-            For Each r In oRows
-                r.Cells = r.Cells.Where(Function(k) k.Key < nCol OrElse k.Key >= nCol + nCount).
-                    ToDictionary(Function(k) If(k.Key >= nCol, k.Key - nCount, k.Key), Function(k) k.Value)
-            Next
-            oCols.RemoveRange(nCol, nCount)
-            ClampActive()
-            Repaint(True)
-        End Sub
-
-        ''' <summary>Moves a row (cells, settings and header) to another index.</summary>
-        Public Sub MoveRow(nFrom As Integer, nTo As Integer, bWithSpans As Boolean)
-            Dim a = oRows(nFrom)
-            oRows.RemoveAt(nFrom)
-            oRows.Insert(nTo, a)
-            Models.Data.RaiseChanged(Math.Min(nFrom, nTo), -1, Math.Abs(nFrom - nTo) + 1, 0, SheetDataModelEventType.CellsUpdated)
-            Repaint()
         End Sub
 
         ''' <summary>Sorts the rows (whole rows move, row headers stay) on one column; empty cells last.</summary>
@@ -906,7 +807,7 @@ Namespace FarPoint.Win.Spread
             For i As Integer = 0 To oRows.Count - 1
                 oRows(i).Head = oHeads(i)
             Next
-            Models.Data.RaiseChanged(0, -1, oRows.Count, 0, SheetDataModelEventType.CellsUpdated)
+            Models.Data.RaiseChanged(0, -1)
             Repaint()
             Return True
         End Function
@@ -941,12 +842,6 @@ Namespace FarPoint.Win.Spread
             End Set
         End Property
 
-        Public ReadOnly Property ActiveCell As Cell
-            Get
-                Return Cells(nActiveRow, nActiveCol)
-            End Get
-        End Property
-
         Public Sub SetActiveCell(nRow As Integer, nCol As Integer)
             If oOwner IsNot Nothing Then oOwner.EndEdit(True)
             nActiveRow = Math.Max(0, Math.Min(nRow, oRows.Count - 1))
@@ -960,10 +855,6 @@ Namespace FarPoint.Win.Spread
         Public Sub ShowColumn(nActiveView As Integer, nCol As Integer, ePos As HorizontalPosition)
             If oOwner IsNot Nothing Then oOwner.ScrollTo(-1, nCol, VerticalPosition.Nearest)
         End Sub
-        Public Sub ShowActiveCell(eV As VerticalPosition, eH As HorizontalPosition)
-            If oOwner IsNot Nothing Then oOwner.ScrollTo(nActiveRow, nActiveCol, eV)
-        End Sub
-
         Public Sub AddSelection(nRow As Integer, nCol As Integer, nRowCount As Integer, nColCount As Integer)
             oSelections.Add(New CellRange(nRow, nCol, nRowCount, nColCount))
             Repaint()
@@ -972,15 +863,7 @@ Namespace FarPoint.Win.Spread
             oSelections.Clear()
             Repaint()
         End Sub
-        Public ReadOnly Property SelectionCount As Integer
-            Get
-                Return oSelections.Count
-            End Get
-        End Property
-        Public Function GetSelection(nIndex As Integer) As CellRange
-            Return oSelections(nIndex)
-        End Function
-        Public Function IsSelected(nRow As Integer, nCol As Integer) As Boolean
+        Friend Function IsSelected(nRow As Integer, nCol As Integer) As Boolean
             Return oSelections.Any(Function(s) s.Contains(nRow, nCol))
         End Function
 
@@ -999,7 +882,6 @@ Namespace FarPoint.Win.Spread
 
         ' ---- data binding: a snapshot of the first table (or DataMember) into the cells
         Private oSource As Object
-        Public Property DataMember As String = ""
         Public Property DataSource As Object
             Get
                 Return oSource
@@ -1027,7 +909,7 @@ Namespace FarPoint.Win.Spread
             If TypeOf oSource Is DataTable Then Return oSource
             Dim ds = TryCast(oSource, DataSet)
             If ds Is Nothing OrElse ds.Tables.Count = 0 Then Return Nothing
-            Return If(DataMember <> "" AndAlso ds.Tables.Contains(DataMember), ds.Tables(DataMember), ds.Tables(0))
+            Return ds.Tables(0)
         End Function
 
         ''' <summary>Fills a column from the bound table's field.</summary>
@@ -1085,58 +967,22 @@ Namespace FarPoint.Win.Spread.Model
         R1C1
     End Enum
 
-    Public Enum SheetDataModelEventType
-        CellsUpdated
-        RowsAdded
-        RowsRemoved
-    End Enum
-
     Public Class SheetDataModelEventArgs
         Inherits EventArgs
         Public ReadOnly Property Row As Integer
         Public ReadOnly Property Column As Integer
-        Public ReadOnly Property RowCount As Integer
-        Public ReadOnly Property ColumnCount As Integer
-        Public ReadOnly Property Type As SheetDataModelEventType
-        Public Sub New(nRow As Integer, nCol As Integer, nRowCount As Integer, nColCount As Integer, eType As SheetDataModelEventType)
-            Row = nRow : Column = nCol : RowCount = nRowCount : ColumnCount = nColCount : Type = eType
+        Public Sub New(nRow As Integer, nCol As Integer)
+            Row = nRow : Column = nCol
         End Sub
     End Class
 
     Public Delegate Sub SheetDataModelEventHandler(sender As Object, e As SheetDataModelEventArgs)
 
-    ''' <summary>The sheet's values; raises Changed whenever one changes.</summary>
+    ''' <summary>The sheet's values; raises Changed whenever one changes (Column -1 = whole rows).</summary>
     Public Class DefaultSheetDataModel
-        Private oSheet As FarPoint.Win.Spread.SheetView
-        Friend Sub New(oSheet As FarPoint.Win.Spread.SheetView)
-            Me.oSheet = oSheet
-        End Sub
         Public Event Changed As SheetDataModelEventHandler
-        Friend Sub RaiseChanged(nRow As Integer, nCol As Integer, Optional nRowCount As Integer = 1, Optional nColCount As Integer = 1,
-                                Optional eType As SheetDataModelEventType = SheetDataModelEventType.CellsUpdated)
-            RaiseEvent Changed(Me, New SheetDataModelEventArgs(nRow, nCol, nRowCount, nColCount, eType))
-        End Sub
-        Public Property RowCount As Integer
-            Get
-                Return oSheet.RowCount
-            End Get
-            Set(v As Integer)
-                oSheet.RowCount = v
-            End Set
-        End Property
-        Public Property ColumnCount As Integer
-            Get
-                Return oSheet.ColumnCount
-            End Get
-            Set(v As Integer)
-                oSheet.ColumnCount = v
-            End Set
-        End Property
-        Public Function GetValue(nRow As Integer, nCol As Integer) As Object
-            Return oSheet.GetValue(nRow, nCol)
-        End Function
-        Public Sub SetValue(nRow As Integer, nCol As Integer, oValue As Object)
-            oSheet.SetValue(nRow, nCol, oValue)
+        Friend Sub RaiseChanged(nRow As Integer, nCol As Integer)
+            RaiseEvent Changed(Me, New SheetDataModelEventArgs(nRow, nCol))
         End Sub
     End Class
 
