@@ -9,8 +9,8 @@ Imports FarPoint.Win.Spread.CellType
 Public Module SpreadHelper
 
 #Region "共通定数・変数"
-    ''' <summary>The "no date" text: New Date().ToShortDateString() under ja-JP.</summary>
-    Public Const z0DteNon As String = "0001/01/01"
+    ''' <summary>The "no date" text: an empty Date as ToShortDateString gives it ("0001/01/01" under ja-JP).</summary>
+    Public ReadOnly z0DteNon As String = New Date().ToShortDateString
 
     ''' <summary>Grid colour theme handed to aXss_ClrXss (slots 1-6, 10, 11).</summary>
     Public o0XssClrA() As Color

@@ -473,10 +473,11 @@ Namespace FarPoint.Win.Spread
             For Each r In oRowList
                 ys(r) = y : y += CInt(s.oRows(r).Size * k)
             Next
-            Dim nRight = x, nBottom = y
+            Dim nRight = x
             Dim fnW = Function(c0 As Integer, n As Integer) Enumerable.Range(c0, Math.Max(0, Math.Min(n, s.ColumnCount - c0))).Where(Function(c) xs.ContainsKey(c)).Sum(Function(c) CInt(s.oCols(c).Size * k))
             Dim fnH = Function(r0 As Integer, n As Integer) Enumerable.Range(r0, Math.Max(0, Math.Min(n, s.RowCount - r0))).Where(Function(r) ys.ContainsKey(r)).Sum(Function(r) CInt(s.oRows(r).Size * k))
-            Dim oCovered As New HashSet(Of Long)
+            ' cells hidden under a span: data cells, column-header cells, row-header cells
+            Dim oCovered As New HashSet(Of Long), oColHeadCovered As New HashSet(Of Long), oRowHeadCovered As New HashSet(Of Long)
             Using oPen As New Pen(oGrid)
                 ' data cells
                 For Each r In oRowList
@@ -518,10 +519,10 @@ Namespace FarPoint.Win.Spread
                         Dim h = CInt(ah.Size * k)
                         For Each c In oColList
                             Dim d = s.ColumnHeader.oArea.Data(hr, c, False)
-                            If oCovered.Contains(-(CLng(hr) << 20 Or c) - 1) Then Continue For
+                            If oColHeadCovered.Contains(CLng(hr) << 20 Or c) Then Continue For
                             Dim nSpan = If(d Is Nothing, 1, d.ColumnSpan)
                             For cc As Integer = c + 1 To c + nSpan - 1
-                                oCovered.Add(-(CLng(hr) << 20 Or cc) - 1)
+                                oColHeadCovered.Add(CLng(hr) << 20 Or cc)
                             Next
                             Dim q As String
                             If d IsNot Nothing AndAlso d.Value IsNot Nothing Then
@@ -547,10 +548,10 @@ Namespace FarPoint.Win.Spread
                         Dim w = CInt(ah.Size * k)
                         For Each r In oRowList
                             Dim d = s.RowHeader.oArea.Data(r, hc, False)
-                            If oCovered.Contains(-(CLng(r) << 20 Or hc) - (1L << 40)) Then Continue For
+                            If oRowHeadCovered.Contains(CLng(r) << 20 Or hc) Then Continue For
                             Dim nSpan = If(d Is Nothing, 1, d.RowSpan)
                             For rr As Integer = r + 1 To r + nSpan - 1
-                                oCovered.Add(-(CLng(rr) << 20 Or hc) - (1L << 40))
+                                oRowHeadCovered.Add(CLng(rr) << 20 Or hc)
                             Next
                             Dim q = If(d IsNot Nothing AndAlso d.Value IsNot Nothing, d.Value.ToString, If(hc = s.RowHeader.ColumnCount - 1, CStr(r + 1), ""))
                             Dim oBack = If(d IsNot Nothing AndAlso Not d.BackColor.IsEmpty, d.BackColor, If(bScreen AndAlso r = s.nActiveRow, oActiveHead, oHeadBack))
