@@ -618,19 +618,19 @@ Public Module SpreadHelper
     ''' (1 value, 4-7 left/top/right/bottom, 8 line width, 9 colour, 10 font, 11 size, 12-14 bold/underline/italic).
     ''' </summary>
     Public Function bXss_PrfGet(ByVal oXss As FpSpread, ByVal qName As String, ByRef oRetPrf As PrfStr) As Boolean
-        Dim fnNum = Function(nCol As Integer, nRow As Integer) CSng(Val(qXss_GetTxt(oXss, nCol, nRow).Replace(",", "")))
+        Dim oNumOf = Function(nCol As Integer, nRow As Integer) CSng(Val(qXss_GetTxt(oXss, nCol, nRow).Replace(",", "")))
         With oXss.ActiveSheet
             For nRow As Integer = 1 To .RowCount
                 If .Rows(nRow - 1).Label = qName Then
                     oRetPrf.qDat = qXss_GetTxt(oXss, 1, nRow)
-                    oRetPrf.sCoL = fnNum(4, nRow)
-                    oRetPrf.sCoT = fnNum(5, nRow)
-                    oRetPrf.sCoR = fnNum(6, nRow)
-                    oRetPrf.sCoB = fnNum(7, nRow)
-                    oRetPrf.sSiz = fnNum(8, nRow)
+                    oRetPrf.sCoL = oNumOf(4, nRow)
+                    oRetPrf.sCoT = oNumOf(5, nRow)
+                    oRetPrf.sCoR = oNumOf(6, nRow)
+                    oRetPrf.sCoB = oNumOf(7, nRow)
+                    oRetPrf.sSiz = oNumOf(8, nRow)
                     oRetPrf.qClr = qXss_GetTxt(oXss, 9, nRow)
                     oRetPrf.qFntNme = qXss_GetTxt(oXss, 10, nRow)
-                    oRetPrf.sFntSiz = fnNum(11, nRow)
+                    oRetPrf.sFntSiz = oNumOf(11, nRow)
                     oRetPrf.bFntB = bXss_GetChk(oXss, 12, nRow)
                     oRetPrf.bFntU = bXss_GetChk(oXss, 13, nRow)
                     oRetPrf.bFntI = bXss_GetChk(oXss, 14, nRow)
