@@ -140,14 +140,33 @@ Public Module SpreadHelper
         Next
     End Sub
 
-    ''' <summary>A list-only combo cell with the items the designer gave it; values are item indexes.</summary>
+    ''' <summary>
+    ''' A list-only combo cell with the items the designer gave it. Over a whole column or row each
+    ''' cell keeps its own designer combo; cells without one take the first combo found there.
+    ''' </summary>
     Public Sub aXss_FmtCbo(ByVal oXss As FpSpread, ByVal nCol As Integer, ByVal nRow As Integer, ByVal bFlag As Boolean)
-        Dim oTyp = TryCast(oXss_TypeAt(oXss, nCol, nRow), ComboBoxCellType)
-        If oTyp Is Nothing Then oTyp = New ComboBoxCellType
-        oTyp.Editable = Not bFlag
-        For Each o In oXss_Targets(oXss, nCol, nRow)
-            o.CellType = oTyp
-        Next
+        Dim oCells As New List(Of Point)
+        With oXss.ActiveSheet
+            For r As Integer = If(nRow = -1, 1, nRow) To If(nRow = -1, .RowCount, nRow)
+                For c As Integer = If(nCol = -1, 1, nCol) To If(nCol = -1, .ColumnCount, nCol)
+                    If bXss_In(oXss, c, r) Then oCells.Add(New Point(c - 1, r - 1))
+                Next
+            Next
+            Dim oDef As ComboBoxCellType = oCells.Select(Function(p) TryCast(.GetCellType(p.Y, p.X), ComboBoxCellType)).FirstOrDefault(Function(t) t IsNot Nothing)
+            If oDef Is Nothing Then oDef = New ComboBoxCellType
+            oDef.Editable = Not bFlag
+            For Each o In oXss_Targets(oXss, nCol, nRow).Where(Function(x) Not TypeOf x Is Cell)
+                o.CellType = oDef
+            Next
+            For Each p In oCells
+                Dim oTyp = TryCast(.GetCellType(p.Y, p.X), ComboBoxCellType)
+                If oTyp Is Nothing Then
+                    .Cells(p.Y, p.X).CellType = oDef
+                Else
+                    oTyp.Editable = Not bFlag
+                End If
+            Next
+        End With
     End Sub
 
     ''' <summary>A combo cell with the items qItems(1..nItemCount).</summary>

@@ -246,6 +246,16 @@ Namespace FarPoint.Win.Spread
             End Get
         End Property
 
+        ''' <summary>True while a cell is being edited; setting False ends the edit, True starts one.</summary>
+        Public Property EditMode As Boolean
+            Get
+                Return oEditor IsNot Nothing
+            End Get
+            Set(v As Boolean)
+                If v Then StartEdit(Nothing) Else EndEdit(True)
+            End Set
+        End Property
+
         Public Sub StopCellEditing()
             EndEdit(True)
         End Sub
