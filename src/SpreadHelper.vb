@@ -399,7 +399,7 @@ Public Module SpreadHelper
         Return Array.IndexOf(oTyp.Items, qXss_GetTxt(oXss, nCol, nRow)) + 1
     End Function
 
-    ''' <summary>The rectangle as a clip: TAB between columns, CRLF between rows, no trailing CRLF.</summary>
+    ''' <summary>The rectangle as a clip: TAB between columns, CRLF between rows, no trailing CRLF; index combos give their index.</summary>
     Public Function qXss_GetClp(ByVal oXss As FpSpread, ByVal nCol1 As Integer, ByVal nRow1 As Integer, ByVal nCol2 As Integer, ByVal nRow2 As Integer,
                                 ByVal bFlag As Boolean) As String
         Dim oBuf As New System.Text.StringBuilder
@@ -407,10 +407,23 @@ Public Module SpreadHelper
             If nRow > nRow1 Then oBuf.Append(vbCrLf)
             For nCol As Integer = nCol1 To nCol2
                 If nCol > nCol1 Then oBuf.Append(vbTab)
-                oBuf.Append(qXss_GetTxt(oXss, nCol, nRow))
+                oBuf.Append(qXss_ClpTxt(oXss, nCol, nRow))
             Next
         Next
         Return oBuf.ToString
+    End Function
+
+    ''' <summary>A cell as a clip carries it: a combo that stores an index or item data gives that value, other cells their text.</summary>
+    Private Function qXss_ClpTxt(ByVal oXss As FpSpread, ByVal nCol As Integer, ByVal nRow As Integer) As String
+        If Not bXss_In(oXss, nCol, nRow) Then Return ""
+        With oXss.ActiveSheet
+            Dim oTyp = TryCast(.GetCellType(nRow - 1, nCol - 1), ComboBoxCellType)
+            If oTyp IsNot Nothing AndAlso oTyp.EditorValue <> EditorValue.String Then
+                Dim oVal As Object = .GetValue(nRow - 1, nCol - 1)
+                Return If(oVal Is Nothing, "", oVal.ToString)
+            End If
+        End With
+        Return qXss_GetTxt(oXss, nCol, nRow)
     End Function
 
     ''' <summary>Header text: nKind 1 = column header of nIndex, 2 = row header of nIndex.</summary>

@@ -319,8 +319,12 @@ Namespace FarPoint.Win.Spread.CellType
             Return ""
         End Function
 
+        ''' <summary>An item's text, or (Index / ItemData) the stored value written out, as clips carry it.</summary>
         Public Overrides Function Parse(qText As String) As Object
-            Return ValueOf(Array.IndexOf(Items, qText), qText)
+            Dim n = Array.IndexOf(Items, qText)
+            If n < 0 AndAlso EditorValue = EditorValue.Index AndAlso Integer.TryParse(qText, n) AndAlso (n < 0 OrElse n >= Items.Length) Then n = -1
+            If n < 0 AndAlso EditorValue = EditorValue.ItemData Then n = Array.IndexOf(If(ItemData, {}), qText)
+            Return ValueOf(n, qText)
         End Function
 
         Friend Overrides Sub Paint(g As Graphics, r As Rectangle, oValue As Object, oFont As Font, oFore As Color,
