@@ -224,3 +224,10 @@ Public Class MessageDialog
         End If
     End Sub
 End Class
+
+''' <summary>
+''' n_MsgBox の種類（DataIoForm が名前で渡す）
+''' </summary>
+Public Enum eBoxKnd
+    Bad = 3
+End Enum
