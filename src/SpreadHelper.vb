@@ -82,7 +82,7 @@ Public Module SpreadHelper
     ''' <summary>
     ''' Base behaviour of a grid. nMode 1 = edit grid, 2 = display only, 3 = list (whole-row selection).
     ''' b1 lets the user resize columns; the other flags are passed alike everywhere and keep the
-    ''' designer's settings.
+    ''' designer's settings. The record and history grids get the settings' Tab / Enter moves.
     ''' </summary>
     Public Sub aXss_Ini(ByVal oXss As FpSpread, ByVal nMode As Integer, ByVal b1 As Boolean, ByVal b2 As Boolean, ByVal b3 As Boolean,
                         ByVal b4 As Boolean, ByVal b5 As Boolean, ByVal b6 As Boolean, ByVal b7 As Boolean)
@@ -96,6 +96,11 @@ Public Module SpreadHelper
                 .Columns(nCol).Resizable = b1
             Next
         End With
+        ' 基本入力／履歴入力: Tab and Enter follow the settings outside edit mode too
+        If oXss Is FormLauncher.ToolboxWindow.MainSpread OrElse oXss Is FormLauncher.HelpWindow.XssAah1 Then
+            RemoveHandler oXss.KeyDown, AddressOf aXss_EdtKeyDwn
+            AddHandler oXss.KeyDown, AddressOf aXss_EdtKeyDwn
+        End If
     End Sub
 
     ''' <summary>A text cell: IME on/off, maximum length (0 = unlimited), password mask.</summary>
@@ -617,16 +622,27 @@ Public Module SpreadHelper
     End Sub
 
     ''' <summary>
-    ''' 編集中のキー処理: Left/Right at the ends of the text move to the neighbouring cell, and a
-    ''' function key first stores the edit so the form's command sees the typed value.
+    ''' 編集中のキー処理 (and, for the record and history grids, their own keys): in those grids (基本入力, 履歴入力) Tab and Enter go on to
+    ''' the next cell only where the settings say so (基本入力／履歴入力での移動), else Enter just stores
+    ''' the edit and Tab goes on to the next control; Left/Right at the ends of the text move to the neighbouring cell, and a function
+    ''' key first stores the edit so the form's command sees the typed value.
     ''' </summary>
     Public Sub aXss_EdtKeyDwn(ByVal sender As Object, ByVal e As KeyEventArgs)
         Dim oEdt = TryCast(sender, Control)
         If oEdt Is Nothing Then Exit Sub
-        Dim oXss = TryCast(oEdt.Parent, FpSpread)
+        Dim oXss = If(TryCast(oEdt, FpSpread), TryCast(oEdt.Parent, FpSpread))
         If oXss Is Nothing Then Exit Sub
         Dim oTxt = TryCast(oEdt, TextBox)
+        Dim bEntry As Boolean = (oXss Is FormLauncher.ToolboxWindow.MainSpread OrElse oXss Is FormLauncher.HelpWindow.XssAah1)
         Select Case e.KeyCode
+            Case Keys.Tab, Keys.Enter
+                If Not bEntry Then Exit Sub
+                If If(e.KeyCode = Keys.Tab, AccessRowExporter.Ini.bChkMovTab, AccessRowExporter.Ini.MoveEntryEnabled) Then Exit Sub
+                e.Handled = True
+                e.SuppressKeyPress = True
+                oXss.StopCellEditing()
+                ' Tab then moves on to the next control, as in a form
+                If e.KeyCode = Keys.Tab AndAlso oXss.Parent IsNot Nothing Then oXss.Parent.SelectNextControl(oXss, Not e.Shift, True, True, True)
             Case Keys.Left, Keys.Right
                 If oTxt Is Nothing OrElse e.Shift Then Exit Sub
                 Dim bAtEnd As Boolean = If(e.KeyCode = Keys.Left, oTxt.SelectionStart = 0, oTxt.SelectionStart >= oTxt.TextLength) AndAlso oTxt.SelectionLength = 0
