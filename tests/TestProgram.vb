@@ -1,0 +1,43 @@
+Imports System.Windows.Forms
+Imports CustomerFiles
+Imports Ui = CustomerFiles.Tests.Ui
+
+''' <summary>
+''' The program as the tests start it: a fresh program folder (no dat\, nothing registered) and the
+''' evr free start that a first user goes through.
+''' </summary>
+Public Module TestProgram
+    Public ReadOnly Folder As String = AppDomain.CurrentDomain.BaseDirectory
+
+    Public Sub Fresh()
+        For Each q In {"dat", "bak", "img", "pdf", "tmp", "skl"}
+            If Directory.Exists(Path.Combine(Folder, q)) Then Directory.Delete(Path.Combine(Folder, q), True)
+        Next
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\VB and VBA Program Settings\kob6", False)
+        Ui.Run(Sub()
+                   FormLauncher.MainWindow = New MainForm
+                   FormLauncher.ToolboxWindow = New PersonInfoForm
+                   FormLauncher.HelpWindow = New DataEntryForm
+                   FormLauncher.AboutWindow = New ItemLookupForm
+               End Sub)
+    End Sub
+
+    ''' <summary>Starts evr with the free edition, runs the steps in the main window, then quits.</summary>
+    Public Sub StartEvr(bFirst As Boolean, ParamArray steps() As Ui.Stp)
+        Dim oAll As New List(Of Ui.Stp)
+        If bFirst Then
+            oAll.Add(Ui.On(Of FirstStepEditForm)(Sub(f) f.BtnHyp1.PerformClick()))
+            oAll.Add(Ui.Answer(1))
+        End If
+        oAll.AddRange(steps)
+        oAll.Add(Ui.On(Of MainForm)(Sub(f) f.Close()))
+        Ui.Drive(Sub()
+                     AppModule.Account.Kind = "evr"
+                     AppSettings.MainEvr()
+                 End Sub, oAll.ToArray())
+    End Sub
+
+    Public Function Dat(q As String) As String
+        Return Path.Combine(Folder, "dat", q)
+    End Function
+End Module
