@@ -1,0 +1,76 @@
+Imports CustomerFiles
+Imports Ui = CustomerFiles.Tests.Ui
+
+Public Class G2Tests
+    Private Shared Function Cell(o As FarPoint.Win.Spread.FpSpread, nCol As Integer, nRow As Integer) As String
+        Return SpreadHelper.qXss_GetTxt(o, nCol, nRow)
+    End Function
+
+    ' A second start of the program on the same data: new windows, the first-step form's free button.
+    Private Shared Sub Restart(ParamArray steps() As Ui.Stp)
+        Ui.Run(Sub()
+                   FormLauncher.MainWindow = New MainForm
+                   FormLauncher.ToolboxWindow = New PersonInfoForm
+                   FormLauncher.HelpWindow = New DataEntryForm
+                   FormLauncher.AboutWindow = New ItemLookupForm
+               End Sub)
+        TestProgram.StartEvr(False, {Ui.On(Of FirstStepEditForm)(Sub(f) f.BtnHyp1.PerformClick())}.Concat(steps).ToArray())
+    End Sub
+
+    ' Types q into a cell (1-based) of the grid as a user does: editor on, text, editor off.
+    Private Shared Sub Type(o As FarPoint.Win.Spread.FpSpread, nCol As Integer, nRow As Integer, q As String)
+        o.ActiveSheet.SetActiveCell(nRow - 1, nCol - 1)
+        o.EditMode = True
+        o.EditingControl.Text = q
+        o.StopCellEditing()
+    End Sub
+
+    ' Jobs 11-15, 17, 18: new records on the list, moving between them, the record screen edited and
+    ' saved (age/years follow the dates), the history screen; a restart shows the saved record.
+    <Fact>
+    Public Sub NewRecordsAreEditedSavedAndReadBack()
+        TestProgram.Fresh()
+        Dim oNav As New List(Of String)
+        Dim qAge As String = "", qDte As String = "", bHis As Boolean = False, bRec As Boolean = False
+        TestProgram.StartEvr(True,
+            Ui.On(Of MainForm)(Sub(f) f.NewButton.PerformClick()),
+            Ui.On(Of MainForm)(Sub(f) f.NewButton.PerformClick()),
+            Ui.On(Of MainForm)(Sub(f)
+                                   For Each b In {f.ViewMode1DButton, f.ViewMode4DButton, f.ViewMode4DButton, f.ViewMode4DButton,
+                                                  f.ViewMode3DButton, f.ViewMode2DButton, f.ViewMode5DButton, f.ViewMode1DButton, f.ViewMode6DButton}
+                                       b.PerformClick() : oNav.Add(f.LblNav1.Text)
+                                   Next
+                                   f.AabARibbonButton.PerformClick()
+                               End Sub),
+            Ui.On(Of MainForm)(Sub(f)
+                                   bRec = FormLauncher.ToolboxWindow.Visible
+                                   Dim o = FormLauncher.ToolboxWindow.MainSpread
+                                   Type(o, 2, 1, "山田 太郎") : Type(o, 8, 1, "2000/01/01") : Type(o, 8, 13, "1234")
+                                   o.ActiveSheet.Cells(24, 7).Value = True
+                                   qAge = Cell(FormLauncher.ToolboxWindow.ActionSpread, 1, 5)
+                                   f.SaveButton.PerformClick()
+                                   qDte = Cell(FormLauncher.ToolboxWindow.ActionSpread, 1, 14)
+                                   f.AahARibbonButton.PerformClick()
+                               End Sub),
+            Ui.On(Of MainForm)(Sub(f)
+                                   bHis = FormLauncher.HelpWindow.Visible
+                                   f.SelectAllButton.PerformClick()
+                               End Sub))
+        Assert.Equal({"1/3", "2/3", "3/3", "3/3", "2/3", "1/3", "3/3", "1/3", "3/3"}, oNav.ToArray())
+        Assert.True(bRec) : Assert.True(bHis)
+        Assert.Equal("年齢： " & (Now.Year - 2000) & "歳", qAge)
+        Assert.Contains(Now.ToString("yyyy"), qDte)
+        Dim qTxt As String = "", qNum As String = ""
+        Restart(
+            Ui.On(Of MainForm)(Sub(f)
+                                   f.ViewMode6DButton.PerformClick()
+                                   f.AabARibbonButton.PerformClick()
+                               End Sub),
+            Ui.On(Of MainForm)(Sub(f)
+                                   qTxt = Cell(FormLauncher.ToolboxWindow.MainSpread, 2, 1)
+                                   qNum = Cell(FormLauncher.ToolboxWindow.MainSpread, 8, 13)
+                               End Sub))
+        Assert.Equal("山田 太郎", qTxt)
+        Assert.Equal("1,234", qNum)
+    End Sub
+End Class
