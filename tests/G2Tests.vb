@@ -43,7 +43,8 @@ Public Class G2Tests
                                    f.AabARibbonButton.PerformClick()
                                End Sub),
             Ui.On(Of MainForm)(Sub(f)
-                                   bRec = FormLauncher.ToolboxWindow.Visible
+                                   ' Job 16: the custom build's clear boxes stay hidden in the free edition.
+                                   bRec = FormLauncher.ToolboxWindow.Visible AndAlso Not FormLauncher.ToolboxWindow.ClearPanel.Visible
                                    Dim o = FormLauncher.ToolboxWindow.MainSpread
                                    Type(o, 2, 1, "山田 太郎") : Type(o, 8, 1, "2000/01/01") : Type(o, 8, 13, "1234")
                                    o.ActiveSheet.Cells(24, 7).Value = True
@@ -72,5 +73,47 @@ Public Class G2Tests
                                End Sub))
         Assert.Equal("山田 太郎", qTxt)
         Assert.Equal("1,234", qNum)
+    End Sub
+    ' Jobs 20-25 and 18's limit in the free edition's one group of 10: one file and several copied,
+    ' moved, deleted; a cancelled copy changes nothing; copies and a new file past 10 are refused.
+    <Fact>
+    Public Sub CustomerFilesAreCopiedMovedDeletedWithinTheTrialLimits()
+        TestProgram.Fresh()
+        Dim oMsg As New List(Of String), oRows As New List(Of Integer)
+        Dim Main = Function(a As Action(Of MainForm)) Ui.On(Of MainForm)(Sub(f)
+                                                                              oRows.Add(FormLauncher.AboutWindow.ResultSpread.ActiveSheet.RowCount)
+                                                                              a(f)
+                                                                          End Sub)
+        Dim Flex = Function(q As String, nRows() As Integer) As Ui.Stp()
+                       Return {Main(Sub(f) f.FilterComboBox.SelectedIndex = f.FilterComboBox.Items.ToList().FindIndex(Function(o) o.Text = q)),
+                               Ui.On(Of FlexForm)(Sub(f)
+                                                      If nRows Is Nothing Then f.BtnAll1.PerformClick()
+                                                      For Each n In If(nRows, New Integer() {})
+                                                          f.FlexGrid.ActiveSheet.Cells(n - 1, 0).Value = True
+                                                      Next
+                                                      f.BtnEnt1.PerformClick()
+                                                  End Sub)}
+                   End Function
+        Dim oSteps As New List(Of Ui.Stp)
+        oSteps.AddRange({Ui.On(Of MainForm)(Sub(f) f.FileCopyButton.PerformClick()), Ui.Answer(2, oMsg),
+                         Main(Sub(f) f.FileCopyButton.PerformClick()), Ui.Answer(1, oMsg), Ui.Answer(1, oMsg)})
+        oSteps.AddRange(Flex("複数ファイルコピー", Nothing)) : oSteps.AddRange({Ui.Answer(1, oMsg), Ui.Answer(1, oMsg)})
+        oSteps.AddRange(Flex("複数ファイルコピー", Nothing)) : oSteps.AddRange({Ui.Answer(1, oMsg), Ui.Answer(1, oMsg)})
+        oSteps.AddRange(Flex("複数ファイルコピー", {1, 2, 3})) : oSteps.Add(Ui.Answer(1, oMsg))
+        oSteps.AddRange({Main(Sub(f) f.FileCopyButton.PerformClick()), Ui.Answer(1, oMsg), Ui.Answer(1, oMsg),
+                         Ui.On(Of MainForm)(Sub(f) f.FileCopyButton.PerformClick()), Ui.Answer(1, oMsg), Ui.Answer(1, oMsg),
+                         Main(Sub(f) f.FileCopyButton.PerformClick()), Ui.Answer(1, oMsg),
+                         Ui.On(Of MainForm)(Sub(f) f.NewButton.PerformClick()), Ui.Answer(1, oMsg),
+                         Main(Sub(f) f.FileDeleteButton.PerformClick()), Ui.Answer(1, oMsg)})
+        oSteps.AddRange(Flex("複数ファイル削除", {1, 2})) : oSteps.AddRange({Ui.Answer(1, oMsg), Ui.Answer(1, oMsg)})
+        oSteps.AddRange({Main(Sub(f) f.FileMoveButton.PerformClick()), Ui.Answer(1, oMsg), Ui.Answer(1, oMsg)})
+        oSteps.AddRange(Flex("複数ファイル移動", {1, 2})) : oSteps.AddRange({Ui.Answer(1, oMsg), Ui.Answer(1, oMsg)})
+        oSteps.Add(Main(Sub(f) f.Focus()))
+        TestProgram.StartEvr(True, oSteps.ToArray())
+        Assert.Equal({1, 2, 4, 8, 8, 10, 10, 9, 7, 7, 7}, oRows.ToArray())
+        Assert.Contains(oMsg, Function(q) q.StartsWith("顧客ファイルを 選択分（3行）コピーすると、最大1グループ保存数（10）をこえる"))
+        Assert.Contains(oMsg, Function(q) q.StartsWith("顧客ファイルをコピーすると、最大1グループ保存数（10）をこえる"))
+        Assert.Contains(oMsg, Function(q) q.Contains("これ以上新規作成できません"))
+        Assert.Equal(2, oMsg.FindAll(Function(q) q = "顧客ファイルを 移動しました。").Count)
     End Sub
 End Class
