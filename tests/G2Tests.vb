@@ -116,4 +116,21 @@ Public Class G2Tests
         Assert.Contains(oMsg, Function(q) q.Contains("これ以上新規作成できません"))
         Assert.Equal(2, oMsg.FindAll(Function(q) q = "顧客ファイルを 移動しました。").Count)
     End Sub
+    ' Job 19 in the free edition (one group): the ribbon's and the list's group buttons are off and
+    ' F2 is ignored, so no picker opens and the list stays.
+    <Fact>
+    Public Sub GroupChangeIsRefusedInTheFreeEdition()
+        TestProgram.Fresh()
+        Dim bOn As Boolean = True, nRows As Integer = 0
+        TestProgram.StartEvr(True,
+            Ui.On(Of MainForm)(Sub(f)
+                                   f.NewButton.PerformClick()
+                                   bOn = f.GroupButton.Enabled OrElse FormLauncher.AboutWindow.BtnGrp1.Enabled
+                                   f.GroupButton.PerformClick()
+                                   f.GetType().GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {New Windows.Forms.KeyEventArgs(Windows.Forms.Keys.F2)})
+                               End Sub),
+            Ui.On(Of MainForm)(Sub(f) nRows = FormLauncher.AboutWindow.ResultSpread.ActiveSheet.RowCount))
+        Assert.False(bOn)
+        Assert.Equal(2, nRows)
+    End Sub
 End Class
