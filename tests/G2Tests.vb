@@ -133,4 +133,32 @@ Public Class G2Tests
         Assert.False(bOn)
         Assert.Equal(2, nRows)
     End Sub
+    ' Jobs 11, 14's check: leaving an edited record asks to save; cancel stays, yes saves, no drops.
+    <Fact>
+    Public Sub LeavingAnEditedRecordAsksToSave()
+        TestProgram.Fresh()
+        Dim oMsg As New List(Of String), oKind As New List(Of String), oTxt As New List(Of String)
+        Dim Rec = Function(a As Action(Of MainForm, FarPoint.Win.Spread.FpSpread)) Ui.On(Of MainForm)(Sub(f)
+                                                                                                          oKind.Add(AppSettings.AaaKind)
+                                                                                                          a(f, FormLauncher.ToolboxWindow.MainSpread)
+                                                                                                      End Sub)
+        TestProgram.StartEvr(True,
+            Rec(Sub(f, o)
+                    f.NewButton.PerformClick() : f.ViewMode1DButton.PerformClick() : f.AabARibbonButton.PerformClick()
+                End Sub),
+            Rec(Sub(f, o)
+                    Type(o, 2, 1, "Kept") : f.SelectAllButton.PerformClick()
+                End Sub), Ui.Answer(0, oMsg),
+            Rec(Sub(f, o) f.ViewMode4DButton.PerformClick()), Ui.Answer(1, oMsg),
+            Rec(Sub(f, o)
+                    Type(o, 2, 1, "Dropped") : f.SelectAllButton.PerformClick()
+                End Sub), Ui.Answer(2, oMsg),
+            Rec(Sub(f, o)
+                    f.ViewMode1DButton.PerformClick() : f.AabARibbonButton.PerformClick() : oTxt.Add(Cell(o, 2, 1))
+                    f.ViewMode4DButton.PerformClick() : oTxt.Add(Cell(o, 2, 1))
+                End Sub))
+        Assert.Equal({"aas", "aab", "aab", "aab", "aas"}, oKind.ToArray())
+        Assert.Equal(3, oMsg.FindAll(Function(q) q.StartsWith("現在編集した 顧客のデータが保存されていません。")).Count)
+        Assert.Equal({"Kept", ""}, oTxt.ToArray())
+    End Sub
 End Class
