@@ -51,10 +51,14 @@ Public Class G2Tests
                                    qAge = Cell(FormLauncher.ToolboxWindow.ActionSpread, 1, 5)
                                    f.SaveButton.PerformClick()
                                    qDte = Cell(FormLauncher.ToolboxWindow.ActionSpread, 1, 14)
+                                   f.SelectAllButton.PerformClick()
                                    f.AahARibbonButton.PerformClick()
                                End Sub),
             Ui.On(Of MainForm)(Sub(f)
-                                   bHis = FormLauncher.HelpWindow.Visible
+                                   ' The history screen: the list row as its header, above the trial's 10 history rows.
+                                   With FormLauncher.HelpWindow
+                                       bHis = .Visible AndAlso .XssAah1.ActiveSheet.RowCount = 10 AndAlso Cell(.XssTop1, 1, 1) = "山田 太郎"
+                                   End With
                                    f.SelectAllButton.PerformClick()
                                End Sub))
         Assert.Equal({"1/3", "2/3", "3/3", "3/3", "2/3", "1/3", "3/3", "1/3", "3/3"}, oNav.ToArray())
