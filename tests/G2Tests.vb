@@ -31,7 +31,7 @@ Public Class G2Tests
     Public Sub NewRecordsAreEditedSavedAndReadBack()
         TestProgram.Fresh()
         Dim oNav As New List(Of String)
-        Dim qAge As String = "", qDte As String = "", bHis As Boolean = False, bRec As Boolean = False
+        Dim qAge As String = "", qDte As String = "", qSum As String = "", bHis As Boolean = False, bRec As Boolean = False
         TestProgram.StartEvr(True,
             Ui.On(Of MainForm)(Sub(f) f.NewButton.PerformClick()),
             Ui.On(Of MainForm)(Sub(f) f.NewButton.PerformClick()),
@@ -58,14 +58,16 @@ Public Class G2Tests
                                    ' The history screen: the list row as its header, above the trial's 10 history rows.
                                    With FormLauncher.HelpWindow
                                        bHis = .Visible AndAlso .XssAah1.ActiveSheet.RowCount = 10 AndAlso Cell(.XssTop1, 1, 1) = "山田 太郎"
+                                       Type(.XssAah1, 7, 1, "500") : Type(.XssAah1, 7, 2, "250") : qSum = Cell(.XssAah1, 8, 2)
                                    End With
                                    f.SelectAllButton.PerformClick()
-                               End Sub))
+                               End Sub), Ui.Answer(1))
         Assert.Equal({"1/3", "2/3", "3/3", "3/3", "2/3", "1/3", "3/3", "1/3", "3/3"}, oNav.ToArray())
         Assert.True(bRec) : Assert.True(bHis)
         Assert.Equal("年齢： " & (Now.Year - 2000) & "歳", qAge)
         Assert.Contains(Now.ToString("yyyy"), qDte)
-        Dim qTxt As String = "", qNum As String = ""
+        Assert.Equal("750", qSum)
+        Dim qTxt As String = "", qNum As String = "", qHis As String = ""
         Restart(
             Ui.On(Of MainForm)(Sub(f)
                                    f.ViewMode6DButton.PerformClick()
@@ -74,9 +76,12 @@ Public Class G2Tests
             Ui.On(Of MainForm)(Sub(f)
                                    qTxt = Cell(FormLauncher.ToolboxWindow.MainSpread, 2, 1)
                                    qNum = Cell(FormLauncher.ToolboxWindow.MainSpread, 8, 13)
+                                   f.AahARibbonButton.PerformClick()
+                                   qHis = Cell(FormLauncher.HelpWindow.XssAah1, 8, 2)
                                End Sub))
         Assert.Equal("山田 太郎", qTxt)
         Assert.Equal("1,234", qNum)
+        Assert.Equal("750", qHis)
     End Sub
     ' Jobs 20-25 and 18's limit in the free edition's one group of 10: one file and several copied,
     ' moved, deleted; a cancelled copy changes nothing; copies and a new file past 10 are refused.
