@@ -75,12 +75,13 @@ Public Class G2Tests
                                End Sub),
             Ui.On(Of MainForm)(Sub(f)
                                    qTxt = Cell(FormLauncher.ToolboxWindow.MainSpread, 2, 1)
-                                   qNum = Cell(FormLauncher.ToolboxWindow.MainSpread, 8, 13)
+                                   qNum = Cell(FormLauncher.ToolboxWindow.MainSpread, 8, 13) & " " & SpreadHelper.qXss_GetDte(FormLauncher.ToolboxWindow.MainSpread, 8, 1) &
+                                          " " & SpreadHelper.bXss_GetChk(FormLauncher.ToolboxWindow.MainSpread, 8, 25)
                                    f.AahARibbonButton.PerformClick()
                                    qHis = Cell(FormLauncher.HelpWindow.XssAah1, 8, 2)
                                End Sub))
         Assert.Equal("山田 太郎", qTxt)
-        Assert.Equal("1,234", qNum)
+        Assert.Equal("1,234 2000/01/01 True", qNum)
         Assert.Equal("750", qHis)
     End Sub
     ' Jobs 20-25 and 18's limit in the free edition's one group of 10: one file and several copied,
