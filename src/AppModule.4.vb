@@ -318,7 +318,7 @@ Partial Module AppModule
             Case Else
                 Exit Sub
         End Select
-        Help.ShowHelp(oFrm, "kob6.chm", HelpNavigator.Topic, qVal)
+        Help.ShowHelp(oFrm, "kob6.chm", qVal)
     End Sub
 
     '   選択されている名称配列を採用する

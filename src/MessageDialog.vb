@@ -75,7 +75,10 @@ Public Class MessageDialog
     ''' </summary>
     Public Shared Function b_UrlExe(ByVal qUrl As String, ByVal qArg As String, ByRef nRetErr As Integer, ByRef qRetErr As String) As Boolean
         Try
-            If qArg = "" Then
+            ' Mono's shell start of a URL, file or folder fails; the desktop's opener does it.
+            If qArg = "" AndAlso Environment.OSVersion.Platform = PlatformID.Unix Then
+                Process.Start("xdg-open", """" & qUrl & """")
+            ElseIf qArg = "" Then
                 Process.Start(qUrl)
             Else
                 Process.Start(qUrl, qArg)

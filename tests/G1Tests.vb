@@ -1,0 +1,131 @@
+Imports CustomerFiles
+Imports Ui = CustomerFiles.Tests.Ui
+
+' Start-up, exit, help, version and product-number jobs (jobs 2-4, 7-10, 80, 85-89).
+Public Class G1Tests
+    Private Shared Function Reg(qKey As String) As String
+        Dim q As String = ""
+        AppHelpers.b_Reg(1, "kob6", "app", qKey, q, 0, "")
+        Return q
+    End Function
+
+    Private Shared Function Opened() As String
+        Dim q = Environment.GetEnvironmentVariable("XDG_OPEN_LOG")
+        Return If(File.Exists(q), File.ReadAllText(q), "")
+    End Function
+
+    ' Jobs 2, 3: the end button leaves no product chosen; evr with "always use this" is chosen and kept.
+    <Fact>
+    Public Sub StartupWindowEndsOrChoosesEvr()
+        TestProgram.Fresh()
+        AppModule.Account.Kind = ""
+        Ui.Drive(Sub() FormLauncher.ShowFormByKey("fst0"), Ui.On(Of StartupSelectionForm)(Sub(f) f.BtnEnd1.PerformClick()))
+        Assert.Equal("", AppModule.Account.Kind)
+        Ui.Drive(Sub() FormLauncher.ShowFormByKey("fst0"), Ui.On(Of StartupSelectionForm)(
+                 Sub(f)
+                     f.RememberChoiceCheck.Checked = True
+                     f.BtnEvr1.PerformClick()
+                 End Sub))
+        Assert.Equal("evr", AppModule.Account.Kind)
+        Assert.True(AppModule.Account.HasPassword)
+    End Sub
+
+    ' Jobs 10, 80: exit stores the choice; 「初期選択」復活 clears it, and a second time says it is not needed.
+    <Fact>
+    Public Sub RestoreStartupWindowThenExitSavesSettings()
+        TestProgram.Fresh()
+        AppModule.Account.HasPassword = True
+        Dim oMsg As New List(Of String)
+        TestProgram.StartEvr(True, Ui.On(Of MainForm)(Sub(f) f.FirstRibbonButton.PerformClick()), Ui.Answer(1, oMsg), Ui.Answer(1, oMsg),
+                             Ui.On(Of MainForm)(Sub(f) f.FirstRibbonButton.PerformClick()), Ui.Answer(1, oMsg))
+        Assert.Contains("復活させました", oMsg(1))
+        Assert.Contains("復活処理は不要です", oMsg(2))
+        Assert.Equal("False", Reg("pas"))
+        Assert.Equal(TestProgram.Folder & "dat\", Reg("fol"))
+        Assert.True(File.Exists(TestProgram.Dat("kob6x.grp")))
+    End Sub
+
+    ' Jobs 85, 87: help opens the window's topic through Mono's help viewer; a site opens after yes, not after no.
+    <Fact>
+    Public Sub HelpAndSitesOpenThroughTheDesktop()
+        TestProgram.Fresh()
+        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", "xdg-open")
+        Dim oMsg As New List(Of String)
+        TestProgram.StartEvr(True, Ui.On(Of MainForm)(Sub(f) f.HelpButton.PerformClick()),
+                             Ui.On(Of MainForm)(Sub(f) f.HelpWebsiteButton.PerformClick()), Ui.Answer(1),
+                             Ui.On(Of MainForm)(Sub(f) f.HelpQueryButton.PerformClick()), Ui.Answer(2))
+        Assert.Contains("kob6.chm::/kob6aas.html", Opened())
+        Assert.Contains("https://www.vendor.example/" & vbLf, Opened())
+        Assert.DoesNotContain("SslUsr.html", Opened())
+    End Sub
+
+    ' Jobs 86, 88: the shortcut guide and the version window show their tables.
+    <Fact>
+    Public Sub ShortcutGuideAndVersionShowTheirTables()
+        TestProgram.Fresh()
+        Dim nKeys As Integer = 0
+        Dim qGroups As String = ""
+        TestProgram.StartEvr(True, Ui.On(Of MainForm)(Sub(f) f.HelpShortcutButton.PerformClick()),
+                             Ui.On(Of ShortcutGuideForm)(Sub(f)
+                                                             nKeys = f.ShortcutSpread.ActiveSheet.RowCount
+                                                             f.BtnClo1.PerformClick()
+                                                         End Sub),
+                             Ui.On(Of MainForm)(Sub(f) f.HelpVersionButton.PerformClick()),
+                             Ui.On(Of AboutForm)(Sub(f)
+                                                     qGroups = f.LimitsSpread.ActiveSheet.GetText(0, 0)
+                                                     f.BtnClo1.PerformClick()
+                                                 End Sub))
+        Assert.True(nKeys > 5)
+        Assert.Equal(AppModule.o1Max.GroupLimit.ToString(), qGroups.Replace(",", ""))
+    End Sub
+
+    ' Job 89: a made-up licence key and service code are refused.
+    <Fact>
+    Public Sub ProductNumberRefusesMadeUpKeys()
+        Dim oMsg As New List(Of String)
+        Ui.Drive(Sub() FormLauncher.ShowFormByKey("apn1"),
+                 Ui.On(Of AppendForm)(Sub(f)
+                                          f.TxtKey1.Text = "ABCD-1234-EFGH"
+                                          f.BtnReg1.PerformClick()
+                                      End Sub), Ui.Answer(1, oMsg),
+                 Ui.On(Of AppendForm)(Sub(f)
+                                          f.TxtCod1.Text = "XYZ-999"
+                                          f.BtnPay1.PerformClick()
+                                      End Sub), Ui.Answer(1, oMsg),
+                 Ui.On(Of AppendForm)(Sub(f) f.BtnEnd1.PerformClick()))
+        Assert.Contains("ライセンスキーが正しくありません", oMsg(0))
+        Assert.Contains("サービスコードが正しくありません", oMsg(1))
+    End Sub
+
+    ' Jobs 4, 8: the update check finds nothing newer; a second start fetches the newer postal dictionary.
+    <Fact>
+    Public Sub UpdateCheckAndPostalDictionaryAtStart()
+        TestProgram.Fresh()
+        Dim oMsg As New List(Of String)
+        Ui.Drive(Sub() FormLauncher.ShowFormByKey("fst0"), Ui.On(Of StartupSelectionForm)(Sub(f) f.BtnUpd1.PerformClick()),
+                 Ui.Answer(1, oMsg), Ui.On(Of StartupSelectionForm)(Sub(f) f.BtnEnd1.PerformClick()))
+        Assert.Contains("最新版です", oMsg(0))
+        Dim qUpy = Path.Combine(Environment.GetEnvironmentVariable("CUSTOMERFILES_SERVERS"), "public_html", "upy")
+        Dim qMde = Path.Combine(TestProgram.Folder, "zip99.mde")
+        File.Delete(qMde)
+        Directory.CreateDirectory(qUpy)
+        File.WriteAllText(Path.Combine(qUpy, "zip.upy"), "zip99.mde" & vbLf)
+        File.WriteAllText(Path.Combine(qUpy, "zip99.mde"), "dictionary")
+        Try
+            TestProgram.StartEvr(True)
+            ' A second start of the program: new windows, the same folder and registry.
+            Ui.Run(Sub()
+                       FormLauncher.MainWindow = New MainForm
+                       FormLauncher.ToolboxWindow = New PersonInfoForm
+                       FormLauncher.HelpWindow = New DataEntryForm
+                       FormLauncher.AboutWindow = New ItemLookupForm
+                   End Sub)
+            TestProgram.StartEvr(False, Ui.On(Of FirstStepEditForm)(Sub(f) f.BtnHyp1.PerformClick()), Ui.Answer(1, oMsg))
+        Finally
+            Directory.Delete(qUpy, True)
+        End Try
+        Assert.Contains("郵便番号辞書ファイルを更新しました", oMsg(1))
+        Assert.True(File.Exists(qMde))
+        File.Delete(qMde)
+    End Sub
+End Class
