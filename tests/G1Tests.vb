@@ -45,6 +45,18 @@ Public Class G1Tests
         Assert.True(File.Exists(TestProgram.Dat("kob6x.grp")))
     End Sub
 
+    ' Job 7: a one-user (free) edition keeps its data in the default folder, whatever folder was set before.
+    <Fact>
+    Public Sub DataFolderWithoutDatabaseFallsBackToDefault()
+        TestProgram.Fresh()
+        Dim qEmpty = Path.Combine(Path.GetTempPath(), "g1empty") & "/"
+        Directory.CreateDirectory(qEmpty)
+        AppModule.Account.EvrFolder = qEmpty
+        TestProgram.StartEvr(True)
+        Assert.Equal(TestProgram.Folder & "dat\", AppModule.Account.EvrFolder)
+        Assert.Empty(Directory.GetFiles(qEmpty))
+    End Sub
+
     ' Jobs 85, 87: help opens the window's topic through Mono's help viewer; a site opens after yes, not after no.
     <Fact>
     Public Sub HelpAndSitesOpenThroughTheDesktop()
