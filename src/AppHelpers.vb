@@ -994,7 +994,7 @@ Public Module AppHelpers
                     Using oWc As New Net.WebClient
                         oWc.DownloadFile(q_WebUrl(qUrlPath & Trim(qLinA(1))), qFol & Trim(qLinA(1)))
                     End Using
-                    Process.Start(qFol & Trim(qLinA(1)))
+                    If Not MessageDialog.b_UrlExe(qFol & Trim(qLinA(1)), "", nErr, qErr) Then Throw New Exception(qErr)
                     Return True
                 Catch ex As Exception
                     q0Msg = "更新ファイルを取得できませんでした。" & vbCrLf & vbCrLf & "エラー内容： " & ex.Message

@@ -77,7 +77,7 @@ Public Class MessageDialog
         Try
             ' Mono's shell start of a URL, file or folder fails; the desktop's opener does it.
             If qArg = "" AndAlso Environment.OSVersion.Platform = PlatformID.Unix Then
-                Process.Start("xdg-open", """" & qUrl & """")
+                Process.Start("xdg-open", """" & qUrl.Replace("\", "/") & """")
             ElseIf qArg = "" Then
                 Process.Start(qUrl)
             Else

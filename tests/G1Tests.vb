@@ -109,14 +109,29 @@ Public Class G1Tests
         Assert.Contains("サービスコードが正しくありません", oMsg(1))
     End Sub
 
-    ' Jobs 4, 8: the update check finds nothing newer; a second start fetches the newer postal dictionary.
+    ' Jobs 4, 8: the forced update says it is newest, then runs a newer updater; a second start fetches the newer postal dictionary.
     <Fact>
     Public Sub UpdateCheckAndPostalDictionaryAtStart()
         TestProgram.Fresh()
         Dim oMsg As New List(Of String)
-        Ui.Drive(Sub() FormLauncher.ShowFormByKey("fst0"), Ui.On(Of StartupSelectionForm)(Sub(f) f.BtnUpd1.PerformClick()),
-                 Ui.Answer(1, oMsg), Ui.On(Of StartupSelectionForm)(Sub(f) f.BtnEnd1.PerformClick()))
+        Dim qUpx = Path.Combine(Environment.GetEnvironmentVariable("CUSTOMERFILES_SERVERS"), "public_html", "upx")
+        Try
+            Ui.Drive(Sub() FormLauncher.ShowFormByKey("fst0"), Ui.On(Of StartupSelectionForm)(Sub(f) f.BtnUpd1.PerformClick()),
+                     Ui.Answer(1, oMsg), Ui.On(Of StartupSelectionForm)(
+                     Sub(f)
+                         Directory.CreateDirectory(Path.Combine(qUpx, "kob6"))
+                         File.WriteAllText(Path.Combine(qUpx, "kob6", "kob6.upx"), "6.0.1.99" & vbLf & "kob6upd.exe" & vbLf)
+                         File.WriteAllText(Path.Combine(qUpx, "kob6", "kob6upd.exe"), "updater")
+                         f.BtnUpd1.PerformClick()
+                     End Sub), Ui.Answer(1, oMsg))
+        Finally
+            If Directory.Exists(qUpx) Then Directory.Delete(qUpx, True)
+        End Try
         Assert.Contains("最新版です", oMsg(0))
+        Assert.Contains("6.0.1.99", oMsg(1))
+        Assert.Equal("end", AppSettings.FlowState)
+        Assert.Contains("upx/kob6upd.exe", Opened())
+        AppSettings.FlowState = ""
         Dim qUpy = Path.Combine(Environment.GetEnvironmentVariable("CUSTOMERFILES_SERVERS"), "public_html", "upy")
         Dim qMde = Path.Combine(TestProgram.Folder, "zip99.mde")
         File.Delete(qMde)
@@ -136,7 +151,7 @@ Public Class G1Tests
         Finally
             Directory.Delete(qUpy, True)
         End Try
-        Assert.Contains("郵便番号辞書ファイルを更新しました", oMsg(1))
+        Assert.Contains("郵便番号辞書ファイルを更新しました", oMsg(2))
         Assert.True(File.Exists(qMde))
         File.Delete(qMde)
     End Sub
