@@ -45,6 +45,24 @@ Public Class G1Tests
         Assert.True(File.Exists(TestProgram.Dat("kob6x.grp")))
     End Sub
 
+    ' Job 10: closing with an edited record asks to save; cancel keeps the window open, yes closes it.
+    <Fact>
+    Public Sub ExitAsksToSaveTheEditedRecord()
+        TestProgram.Fresh()
+        Dim oMsg As New List(Of String)
+        Ui.Drive(Sub() AppSettings.MainEvr(), Ui.On(Of FirstStepEditForm)(Sub(f) f.BtnHyp1.PerformClick()), Ui.Answer(1), Ui.On(Of MainForm)(
+                 Sub(f)
+                     Dim x = FormLauncher.ToolboxWindow.MainSpread
+                     x.ActiveSheet.SetActiveCell(7, Enumerable.Range(0, x.ActiveSheet.ColumnCount).First(Function(c) x.ActiveSheet.GetText(7, c) = "名前1") + 1)
+                     x.EditMode = True
+                     x.EditingControl.Text = "山田"
+                     x.EditMode = False
+                     f.Close()
+                 End Sub), Ui.Answer(0, oMsg), Ui.On(Of MainForm)(Sub(f) f.Close()), Ui.Answer(2, oMsg))
+        Assert.Equal(2, oMsg.Count)
+        Assert.Contains("保存しますか", oMsg(0))
+    End Sub
+
     ' Job 7: a one-user (free) edition keeps its data in the default folder, whatever folder was set before.
     <Fact>
     Public Sub DataFolderWithoutDatabaseFallsBackToDefault()
