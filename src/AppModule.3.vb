@@ -580,10 +580,8 @@ Fin:
         End Select
 
 
-        ' The folder is opened in Explorer before the calling form is closed, matching the order
-        ' the prompt announces. nKnd 2 opens the data folder, and any other value opens the
-        ' program folder.
-        Call System.Diagnostics.Process.Start("EXPLORER.EXE", "/e, " & qFol)
+        ' The folder is opened by the desktop's file manager before the calling form is closed.
+        Call System.Diagnostics.Process.Start("xdg-open", qFol)
         oFrm.Close()
     End Sub
 

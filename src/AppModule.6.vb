@@ -718,11 +718,8 @@ sub_Exit:
         Try
             'フォルダー配下のmdbファイルを順次削除(フォルダーは含まず)
             For Each qFilNme As String In Directory.GetFiles(Account.SkeletonFolder, "*.mdb")
-                ' The kept file is matched by exact text, so it survives only if its path equals
-                ' SkeletonFolder plus GetDatabaseFileName(0) letter for letter; any other .mdb in
-                ' the folder is deleted.
-                Select Case qFilNme
-                    Case qSklMdb
+                Select Case IO.Path.GetFileName(qFilNme)
+                    Case GetDatabaseFileName(0)
 
                     Case Else
                         ' A failing delete jumps to Catch, so files later in the list stay on disk
