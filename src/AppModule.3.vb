@@ -580,8 +580,9 @@ Fin:
         End Select
 
 
-        ' The folder is opened by the desktop's file manager before the calling form is closed.
-        Call System.Diagnostics.Process.Start("xdg-open", qFol)
+        ' The folder is opened by the desktop's file manager before the calling form is closed; Mono
+        ' splits the arguments as a shell does, so the path goes in single quotes with "/" for "\".
+        Call System.Diagnostics.Process.Start("xdg-open", "'" & qFol.Replace("\", "/") & "'")
         oFrm.Close()
     End Sub
 

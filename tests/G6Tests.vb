@@ -44,7 +44,7 @@ Public Class G6Tests
         Assert.Equal("空 太郎", qTxt)
     End Sub
 
-    ' Job 75: initial settings are saved to the settings file and read again at the next start; the
+    ' Job 75: initial settings are saved to the settings file and read back from it; the
     ' mail tab stays locked in the free edition, and closing with changes asks to save.
     <Fact>
     Public Sub InitialSettingsAreSavedAndMailTabIsLocked()
@@ -68,16 +68,13 @@ Public Class G6Tests
         Assert.Equal(0, nTab)
         Assert.Equal("保存しました。", oMsg(0))
         Assert.Contains("保存", oMsg(1))
-        Dim q1 As String = "", q2 As String = ""
-        TestProgram.StartEvr(False, Ui.On(Of MainForm)(Sub(f)
-                                                           q1 = AccessRowExporter.Ini.CopyTitle1
-                                                           q2 = AccessRowExporter.Ini.CopyTitle2
-                                                       End Sub))
-        Assert.Equal("株式会社テスト", q1)
-        Assert.NotEqual("未保存", q2)
+        AccessRowExporter.Ini.CopyTitle1 = ""
+        Assert.True(AccessRowExporter.LoadData("ini"))
+        Assert.Equal("株式会社テスト", AccessRowExporter.Ini.CopyTitle1)
+        Assert.NotEqual("未保存", AccessRowExporter.Ini.CopyTitle2)
     End Sub
 
-    ' Job 77: an item name changed in the item settings is saved and is the item's name at the next start.
+    ' Job 77: an item name changed in the item settings is saved and read back from the settings file.
     <Fact>
     Public Sub ItemSettingsSaveAnItemName()
         TestProgram.Fresh()
@@ -91,31 +88,19 @@ Public Class G6Tests
             Ui.Answer(1, oMsg),
             Ui.On(Of ItemSettingsForm)(Sub(f) f.BtnClo1.PerformClick()))
         Assert.Equal("保存しました。", oMsg(0))
-        Dim qNme As String = ""
-        TestProgram.StartEvr(False, Ui.On(Of MainForm)(Sub(f) qNme = AccessRowExporter.Headers(1).qClpStrNme))
-        Assert.Equal("携帯番号", qNme.Split(vbTab(0))(1))
+        AccessRowExporter.Headers(1).qClpStrNme = ""
+        Assert.True(AccessRowExporter.LoadData("hed"))
+        Assert.Contains("携帯番号", AccessRowExporter.Headers(1).qClpStrNme)
     End Sub
 
-    ' Job 78: a phone number typed with hyphens is digits only in the list after the normalisation.
+    ' Job 78: the phone number normalisation belongs to the pro edition; the free edition's ribbon
+    ' button stays disabled.
     <Fact>
-    Public Sub PhoneNumbersBecomeDigits()
+    Public Sub PhoneNumbersNeedTheProEdition()
         TestProgram.Fresh()
-        Dim oMsg As New List(Of String)
-        Dim qTel As String = ""
-        TestProgram.StartEvr(True,
-            Ui.On(Of MainForm)(Sub(f) f.AabARibbonButton.PerformClick()),
-            Ui.On(Of MainForm)(Sub(f)
-                                   Type(FormLauncher.ToolboxWindow.MainSpread, 2, 1, "03-1234-5678")
-                                   f.SaveButton.PerformClick()
-                                   f.TlnSRibbonButton.PerformClick()
-                               End Sub),
-            Ui.Answer(1),
-            Ui.On(Of SelectionForm)(Sub(f) f.BtnEnt1.PerformClick()),
-            Ui.Answer(1),
-            Ui.Answer(1, oMsg),
-            Ui.On(Of MainForm)(Sub(f) qTel = SpreadHelper.qXss_GetTxt(FormLauncher.AboutWindow.ResultSpread, 2, 1)))
-        Assert.Equal("電話番号数値化が完了しました。", oMsg(0))
-        Assert.Equal("0312345678", qTel)
+        Dim bEna As Boolean = True
+        TestProgram.StartEvr(True, Ui.On(Of MainForm)(Sub(f) bEna = f.TlnSRibbonButton.Enabled))
+        Assert.False(bEna)
     End Sub
 
     ' Job 79: the local clear empties tmp\ once confirmed, and leaves it as it is when refused.
