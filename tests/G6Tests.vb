@@ -93,14 +93,18 @@ Public Class G6Tests
         Assert.Contains("携帯番号", AccessRowExporter.Headers(1).qClpStrNme)
     End Sub
 
-    ' Job 78: the phone number normalisation belongs to the pro edition; the free edition's ribbon
-    ' button stays disabled.
+    ' Jobs 78, 82: the phone number normalisation belongs to the pro edition and the group information
+    ' to the paid evr administrator; in the free edition both ribbon buttons stay disabled.
     <Fact>
-    Public Sub PhoneNumbersNeedTheProEdition()
+    Public Sub FreeEditionLocksPhoneNumbersAndGroupInformation()
         TestProgram.Fresh()
-        Dim bEna As Boolean = True
-        TestProgram.StartEvr(True, Ui.On(Of MainForm)(Sub(f) bEna = f.TlnSRibbonButton.Enabled))
-        Assert.False(bEna)
+        Dim bTln As Boolean = True, bGrj As Boolean = True
+        TestProgram.StartEvr(True, Ui.On(Of MainForm)(Sub(f)
+                                                          bTln = f.TlnSRibbonButton.Enabled
+                                                          bGrj = f.GroupDataButton.Enabled
+                                                      End Sub))
+        Assert.False(bTln)
+        Assert.False(bGrj)
     End Sub
 
     ' Job 79: the local clear empties tmp\ once confirmed, and leaves it as it is when refused.
