@@ -111,6 +111,7 @@ Public Class G6Tests
     <Fact>
     Public Sub LocalClearEmptiesTmpOnlyWhenConfirmed()
         TestProgram.Fresh()
+        AppSettings.FlowState = ""
         Dim qFil As String = Path.Combine(TestProgram.Folder, "tmp", "left.txt")
         Dim bNo As Boolean = False
         Dim oMsg As New List(Of String)
@@ -135,6 +136,7 @@ Public Class G6Tests
     <Fact>
     Public Sub OpenDataFolderHandsItOnAndExits()
         TestProgram.Fresh()
+        AppSettings.FlowState = ""
         Dim qLog As String = Environment.GetEnvironmentVariable("XDG_OPEN_LOG")
         If File.Exists(qLog) Then File.Delete(qLog)
         Ui.Drive(Sub()
@@ -169,6 +171,7 @@ Public Class G6Tests
         Assert.Equal("製品番号を入力してください。", oMsg(0))
         Assert.StartsWith("スカイに接続できません。", oMsg(1))
         Assert.Equal("end", AppSettings.FlowState)
+        AppSettings.FlowState = ""
     End Sub
 
     ' Job 91: the speed test from the start window reports the download and upload times of the test
