@@ -195,4 +195,18 @@ Public Class G6Tests
         Assert.Matches("^ダウンロード： [0-9.]+ 秒", qDwl)
         Assert.Matches("^アップロード： [0-9.]+ 秒", qUpl)
     End Sub
+
+    ' Job 6, sky exit: the local copies are deleted, but the settings database kob6x000.mdb stays.
+    <Fact>
+    Public Sub SkyExitDeletesGroupFilesButKeepsTheSettingsFile()
+        TestProgram.Fresh()
+        Dim qSkl As String = Path.Combine(TestProgram.Folder, "skl")
+        Directory.CreateDirectory(qSkl)
+        For Each q In {"kob6x000.mdb", "kob6x001.mdb", "kob6x.grp"}
+            File.WriteAllText(Path.Combine(qSkl, q), "x")
+        Next
+        AppModule.Account.SkeletonFolder = TestProgram.Folder & "skl\"
+        Assert.True(AppModule.bZzc_EndFilDel())
+        Assert.Equal({"kob6x000.mdb"}, Directory.GetFiles(qSkl).Select(Function(q) Path.GetFileName(q)).ToArray())
+    End Sub
 End Class
