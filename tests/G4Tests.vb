@@ -1,0 +1,245 @@
+Imports System.Windows.Forms
+Imports CustomerFiles
+Imports Ui = CustomerFiles.Tests.Ui
+
+Public Class G4Tests
+    ''' <summary>A second start on the same data: the four windows anew, dat\ kept.</summary>
+    Private Shared Sub Again(ParamArray steps() As Ui.Stp)
+        Ui.Run(Sub()
+                   FormLauncher.MainWindow = New MainForm
+                   FormLauncher.ToolboxWindow = New PersonInfoForm
+                   FormLauncher.HelpWindow = New DataEntryForm
+                   FormLauncher.AboutWindow = New ItemLookupForm
+               End Sub)
+        Dim oAll As New List(Of Ui.Stp) From {Ui.On(Of FirstStepEditForm)(Sub(f) f.BtnHyp1.PerformClick())}
+        oAll.AddRange(steps)
+        TestProgram.StartEvr(False, oAll.ToArray())
+    End Sub
+
+    ''' <summary>Picks a file in the open file dialog (Mono's own dialog form) and presses its Open button.</summary>
+    Private Shared Function PickFile(q As String) As Ui.Stp
+        Dim oDia As Form = Nothing
+        Return New Ui.Stp With {
+            .Name = "file dialog",
+            .Match = Function(f)
+                         oDia = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(o) o.Visible AndAlso o.GetType().Name = "DialogForm")
+                         Return oDia IsNot Nothing
+                     End Function,
+            .Act = Sub(f)
+                       Dim oAll = All(oDia)
+                       oAll.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = q
+                       oAll.OfType(Of Button).First(Function(b) b.Text.Contains("Open")).PerformClick()
+                   End Sub}
+    End Function
+
+    Private Shared Function All(c As Control) As List(Of Control)
+        Dim o As New List(Of Control) From {c}
+        For Each x As Control In c.Controls
+            o.AddRange(All(x))
+        Next
+        Return o
+    End Function
+
+    ''' <summary>Presses the grid's button cell (0-based) with the space key, as a user would.</summary>
+    Private Shared Sub Press(oGrid As FarPoint.Win.Spread.FpSpread, nRow As Integer, nCol As Integer)
+        oGrid.ActiveSheet.SetActiveCell(nRow, nCol)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(oGrid, {New KeyEventArgs(Keys.Space)})
+    End Sub
+
+    Private Shared Function Png(q As String) As String
+        Dim qPth = Path.Combine(Path.GetTempPath(), q)
+        Using o As New Drawing.Bitmap(40, 30)
+            Drawing.Graphics.FromImage(o).Clear(Drawing.Color.Red)
+            o.Save(qPth, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Return qPth
+    End Function
+
+    Private Shared Function Idz() As String
+        Return FormLauncher.AboutWindow.ResultSpread.ActiveSheet.GetText(0, 84)
+    End Function
+
+    Private Shared Function AabMode() As Ui.Stp
+        Return Ui.On(Of MainForm)(Sub(f) f.SetMode("aab"))
+    End Function
+
+    Private Shared Function XdgLog() As String
+        Dim q = Environment.GetEnvironmentVariable("XDG_OPEN_LOG")
+        Return If(File.Exists(q), File.ReadAllText(q), "")
+    End Function
+
+    ' Jobs 54-56: the photo is set (resized copy img\<id>_00.png, shown in the side panel), shown
+    ' through the opener, and cleared after the confirmation.
+    <Fact>
+    Public Sub PhotoIsSetShownAndCleared()
+        TestProgram.Fresh()
+        Dim qSrc = Png("g4photo.png")
+        Dim qImg As String = "", bSet As Boolean, bShown As Boolean, bCleared As Boolean
+        Dim oMsg As New List(Of String)
+        TestProgram.StartEvr(True, AabMode(),
+            Ui.On(Of MainForm)(Sub(f) f.ImsDRibbonButton.PerformClick()),
+            PickFile(qSrc),
+            Ui.On(Of MainForm)(Sub(f)
+                                   qImg = Path.Combine(TestProgram.Folder, "img", Idz() & "_00.png")
+                                   bSet = File.Exists(qImg) AndAlso FormLauncher.ToolboxWindow.ActionSpread.ActiveSheet.GetValue(0, 0) IsNot Nothing
+                                   f.ImdDRibbonButton.PerformClick()
+                               End Sub),
+            Ui.On(Of MainForm)(Sub(f)
+                                   f.ImcDRibbonButton.PerformClick()
+                               End Sub),
+            Ui.Answer(1, oMsg),
+            Ui.On(Of MainForm)(Sub(f) bCleared = Not File.Exists(qImg)))
+        bShown = XdgLog().Contains("_00.png")
+        Assert.True(bSet, "set")
+        Assert.True(bShown, "shown: " & XdgLog())
+        Assert.True(bCleared, "cleared")
+    End Sub
+
+    ' Jobs 57, 58: the image manager keeps a second image, shows it large, prints it and clears it.
+    <Fact>
+    Public Sub ImageManagerSetsShowsPrintsAndClears()
+        TestProgram.Fresh()
+        Dim qSrc = Png("g4image.png")
+        Dim qImg As String = "", bSet As Boolean, bShown As Boolean, bCleared As Boolean
+        Dim qPdf = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim nPdf = If(Directory.Exists(qPdf), Directory.GetFiles(qPdf).Length, 0)
+        Dim oMsg As New List(Of String)
+        TestProgram.StartEvr(True, AabMode(),
+            Ui.On(Of MainForm)(Sub(f) f.ImgMRibbonButton.PerformClick()),
+            Ui.On(Of ImageManagerForm)(Sub(f) Press(f.XssImg1, 2, 1)),
+            PickFile(qSrc),
+            Ui.On(Of ImageManagerForm)(Sub(f)
+                                           qImg = Path.Combine(TestProgram.Folder, "img", Idz() & "_02.png")
+                                           bSet = File.Exists(qImg)
+                                           Press(f.XssImg1, 4, 1)
+                                           bShown = f.PicImg1.Image IsNot Nothing OrElse f.PicImg1.ImageLocation <> ""
+                                           f.BtnPrn1.PerformClick()
+                                       End Sub),
+            Ui.Answer(1, oMsg),
+            Ui.On(Of ImageManagerForm)(Sub(f) Press(f.XssImg1, 3, 1)),
+            Ui.Answer(1, oMsg),
+            Ui.On(Of ImageManagerForm)(Sub(f)
+                                           bCleared = Not File.Exists(qImg)
+                                           f.BtnClo1.PerformClick()
+                                       End Sub))
+        Assert.True(bSet, "set")
+        Assert.True(bShown, "shown")
+        Assert.True(bCleared, "cleared")
+        Assert.Equal("2列目の画像を消去します。", oMsg(1).Split(ChrW(13))(0))
+        For i = 1 To 30
+            If Directory.Exists(qPdf) AndAlso Directory.GetFiles(qPdf).Length > nPdf Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        Assert.True(Directory.Exists(qPdf) AndAlso Directory.GetFiles(qPdf).Length > nPdf, "printed")
+    End Sub
+
+    ' Job 59: a PDF is set in row 1, opened, refused in an empty row, and deleted.
+    <Fact>
+    Public Sub PdfIsSetOpenedAndDeleted()
+        TestProgram.Fresh()
+        Dim qSrc = Path.Combine(Path.GetTempPath(), "g4.pdf")
+        File.WriteAllText(qSrc, "%PDF-1.4" & vbLf & "%%EOF" & vbLf)
+        Dim qPdf As String = "", bSet As Boolean, bDeleted As Boolean, qLog As String = ""
+        Dim oMsg As New List(Of String)
+        TestProgram.StartEvr(True, AabMode(),
+            Ui.On(Of MainForm)(Sub(f) f.PdfMRibbonButton.PerformClick()),
+            Ui.On(Of PdfManagerForm)(Sub(f) Press(f.XssPdf1, 0, 2)),
+            PickFile(qSrc),
+            Ui.On(Of PdfManagerForm)(Sub(f)
+                                         qPdf = Path.Combine(TestProgram.Folder, "pdf", Idz() & "_01.pdf")
+                                         bSet = File.Exists(qPdf)
+                                         Press(f.XssPdf1, 0, 4)
+                                         qLog = XdgLog()
+                                         Press(f.XssPdf1, 1, 4)
+                                     End Sub),
+            Ui.Answer(1, oMsg),
+            Ui.On(Of PdfManagerForm)(Sub(f) Press(f.XssPdf1, 0, 3)),
+            Ui.Answer(1, oMsg),
+            Ui.On(Of PdfManagerForm)(Sub(f)
+                                         bDeleted = Not File.Exists(qPdf)
+                                         f.BtnClo1.PerformClick()
+                                     End Sub))
+        Assert.True(bSet, "set")
+        Assert.Contains("_01.pdf", qLog)
+        Assert.Equal("PDFがありません。", oMsg(0))
+        Assert.True(bDeleted, "deleted")
+    End Sub
+
+    ' Job 60: with no barcode item set, the barcode window refuses and closes.
+    <Fact>
+    Public Sub BarcodeWithoutBarcodeItemIsRefused()
+        TestProgram.Fresh()
+        Dim oMsg As New List(Of String)
+        TestProgram.StartEvr(True, AabMode(),
+            Ui.On(Of MainForm)(Sub(f) f.BcdDRibbonButton.PerformClick()),
+            Ui.Answer(1, oMsg),
+            Ui.On(Of MainForm)(Sub(f) f.Focus()))
+        Assert.StartsWith("バーコード項目が設定されていません。", oMsg(0))
+    End Sub
+
+    ' Job 61: the memo typed in 覚書入力 is saved with the record and back at the next start.
+    <Fact>
+    Public Sub MemoIsSavedWithTheRecord()
+        TestProgram.Fresh()
+        TestProgram.StartEvr(True,
+            Ui.On(Of MainForm)(Sub(f)
+                                   f.SetMode("aab")
+                                   f.OboMRibbonButton.PerformClick()
+                               End Sub),
+            Ui.On(Of ObjectForm)(Sub(f)
+                                     f.MemoTextBox1.Text = "初回訪問"
+                                     f.MemoTextBox2.Text = "見積送付済"
+                                     f.BtnEnt1.PerformClick()
+                                 End Sub),
+            Ui.On(Of MainForm)(Sub(f) f.SaveButton.PerformClick()))
+        Dim q As String = ""
+        Again(AabMode(), Ui.On(Of MainForm)(Sub(f) q = FormLauncher.ToolboxWindow.TxtObo1.Text & "/" & FormLauncher.ToolboxWindow.TxtObo2.Text))
+        Assert.Equal("初回訪問/見積送付済", q)
+    End Sub
+
+    ' Job 62: extension items typed in 拡張入力 are saved with the record.
+    <Fact>
+    Public Sub ExtensionItemsAreSavedWithTheRecord()
+        TestProgram.Fresh()
+        TestProgram.StartEvr(True,
+            Ui.On(Of MainForm)(Sub(f)
+                                   f.SetMode("aab")
+                                   f.ExtMRibbonButton.PerformClick()
+                               End Sub),
+            Ui.On(Of ExportForm)(Sub(f)
+                                     f.ExpandGrid.ActiveSheet.SetText(0, AppSettings.z1ColXpdStr - 1, "紹介者A")
+                                     f.ExpandGrid.ActiveSheet.SetText(1, AppSettings.z1ColXpdStr - 1, "紹介者B")
+                                     f.BtnEnt1.PerformClick()
+                                 End Sub),
+            Ui.On(Of MainForm)(Sub(f) f.SaveButton.PerformClick()))
+        Dim q As String = ""
+        Again(AabMode(), Ui.On(Of MainForm)(Sub(f) q = FormLauncher.ToolboxWindow.ExtTextBox.Text))
+        Assert.StartsWith("紹介者A" & vbCrLf & "紹介者B", q)
+    End Sub
+
+    ' Job 48: a replacement in 一覧変更 is saved into the list.
+    <Fact>
+    Public Sub BulkListReplaceIsSaved()
+        TestProgram.Fresh()
+        Dim oMsg As New List(Of String)
+        Dim q As String = ""
+        TestProgram.StartEvr(True,
+            Ui.On(Of MainForm)(Sub(f) f.ChgFRibbonButton.PerformClick()),
+            Ui.On(Of ChangeForm)(Sub(f)
+                                     f.FindTextBox.Text = ""
+                                     f.BtnRpl1.PerformClick()
+                                 End Sub),
+            Ui.Answer(1, oMsg),
+            Ui.On(Of ChangeForm)(Sub(f)
+                                     f.ChangeGrid.ActiveSheet.SetText(0, 1, "山田太郎")
+                                     f.FindTextBox.Text = "山田"
+                                     f.ReplaceTextBox.Text = "川田"
+                                     f.BtnRpl1.PerformClick()
+                                 End Sub),
+            Ui.Answer(1, oMsg),
+            Ui.On(Of ChangeForm)(Sub(f) f.BtnSve1.PerformClick()),
+            Ui.On(Of MainForm)(Sub(f) q = FormLauncher.AboutWindow.ResultSpread.ActiveSheet.GetText(0, 1)))
+        Assert.Equal({"置換項目と検索文字を指定してください。", "1行 置換しました。"}, oMsg.ToArray())
+        Assert.Equal("川田太郎", q)
+    End Sub
+End Class
