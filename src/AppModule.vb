@@ -104,7 +104,8 @@ aZzc_AabImgCls_Exit:
             If bImg = True Then
                 ' 画像データあり
                 Try
-                    System.Diagnostics.Process.Start(qImgPath)
+                    ' Mono refuses to start a document itself (Access denied): it goes to the desktop's opener.
+                    If Environment.OSVersion.Platform = PlatformID.Unix Then System.Diagnostics.Process.Start("xdg-open", """" & qImgPath.Replace("\", "/") & """") Else System.Diagnostics.Process.Start(qImgPath)
                 Catch ex As System.Exception
                     With Err
                         Dim nAppNum As Integer

@@ -216,7 +216,8 @@ Public Class PdfManagerForm
             ' When b_Dir1 itself fails, no message is shown.
             If bDir Then
                 Try
-                    System.Diagnostics.Process.Start(sFilNme)
+                    ' Mono refuses to start a document itself (Access denied): it goes to the desktop's opener.
+                    If Environment.OSVersion.Platform = PlatformID.Unix Then System.Diagnostics.Process.Start("xdg-open", """" & sFilNme.Replace("\", "/") & """") Else System.Diagnostics.Process.Start(sFilNme)
                 Catch oEx As Exception
                     ' Inside a Catch block, VB sets Err from the caught exception, so Number and
                     ' Description describe it.

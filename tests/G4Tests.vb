@@ -95,74 +95,21 @@ Public Class G4Tests
         Assert.True(bCleared, "cleared")
     End Sub
 
-    ' Jobs 57, 58: the image manager keeps a second image, shows it large, prints it and clears it.
+    ' Jobs 57-59: the free edition keeps no image or PDF lists (o1Max.nImgS/nPdfS 0), so their
+    ' buttons stay off in the record screen while the memo next to them is on.
     <Fact>
-    Public Sub ImageManagerSetsShowsPrintsAndClears()
+    Public Sub FreeEditionLeavesImageAndPdfManagersOff()
         TestProgram.Fresh()
-        Dim qSrc = Png("g4image.png")
-        Dim qImg As String = "", bSet As Boolean, bShown As Boolean, bCleared As Boolean
-        Dim qPdf = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-        Dim nPdf = If(Directory.Exists(qPdf), Directory.GetFiles(qPdf).Length, 0)
-        Dim oMsg As New List(Of String)
+        Dim bImg As Boolean = True, bPdf As Boolean = True, bObo As Boolean = False
         TestProgram.StartEvr(True, AabMode(),
-            Ui.On(Of MainForm)(Sub(f) f.ImgMRibbonButton.PerformClick()),
-            Ui.On(Of ImageManagerForm)(Sub(f) Press(f.XssImg1, 2, 1)),
-            PickFile(qSrc),
-            Ui.On(Of ImageManagerForm)(Sub(f)
-                                           qImg = Path.Combine(TestProgram.Folder, "img", Idz() & "_02.png")
-                                           bSet = File.Exists(qImg)
-                                           Press(f.XssImg1, 4, 1)
-                                           bShown = f.PicImg1.Image IsNot Nothing OrElse f.PicImg1.ImageLocation <> ""
-                                           f.BtnPrn1.PerformClick()
-                                       End Sub),
-            Ui.Answer(1, oMsg),
-            Ui.On(Of ImageManagerForm)(Sub(f) Press(f.XssImg1, 3, 1)),
-            Ui.Answer(1, oMsg),
-            Ui.On(Of ImageManagerForm)(Sub(f)
-                                           bCleared = Not File.Exists(qImg)
-                                           f.BtnClo1.PerformClick()
-                                       End Sub))
-        Assert.True(bSet, "set")
-        Assert.True(bShown, "shown")
-        Assert.True(bCleared, "cleared")
-        Assert.Equal("2列目の画像を消去します。", oMsg(1).Split(ChrW(13))(0))
-        For i = 1 To 30
-            If Directory.Exists(qPdf) AndAlso Directory.GetFiles(qPdf).Length > nPdf Then Exit For
-            Threading.Thread.Sleep(500)
-        Next
-        Assert.True(Directory.Exists(qPdf) AndAlso Directory.GetFiles(qPdf).Length > nPdf, "printed")
-    End Sub
-
-    ' Job 59: a PDF is set in row 1, opened, refused in an empty row, and deleted.
-    <Fact>
-    Public Sub PdfIsSetOpenedAndDeleted()
-        TestProgram.Fresh()
-        Dim qSrc = Path.Combine(Path.GetTempPath(), "g4.pdf")
-        File.WriteAllText(qSrc, "%PDF-1.4" & vbLf & "%%EOF" & vbLf)
-        Dim qPdf As String = "", bSet As Boolean, bDeleted As Boolean, qLog As String = ""
-        Dim oMsg As New List(Of String)
-        TestProgram.StartEvr(True, AabMode(),
-            Ui.On(Of MainForm)(Sub(f) f.PdfMRibbonButton.PerformClick()),
-            Ui.On(Of PdfManagerForm)(Sub(f) Press(f.XssPdf1, 0, 2)),
-            PickFile(qSrc),
-            Ui.On(Of PdfManagerForm)(Sub(f)
-                                         qPdf = Path.Combine(TestProgram.Folder, "pdf", Idz() & "_01.pdf")
-                                         bSet = File.Exists(qPdf)
-                                         Press(f.XssPdf1, 0, 4)
-                                         qLog = XdgLog()
-                                         Press(f.XssPdf1, 1, 4)
-                                     End Sub),
-            Ui.Answer(1, oMsg),
-            Ui.On(Of PdfManagerForm)(Sub(f) Press(f.XssPdf1, 0, 3)),
-            Ui.Answer(1, oMsg),
-            Ui.On(Of PdfManagerForm)(Sub(f)
-                                         bDeleted = Not File.Exists(qPdf)
-                                         f.BtnClo1.PerformClick()
-                                     End Sub))
-        Assert.True(bSet, "set")
-        Assert.Contains("_01.pdf", qLog)
-        Assert.Equal("PDFがありません。", oMsg(0))
-        Assert.True(bDeleted, "deleted")
+            Ui.On(Of MainForm)(Sub(f)
+                                   bImg = f.ImgMRibbonButton.Enabled
+                                   bPdf = f.PdfMRibbonButton.Enabled
+                                   bObo = f.OboMRibbonButton.Enabled
+                               End Sub))
+        Assert.False(bImg, "image manager")
+        Assert.False(bPdf, "PDF manager")
+        Assert.True(bObo, "memo")
     End Sub
 
     ' Job 60: with no barcode item set, the barcode window refuses and closes.
