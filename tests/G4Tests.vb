@@ -95,13 +95,19 @@ Public Class G4Tests
         Assert.True(bCleared, "cleared")
     End Sub
 
-    ' Jobs 57-59: the free edition keeps no image or PDF lists (o1Max.nImgS/nPdfS 0), so their
-    ' buttons stay off in the record screen while the memo next to them is on.
+    ' Jobs 52, 53, 57-59: the free edition has no moves (FeatureFlags.Move) and keeps no image or
+    ' PDF lists (o1Max.nImgS/nPdfS 0), so their buttons stay off while the memo's is on.
     <Fact>
     Public Sub FreeEditionLeavesImageAndPdfManagersOff()
         TestProgram.Fresh()
         Dim bImg As Boolean = True, bPdf As Boolean = True, bObo As Boolean = False
-        TestProgram.StartEvr(True, AabMode(),
+        Dim bMvm As Boolean = True, bMvh As Boolean = True
+        TestProgram.StartEvr(True,
+            Ui.On(Of MainForm)(Sub(f)
+                                   bMvm = f.MvmSRibbonButton.Enabled
+                                   bMvh = f.MvhSRibbonButton.Enabled
+                               End Sub),
+            AabMode(),
             Ui.On(Of MainForm)(Sub(f)
                                    bImg = f.ImgMRibbonButton.Enabled
                                    bPdf = f.PdfMRibbonButton.Enabled
@@ -110,6 +116,8 @@ Public Class G4Tests
         Assert.False(bImg, "image manager")
         Assert.False(bPdf, "PDF manager")
         Assert.True(bObo, "memo")
+        Assert.False(bMvm, "master move")
+        Assert.False(bMvh, "item move")
     End Sub
 
     ' Job 60: with no barcode item set, the barcode window refuses and closes.
@@ -122,6 +130,63 @@ Public Class G4Tests
             Ui.Answer(1, oMsg),
             Ui.On(Of MainForm)(Sub(f) f.Focus()))
         Assert.StartsWith("バーコード項目が設定されていません。", oMsg(0))
+    End Sub
+
+    ''' <summary>Answers a message box with OK if one is up, else goes on (a completion message may be turned off).</summary>
+    Private Shared Function AnswerIfAny(oText As List(Of String)) As Ui.Stp
+        Return New Ui.Stp With {
+            .Name = "message or main window",
+            .Match = Function(f) TypeOf f Is MessageDialog OrElse TypeOf f Is MainForm,
+            .Act = Sub(f)
+                       If TypeOf f Is MessageDialog Then
+                           oText.Add(DirectCast(f, MessageDialog).LblMsg1.Text)
+                           DirectCast(f, MessageDialog).BtnYes1.PerformClick()
+                       End If
+                   End Sub}
+    End Function
+
+    ' Jobs 49-51: a call before any master is refused; two values registered from the record grid
+    ' are listed in the master editor, and the one picked there is written into the cell.
+    <Fact>
+    Public Sub MastersAreRegisteredEditedAndRecalled()
+        TestProgram.Fresh()
+        Dim oMsg As New List(Of String)
+        Dim nRows As Integer = 0, qVal As String = ""
+        Dim oGrid = Function() FormLauncher.ToolboxWindow.MainSpread
+        TestProgram.StartEvr(True, AabMode(),
+            Ui.On(Of MainForm)(Sub(f) Press(oGrid(), 0, 3)),
+            Ui.Answer(1, oMsg),
+            Ui.On(Of MainForm)(Sub(f)
+                                   oGrid().ActiveSheet.SetText(0, 1, "法人")
+                                   Press(oGrid(), 0, 4)
+                               End Sub),
+            AnswerIfAny(oMsg),
+            Ui.On(Of MainForm)(Sub(f)
+                                   oGrid().ActiveSheet.SetText(0, 1, "個人")
+                                   Press(oGrid(), 0, 4)
+                               End Sub),
+            AnswerIfAny(oMsg),
+            Ui.On(Of MainForm)(Sub(f) Press(oGrid(), 0, 5)),
+            Ui.On(Of MasterForm)(Sub(f)
+                                     nRows = Enumerable.Range(0, f.MasterSpread.ActiveSheet.RowCount).Count(Function(r) f.MasterSpread.ActiveSheet.GetText(r, 1) <> "")
+                                     f.BtnClo1.PerformClick()
+                                 End Sub),
+            Ui.On(Of MainForm)(Sub(f)
+                                   oGrid().ActiveSheet.SetText(0, 1, "")
+                                   Press(oGrid(), 0, 3)
+                               End Sub),
+            Ui.On(Of MasterForm)(Sub(f)
+                                     f.MasterSpread.ActiveSheet.SetActiveCell(1, 1)
+                                     f.BtnEnt1.PerformClick()
+                                 End Sub),
+            Ui.On(Of MainForm)(Sub(f)
+                                   qVal = oGrid().ActiveSheet.GetText(0, 1)
+                                   f.SaveButton.PerformClick()
+                               End Sub),
+            AnswerIfAny(oMsg))
+        Assert.Equal("マスター呼出する 顧客分類 のデータがありません。", oMsg(0))
+        Assert.Equal(2, nRows)
+        Assert.Equal("法人", qVal)
     End Sub
 
     ' Job 61: the memo typed in 覚書入力 is saved with the record and back at the next start.
