@@ -189,6 +189,40 @@ Public Class G4Tests
         Assert.Equal("法人", qVal)
     End Sub
 
+    ' Job 60: once 項目設定 names the customer code as the barcode item, the barcode window draws
+    ' the record's code (no postal code given, so the postal barcode stays empty).
+    <Fact>
+    Public Sub BarcodeShowsTheRecordsCode()
+        TestProgram.Fresh()
+        Dim oMsg As New List(Of String)
+        Dim nImg As Integer = -1, qCode As String = ""
+        TestProgram.StartEvr(True,
+            Ui.On(Of MainForm)(Sub(f) f.SetupHeaderButton.PerformClick()),
+            Ui.On(Of ItemSettingsForm)(Sub(f)
+                                           SpreadHelper.aXss_SetCboIdx(f.XssGen1, 1, 3, 3)
+                                           f.BtnSve1.PerformClick()
+                                       End Sub),
+            Ui.Answer(1, oMsg),
+            Ui.On(Of ItemSettingsForm)(Sub(f) f.BtnClo1.PerformClick()),
+            AabMode(),
+            Ui.On(Of MainForm)(Sub(f)
+                                   FormLauncher.ToolboxWindow.MainSpread.ActiveSheet.SetText(1, 1, "12345670")
+                                   f.SaveButton.PerformClick()
+                               End Sub),
+            AnswerIfAny(oMsg),
+            Ui.On(Of MainForm)(Sub(f)
+                                   f.BcdDRibbonButton.PerformClick()
+                               End Sub),
+            Ui.On(Of BarcodeForm)(Sub(f)
+                                      qCode = f.BarcodeSpread.ActiveSheet.GetText(0, 0)
+                                      nImg = Enumerable.Range(4, 7).Count(Function(r) f.BarcodeSpread.ActiveSheet.GetValue(r, 0) IsNot Nothing)
+                                      f.BtnClo1.PerformClick()
+                                  End Sub),
+            AnswerIfAny(oMsg))
+        Assert.Equal("12345670", qCode)
+        Assert.True(nImg >= 6, nImg & " barcodes drawn")
+    End Sub
+
     ' Job 61: the memo typed in 覚書入力 is saved with the record and back at the next start.
     <Fact>
     Public Sub MemoIsSavedWithTheRecord()
