@@ -366,6 +366,25 @@ Partial Module AppModule
         End With
     End Sub
 
+    '   書式一覧の行ラベル：bXss_PrfGet が探す名前（PrintLayout.aZzp_Prf・aZzp_Dat の読む順）
+
+    Public Sub SetPrintLabels(ByVal oSheet As FarPoint.Win.Spread.SheetView)
+        Dim qTop() As String = {"共通フォント名", "書式名", "型式", "用紙", "タック横数（枚）", "タック縦数（枚）", "タック1枚幅（mm）", "タック1枚高（mm）", _
+                                "タック間横隙間（mm）", "タック間縦隙間（mm）", "印刷開始座標", "タック枠", "郵便切手／郵便番号枠", "郵便番号配置", "余白無", _
+                                "郵便番号前3桁枠", "郵便番号後4桁枠", "行"}
+        Dim qEnd() As String = {"出力バーコード", "", "履歴行数", "履歴チェック数", "履歴最後日付", "履歴累計数値", "更新日"}
+        For nRow As Integer = 1 To AppSettings.z1PrfRowS
+            Select Case nRow
+                Case 1 To 18 : oSheet.Rows(nRow - 1).Label = qTop(nRow - 1)
+                Case 19 To 54 : oSheet.Rows(nRow - 1).Label = "<文字" & (nRow - 18).ToString & ">"
+                Case 55 To 66 : oSheet.Rows(nRow - 1).Label = "<日付" & (nRow - 54).ToString & ">"
+                Case 67 To 78 : oSheet.Rows(nRow - 1).Label = "<数値" & (nRow - 66).ToString & ">"
+                Case 79 To 90 : oSheet.Rows(nRow - 1).Label = "<チェック" & (nRow - 78).ToString & ">"
+                Case Else : oSheet.Rows(nRow - 1).Label = qEnd(nRow - 91)
+            End Select
+        Next
+    End Sub
+
     '   書式設定の初期化
 
     Public Sub BuildPrintSettings(ByVal nPrf As Integer, ByRef qRetClp As String)

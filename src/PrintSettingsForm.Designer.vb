@@ -301,6 +301,7 @@ Partial Class PrintSettingsForm
         Me.XssPrf1_Sheet1.ColumnCount = 14
         Me.XssPrf1_Sheet1.RowCount = 97
         Me.XssPrf1_Sheet1.Models = CType(resources.GetObject("XssPrf1_Sheet1.Models"), FarPoint.Win.Spread.SheetView.DocumentModels)
+        AppModule.SetPrintLabels(Me.XssPrf1_Sheet1)
         Me.XssPrf1_Sheet1.ReferenceStyle = FarPoint.Win.Spread.Model.ReferenceStyle.A1
         '
         'PrintSettingsForm
