@@ -1,0 +1,94 @@
+Imports System.Windows.Forms
+Imports CustomerFiles
+Imports Ui = CustomerFiles.Tests.Ui
+
+Public Class G5Tests
+    ''' <summary>Puts two names into the list row that the default label format prints (text items 4 and 5).</summary>
+    Private Shared Function Names() As Ui.Stp
+        Return Ui.On(Of MainForm)(Sub(f)
+                                      SpreadHelper.aXss_SetTxt(FormLauncher.AboutWindow.ResultSpread, 5, 1, "山田太郎")
+                                      SpreadHelper.aXss_SetTxt(FormLauncher.AboutWindow.ResultSpread, 6, 1, "東京都港区")
+                                  End Sub)
+    End Function
+
+    ''' <summary>Answers Mono's save dialog with a path (it is no window of the program, so the step waits on the one below it).</summary>
+    Private Shared Function SaveAs(Of T As Form)(qPath As String) As Ui.Stp
+        Dim oDia = Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso x.AcceptButton IsNot Nothing AndAlso x.GetType().Assembly Is GetType(Form).Assembly)
+        Return New Ui.Stp With {.Name = "save dialog", .Match = Function(f) TypeOf f Is T AndAlso oDia() IsNot Nothing,
+            .Act = Sub(f)
+                       Dim d = oDia()
+                       Dim oAll As New List(Of Control)({d})
+                       For i = 0 To Integer.MaxValue
+                           If i >= oAll.Count Then Exit For
+                           oAll.AddRange(oAll(i).Controls.Cast(Of Control)())
+                       Next
+                       oAll.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = qPath
+                       DirectCast(d.AcceptButton, Button).PerformClick()
+                   End Sub}
+    End Function
+
+    ' Jobs 73, 76: the default label format (印刷値設定's 書式1) prints the customer's items to the printer (cups-pdf queue).
+    <Fact>
+    Public Sub PrintLabelFormatSendsThePageToThePrinter()
+        TestProgram.Fresh()
+        ' cups-pdf writes into PDF\ of the user's home as the system knows it, not of $HOME.
+        Dim qOut = Path.Combine(File.ReadAllLines("/etc/passwd").First(Function(l) l.StartsWith(Environment.UserName & ":")).Split(":"c)(5), "PDF")
+        Dim nBefore = If(Directory.Exists(qOut), Directory.GetFiles(qOut).Length, 0)
+        TestProgram.StartEvr(True, Names(),
+                             Ui.On(Of MainForm)(Sub(f) f.PrintButton.PerformClick()),
+                             Ui.On(Of PrintAndRouteForm)(Sub(f) f.BtnPrn1.PerformClick()))
+        Dim oEnd = Now.AddSeconds(30)
+        Do While Now < oEnd AndAlso If(Directory.Exists(qOut), Directory.GetFiles(qOut).Length, 0) = nBefore
+            Threading.Thread.Sleep(500)
+        Loop
+        Assert.True(Directory.GetFiles(qOut).Length > nBefore, "no page reached the printer queue")
+    End Sub
+
+    ' Job 74: the preview shows the customer's label with its data, and writes it as a PDF.
+    <Fact>
+    Public Sub PreviewShowsTheLabelAndWritesPdf()
+        TestProgram.Fresh()
+        Dim qPdf = Path.Combine(Path.GetTempPath(), "g5preview.pdf")
+        File.Delete(qPdf)
+        Dim oTexts As New List(Of String)
+        TestProgram.StartEvr(True, Names(),
+                             Ui.On(Of MainForm)(Sub(f) f.PrintPreviewButton.PerformClick()),
+                             Ui.On(Of PrintAndRouteForm)(Sub(f) f.BtnPrv1.PerformClick()),
+                             Ui.On(Of PrintPreviewForm)(Sub(f)
+                                                            oTexts.AddRange(f.PreviewDocument.Pages(0).Objects.OfType(Of C1.C1Preview.RenderText)().Select(Function(o) o.Text))
+                                                            f.BtnPdf1.PerformClick()
+                                                        End Sub),
+                             SaveAs(Of PrintPreviewForm)(qPdf),
+                             Ui.On(Of PrintPreviewForm)(Sub(f) f.Close()))
+        Assert.Contains("山田太郎", oTexts)
+        Assert.Contains("東京都港区", oTexts)
+        Assert.True(File.Exists(qPdf))
+    End Sub
+    ' Jobs 63-70: history entries keep their running total through copy, paste, move, delete, cut, insert and the jump to the first empty row.
+    <Fact>
+    Public Sub HistoryRowCommandsKeepTheRunningTotal()
+        TestProgram.Fresh()
+        Dim oMsg As New List(Of String)
+        Dim oSht As FarPoint.Win.Spread.SheetView = Nothing
+        Dim oCmd = Function(nRow As Integer, oBtn As Func(Of MainForm, C1.Win.C1Ribbon.RibbonButton)) Ui.On(Of MainForm)(
+            Sub(f)
+                oSht.SetActiveCell(nRow - 1, 2)
+                oBtn(f).PerformClick()
+            End Sub)
+        TestProgram.StartEvr(True, Ui.On(Of MainForm)(Sub(f) f.AahARibbonButton.PerformClick()),
+                             Ui.On(Of MainForm)(Sub(f)
+                                                    oSht = FormLauncher.HelpWindow.XssAah1.ActiveSheet
+                                                    oSht.SetText(0, 2, "初回来店") : oSht.SetValue(0, 6, 1000)
+                                                    oSht.SetText(1, 2, "二回目") : oSht.SetValue(1, 6, 2500)
+                                                End Sub),
+                             oCmd(1, Function(f) f.CpyRRibbonButton), oCmd(3, Function(f) f.PstRRibbonButton),
+                             oCmd(1, Function(f) f.UppRRibbonButton), Ui.Answer(1, oMsg),
+                             oCmd(2, Function(f) f.DwnRRibbonButton), oCmd(3, Function(f) f.DelRRibbonButton), Ui.Answer(1, oMsg),
+                             oCmd(1, Function(f) f.CutRRibbonButton), Ui.Answer(1, oMsg), oCmd(1, Function(f) f.InoR1RibbonButton),
+                             oCmd(1, Function(f) f.RlsRRibbonButton),
+                             Ui.On(Of MainForm)(Sub(f) oMsg.Add("row " & oSht.ActiveRowIndex & ": " & oSht.GetText(0, 2) & "/" & oSht.GetText(1, 2) & "/" & oSht.GetText(2, 2) & " = " & oSht.GetText(1, 7))),
+                             Ui.On(Of MainForm)(Sub(f) f.SaveButton.PerformClick()))
+        Assert.Contains("最上行", oMsg(0))
+        Assert.Equal("row 2: /初回来店/ = 1,000", oMsg.Last())
+    End Sub
+End Class
