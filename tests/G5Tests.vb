@@ -91,4 +91,45 @@ Public Class G5Tests
         Assert.Contains("最上行", oMsg(0))
         Assert.Equal("row 2: /初回来店/ = 1,000", oMsg.Last())
     End Sub
+    ''' <summary>Answers a completion message where the setting shows one; does nothing on another window.</summary>
+    Private Shared Function Done(oText As List(Of String)) As Ui.Stp
+        Return Ui.On(Of Form)(Sub(f)
+                                  Dim d = TryCast(f, MessageDialog)
+                                  If d Is Nothing Then Return
+                                  oText.Add(d.LblMsg1.Text)
+                                  d.BtnYes1.PerformClick()
+                              End Sub)
+    End Function
+
+    ' Jobs 28, 29: the history rows export to a file (none: refused) and import back after the last used row.
+    <Fact>
+    Public Sub HistoryExportsAndImportsBackAfterTheLastRow()
+        TestProgram.Fresh()
+        Dim qFil = Path.Combine(Path.GetTempPath(), "g5history.txt")
+        File.Delete(qFil)
+        Dim oMsg As New List(Of String)
+        Dim oSht As FarPoint.Win.Spread.SheetView = Nothing
+        Dim oDio = Function(oBtn As Func(Of MainForm, C1.Win.C1Ribbon.RibbonButton)) {
+            Ui.On(Of MainForm)(Sub(f) oBtn(f).PerformClick()), Ui.Answer(1),
+            Ui.On(Of DataIoForm)(Sub(d)
+                                     SpreadHelper.aXss_SetTxt(d.SpreadView, 1, 1, qFil)
+                                     d.BtnEnt1.PerformClick()
+                                 End Sub), Done(oMsg)}
+        Dim oSteps As New List(Of Ui.Stp) From {
+            Ui.On(Of MainForm)(Sub(f) f.AahARibbonButton.PerformClick()),
+            Ui.On(Of MainForm)(Sub(f) f.DehBRibbonButton.PerformClick()), Ui.Answer(1), Ui.Answer(1, oMsg),
+            Ui.On(Of MainForm)(Sub(f)
+                                   oSht = FormLauncher.HelpWindow.XssAah1.ActiveSheet
+                                   oSht.SetText(0, 2, "初回来店") : oSht.SetValue(0, 6, 1000)
+                                   oSht.SetText(1, 2, "二回目") : oSht.SetValue(1, 6, 2500)
+                               End Sub)}
+        oSteps.AddRange(oDio(Function(f) f.DehBRibbonButton))
+        oSteps.AddRange(oDio(Function(f) f.DihBRibbonButton))
+        oSteps.Add(Ui.On(Of MainForm)(Sub(f) oMsg.Add(oSht.GetText(2, 2) & "/" & oSht.GetText(3, 2) & " = " & oSht.GetText(3, 7))))
+        oSteps.Add(Ui.On(Of MainForm)(Sub(f) f.SaveButton.PerformClick()))
+        TestProgram.StartEvr(True, oSteps.ToArray())
+        Assert.Equal("エクスポートする「履歴入力」データがありません。", oMsg(0))
+        Assert.Contains("二回目", File.ReadAllText(qFil, Text.Encoding.GetEncoding("shift_jis")))
+        Assert.Equal("初回来店/二回目 = 7,000", oMsg.Last())
+    End Sub
 End Class
