@@ -132,4 +132,51 @@ Public Class G5Tests
         Assert.Contains("二回目", File.ReadAllText(qFil, Text.Encoding.GetEncoding("shift_jis")))
         Assert.Equal("初回来店/二回目 = 7,000", oMsg.Last())
     End Sub
+    ' Job 71: the history sort orders the entries by the chosen column.
+    <Fact>
+    Public Sub HistorySortOrdersTheEntries()
+        TestProgram.Fresh()
+        Dim oSht As FarPoint.Win.Spread.SheetView = Nothing
+        Dim qRows As String = ""
+        TestProgram.StartEvr(True, Ui.On(Of MainForm)(Sub(f) f.AahARibbonButton.PerformClick()),
+                             Ui.On(Of MainForm)(Sub(f)
+                                                    oSht = FormLauncher.HelpWindow.XssAah1.ActiveSheet
+                                                    oSht.SetText(0, 2, "二回目") : oSht.SetText(1, 2, "初回来店")
+                                                    f.SortButton.PerformClick()
+                                                End Sub),
+                             Ui.On(Of HistorySortDialog)(Sub(d)
+                                                             SpreadHelper.aXss_SetCboIdx(d.SortGrid, 1, 1, 3)
+                                                             SpreadHelper.aXss_SetCboIdx(d.SortGrid, 2, 1, 2)
+                                                             d.BtnEnt1.PerformClick()
+                                                         End Sub),
+                             Ui.On(Of MainForm)(Sub(f) qRows = oSht.GetText(0, 2) & "/" & oSht.GetText(1, 2)),
+                             Ui.On(Of MainForm)(Sub(f) f.SaveButton.PerformClick()))
+        Assert.Equal("初回来店/二回目", qRows)
+    End Sub
+
+    ' Job 76: print settings show the profile's row names, preview the format with the customer and save it.
+    <Fact>
+    Public Sub PrintSettingsPreviewAndSaveTheFormat()
+        TestProgram.Fresh()
+        Dim oMsg As New List(Of String)
+        Dim oTexts As New List(Of String)
+        TestProgram.StartEvr(True, Names(),
+                             Ui.On(Of MainForm)(Sub(f) f.SetupPreferencesButton.PerformClick()),
+                             Ui.On(Of PrintSettingsForm)(Sub(p)
+                                                             oMsg.Add(p.FormatSpread.ActiveSheet.Rows(0).Label & "/" & p.FormatSpread.ActiveSheet.Rows(96).Label)
+                                                         End Sub),
+                             Ui.On(Of PrintSettingsForm)(Sub(p)
+                                                             SpreadHelper.aXss_SetTxt(p.FormatSpread, 1, 2, "宛名ラベル")
+                                                             p.PreviewButton.PerformClick()
+                                                         End Sub),
+                             Ui.On(Of PrintPreviewForm)(Sub(f)
+                                                            oTexts.AddRange(f.PreviewDocument.Pages(0).Objects.OfType(Of C1.C1Preview.RenderText)().Select(Function(o) o.Text))
+                                                            f.Close()
+                                                        End Sub),
+                             Ui.On(Of PrintSettingsForm)(Sub(p) p.BtnSve1.PerformClick()), Done(oMsg),
+                             Ui.On(Of PrintSettingsForm)(Sub(p) p.BtnClo1.PerformClick()))
+        Assert.Equal("共通フォント名/更新日", oMsg(0))
+        Assert.Contains("山田太郎", oTexts)
+        Assert.Equal("宛名ラベル", AppSettings.PresetNames(1))
+    End Sub
 End Class
