@@ -459,7 +459,7 @@ Dim bRet As Boolean : bRet = False
         If MessageDialog.n_MsgBox(2, q0Msg, q0Ttl, 30, True) <> 1 Then GoTo LExit
     End If
 Try
-    Process.Start(qUrl)
+    If Not MessageDialog.b_UrlExe(qUrl, "", n0Dmy, q0Dmy) Then Throw New Exception(q0Dmy)
 Catch ex As Exception
     With Err()
         '<< メッセージ作成 >>

@@ -98,13 +98,13 @@ aZzc_AabImgCls_Exit:
         End With
 
         qImgPath = Account.qFolImg & qAahNum & "_00" & ".png"
-        ' The image is opened only when it exists. Process.Start passes the path to the shell,
+        ' The image is opened only when it exists, by the shared opener (b_UrlExe),
         ' which opens it in the default viewer.
         If b_Dir1(qImgPath, bImg, 0, "") Then
             If bImg = True Then
                 ' 画像データあり
                 Try
-                    System.Diagnostics.Process.Start(qImgPath)
+                    If Not MessageDialog.b_UrlExe(qImgPath, "", n0Dmy, q0Dmy) Then Throw New Exception(q0Dmy)
                 Catch ex As System.Exception
                     With Err
                         Dim nAppNum As Integer

@@ -75,7 +75,10 @@ Public Class MessageDialog
     ''' </summary>
     Public Shared Function b_UrlExe(ByVal qUrl As String, ByVal qArg As String, ByRef nRetErr As Integer, ByRef qRetErr As String) As Boolean
         Try
-            If qArg = "" Then
+            ' Mono's shell start of a URL, file or folder fails; the desktop's opener does it.
+            If qArg = "" AndAlso Environment.OSVersion.Platform = PlatformID.Unix Then
+                Process.Start("xdg-open", """" & qUrl & """")
+            ElseIf qArg = "" Then
                 Process.Start(qUrl)
             Else
                 Process.Start(qUrl, qArg)
@@ -99,7 +102,7 @@ Public Class MessageDialog
         If qBdy <> "" Then qArg &= "&body=" & Uri.EscapeDataString(qBdy)
         If qArg <> "" Then qArg = "?" & qArg.Substring(1)
         Try
-            Process.Start("mailto:" & qTo & qArg)
+            If Not b_UrlExe("mailto:" & qTo & qArg, "", n0Dmy, q0Dmy) Then Throw New Exception(q0Dmy)
         Catch ex As Exception
             n_MsgBox(4, "メーラー起動中にエラーがありました。" & vbCrLf & vbCrLf &
                         "エラー内容(" & Err.Number.ToString() & ")： " & ex.Message, "■ メーラー起動エラー ■", 30, True)

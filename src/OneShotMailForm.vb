@@ -193,7 +193,7 @@ Public Class OneShotMailForm
 
       Try
          ' Opens the file with the application the shell associates with it.
-         System.Diagnostics.Process.Start(q2Fle)
+         If Not MessageDialog.b_UrlExe(q2Fle, "", n0Dmy, q0Dmy) Then Throw New Exception(q0Dmy)
       Catch ex As Exception
          With Err()
             q0Msg = "ファイル表示エラーです。" & vbCrLf & vbCrLf &
