@@ -1,0 +1,47 @@
+Imports CustomerFiles
+Imports Ui = CustomerFiles.Tests.Ui
+
+Public Class G3Tests
+    Private Shared Function Opened() As String
+        Dim qLog = Environment.GetEnvironmentVariable("XDG_OPEN_LOG")
+        For n = 1 To 20
+            If File.Exists(qLog) Then Return File.ReadAllText(qLog)
+            Threading.Thread.Sleep(100)
+        Next
+        Return ""
+    End Function
+
+    ' Jobs 41, 46, 47: the mailer, the web site and the map open through the desktop's opener.
+    <Fact>
+    Public Sub MailerSiteAndMapOpenThroughTheDesktop()
+        TestProgram.Fresh()
+        File.Delete(Environment.GetEnvironmentVariable("XDG_OPEN_LOG"))
+        Dim oMsg As New List(Of String)
+        Ui.Drive(Sub()
+                     AppModule.Account.Kind = "evr"
+                     AppSettings.MainEvr()
+                 End Sub,
+            Ui.On(Of FirstStepEditForm)(Sub(f) f.BtnHyp1.PerformClick()),
+            Ui.Answer(1),
+            Ui.On(Of MainForm)(Sub(f)
+                                   With AccessRowExporter.Headers(1)
+                                       SpreadHelper.aXss_SetTxt(FormLauncher.ToolboxWindow.MainSpread, 2, .HeaderMail, "taro@example.jp")
+                                       SpreadHelper.aXss_SetTxt(FormLauncher.ToolboxWindow.MainSpread, 2, .nHedUrl, "www.example.jp")
+                                       SpreadHelper.aXss_SetTxt(FormLauncher.ToolboxWindow.MainSpread, 2, .HeaderAddress1, "東京都千代田区")
+                                   End With
+                                   AppModule.SendMail()
+                               End Sub),
+            Ui.Answer(1, oMsg),
+            Ui.On(Of MainForm)(Sub(f) AppModule.OpenWebsite()),
+            Ui.Answer(1, oMsg),
+            Ui.On(Of MainForm)(Sub(f)
+                                   AppModule.aZzc_Map()
+                                   f.BeginInvoke(New Action(AddressOf f.Close))      ' a changed record asks to save
+                               End Sub),
+            Ui.Answer(2))
+        Dim qLog = Opened()
+        Assert.Contains("mailto:taro@example.jp", qLog)
+        Assert.Contains("www.example.jp", qLog)
+        Assert.Contains("maps/place/東京都千代田区", qLog)
+    End Sub
+End Class
