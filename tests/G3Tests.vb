@@ -44,4 +44,20 @@ Public Class G3Tests
         Assert.Contains("www.example.jp", qLog)
         Assert.Contains("maps/place/東京都千代田区", qLog)
     End Sub
+
+    ' Job 36: quick find with an empty box, then with a text that no row holds.
+    <Fact>
+    Public Sub QuickFindTellsOfAnEmptyBoxAndOfNoMatch()
+        TestProgram.Fresh()
+        Dim oMsg As New List(Of String)
+        TestProgram.StartEvr(True,
+            Ui.On(Of MainForm)(Sub(f) FormLauncher.AboutWindow.QuickSearchButton.PerformClick()),
+            Ui.Answer(1, oMsg),
+            Ui.On(Of MainForm)(Sub(f)
+                                   FormLauncher.AboutWindow.TxtIpf1.Text = "存在しない文字"
+                                   FormLauncher.AboutWindow.QuickSearchButton.PerformClick()
+                               End Sub),
+            Ui.Answer(1, oMsg))
+        Assert.Equal({"一発検索文字列がありません。", "一発検索文字列が見つかりません。"}, oMsg.Select(Function(q) q.Split(ChrW(13), ChrW(10))(0)))
+    End Sub
 End Class
