@@ -60,4 +60,15 @@ Public Class G3Tests
             Ui.Answer(1, oMsg))
         Assert.Equal({"一発検索文字列がありません。", "一発検索文字列が見つかりません。"}, oMsg.Select(Function(q) q.Split(ChrW(13), ChrW(10))(0)))
     End Sub
+
+    ' Job 38: a barcode match with no barcode item set is refused.
+    <Fact>
+    Public Sub BarcodeMatchWithoutBarcodeItemIsRefused()
+        TestProgram.Fresh()
+        Dim oMsg As New List(Of String)
+        TestProgram.StartEvr(True,
+            Ui.On(Of MainForm)(Sub(f) FormLauncher.AboutWindow.BarcodeMatchButton.PerformClick()),
+            Ui.Answer(1, oMsg))
+        Assert.StartsWith("バーコード項目が設定されていません。", oMsg(0))
+    End Sub
 End Class
