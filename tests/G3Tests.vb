@@ -71,4 +71,24 @@ Public Class G3Tests
             Ui.Answer(1, oMsg))
         Assert.StartsWith("バーコード項目が設定されていません。", oMsg(0))
     End Sub
+
+    ' Jobs 30, 31: find asks for a term, then tells that no cell holds it; find next searches the same term again.
+    <Fact>
+    Public Sub FindAndFindNextTellOfAnEmptyTermAndOfNoMatch()
+        TestProgram.Fresh()
+        Dim oMsg As New List(Of String)
+        TestProgram.StartEvr(True,
+            Ui.On(Of MainForm)(Sub(f) AppModule.FindText(True)),
+            Ui.On(Of SearchForm)(Sub(f) f.BtnFnd1.PerformClick()),
+            Ui.Answer(1, oMsg),
+            Ui.On(Of SearchForm)(Sub(f)
+                                     f.SearchCombo.Text = "存在しない文字"
+                                     f.BtnFnd1.PerformClick()
+                                 End Sub),
+            Ui.Answer(1, oMsg),
+            Ui.On(Of MainForm)(Sub(f) AppModule.FindText(False)),
+            Ui.Answer(1, oMsg))
+        Assert.Equal({"検索する文字が入力されていません。", "検索文字列が見つかりません。", "検索文字列が見つかりません。"}, oMsg.Select(Function(q) q.Split(ChrW(13), ChrW(10))(0)))
+        Assert.Equal("存在しない文字", AppModule.FindCurrent.FindKey1)
+    End Sub
 End Class
