@@ -91,4 +91,28 @@ Public Class G3Tests
         Assert.Equal({"検索する文字が入力されていません。", "検索文字列が見つかりません。", "検索文字列が見つかりません。"}, oMsg.Select(Function(q) q.Split(ChrW(13), ChrW(10))(0)))
         Assert.Equal("存在しない文字", AppModule.FindCurrent.FindKey1)
     End Sub
+
+    ' Job 27: the list export asks for a file name, then writes the list's record to it.
+    <Fact>
+    Public Sub ListExportWritesTheFile()
+        TestProgram.Fresh()
+        Dim oMsg As New List(Of String)
+        Dim qFil = Path.Combine(Path.GetTempPath(), "g3-list.csv")
+        File.Delete(qFil)
+        TestProgram.StartEvr(True,
+            Ui.On(Of MainForm)(Sub(f) f.DescribeButton.PerformClick()),
+            Ui.Answer(1),
+            Ui.On(Of DataIoForm)(Sub(f)
+                                     SpreadHelper.aXss_SetTxt(f.SpreadView, 1, 1, "")
+                                     f.BtnEnt1.PerformClick()
+                                 End Sub),
+            Ui.Answer(1, oMsg),
+            Ui.On(Of DataIoForm)(Sub(f)
+                                     SpreadHelper.aXss_SetTxt(f.SpreadView, 1, 1, qFil)
+                                     f.BtnEnt1.PerformClick()
+                                 End Sub),
+            Ui.Answer(1, oMsg))
+        Assert.Equal({"ファイル名が入力されていません。", "「一覧選択」エクスポートしました。"}, oMsg.Select(Function(q) q.Split(ChrW(13), ChrW(10))(0)))
+        Assert.True(File.ReadAllLines(qFil).Length >= 1)
+    End Sub
 End Class
