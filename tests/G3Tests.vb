@@ -92,12 +92,13 @@ Public Class G3Tests
         Assert.Equal("存在しない文字", AppModule.FindCurrent.FindKey1)
     End Sub
 
-    ' Job 27: the list export asks for a file name, then writes the list's record to it.
+    ' Jobs 27, 26: the list export asks for a file name and writes the list's record; importing that file adds it again.
     <Fact>
-    Public Sub ListExportWritesTheFile()
+    Public Sub ListExportThenImportAddsTheRecordAgain()
         TestProgram.Fresh()
         Dim oMsg As New List(Of String)
         Dim qFil = Path.Combine(Path.GetTempPath(), "g3-list.csv")
+        Dim nRows As Integer = -1
         File.Delete(qFil)
         TestProgram.StartEvr(True,
             Ui.On(Of MainForm)(Sub(f) f.DescribeButton.PerformClick()),
@@ -111,8 +112,16 @@ Public Class G3Tests
                                      SpreadHelper.aXss_SetTxt(f.SpreadView, 1, 1, qFil)
                                      f.BtnEnt1.PerformClick()
                                  End Sub),
-            Ui.Answer(1, oMsg))
-        Assert.Equal({"ファイル名が入力されていません。", "「一覧選択」エクスポートしました。"}, oMsg.Select(Function(q) q.Split(ChrW(13), ChrW(10))(0)))
-        Assert.True(File.ReadAllLines(qFil).Length >= 1)
+            Ui.Answer(1, oMsg),
+            Ui.On(Of MainForm)(Sub(f) f.DisBRibbonButton.PerformClick()),
+            Ui.Answer(1),
+            Ui.On(Of DataIoForm)(Sub(f)
+                                     SpreadHelper.aXss_SetTxt(f.SpreadView, 1, 1, qFil)
+                                     f.BtnEnt1.PerformClick()
+                                 End Sub),
+            Ui.Answer(1, oMsg),
+            Ui.On(Of MainForm)(Sub(f) nRows = FormLauncher.AboutWindow.ResultSpread.ActiveSheet.RowCount))
+        Assert.Equal({"ファイル名が入力されていません。", "「一覧選択」エクスポートしました。", "「一覧選択」インポートしました。"}, oMsg.Select(Function(q) q.Split(ChrW(13), ChrW(10))(0)))
+        Assert.Equal(2, nRows)
     End Sub
 End Class
