@@ -61,15 +61,18 @@ Public Class G3Tests
         Assert.Equal({"一発検索文字列がありません。", "一発検索文字列が見つかりません。"}, oMsg.Select(Function(q) q.Split(ChrW(13), ChrW(10))(0)))
     End Sub
 
-    ' Job 38: a barcode match with no barcode item set is refused.
+    ' Jobs 38, 35: a barcode match and the advance notice are refused while their item is not set.
     <Fact>
-    Public Sub BarcodeMatchWithoutBarcodeItemIsRefused()
+    Public Sub BarcodeAndAdvanceNoticeWithoutTheirItemAreRefused()
         TestProgram.Fresh()
         Dim oMsg As New List(Of String)
         TestProgram.StartEvr(True,
             Ui.On(Of MainForm)(Sub(f) FormLauncher.AboutWindow.BarcodeMatchButton.PerformClick()),
+            Ui.Answer(1, oMsg),
+            Ui.On(Of MainForm)(Sub(f) f.SkdDRibbonButton.PerformClick()),
             Ui.Answer(1, oMsg))
         Assert.StartsWith("バーコード項目が設定されていません。", oMsg(0))
+        Assert.StartsWith("事前お知らせ項目が設定されていません。", oMsg(1))
     End Sub
 
     ' Jobs 30, 31: find asks for a term, then tells that no cell holds it; find next searches the same term again.
