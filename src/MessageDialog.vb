@@ -102,7 +102,7 @@ Public Class MessageDialog
         If qBdy <> "" Then qArg &= "&body=" & Uri.EscapeDataString(qBdy)
         If qArg <> "" Then qArg = "?" & qArg.Substring(1)
         Try
-            Process.Start("mailto:" & qTo & qArg)
+            If Not b_UrlExe("mailto:" & qTo & qArg, "", n0Dmy, q0Dmy) Then Throw New Exception(q0Dmy)
         Catch ex As Exception
             n_MsgBox(4, "メーラー起動中にエラーがありました。" & vbCrLf & vbCrLf &
                         "エラー内容(" & Err.Number.ToString() & ")： " & ex.Message, "■ メーラー起動エラー ■", 30, True)

@@ -216,8 +216,7 @@ Public Class PdfManagerForm
             ' When b_Dir1 itself fails, no message is shown.
             If bDir Then
                 Try
-                    ' Mono refuses to start a document itself (Access denied): it goes to the desktop's opener.
-                    If Environment.OSVersion.Platform = PlatformID.Unix Then System.Diagnostics.Process.Start("xdg-open", """" & sFilNme.Replace("\", "/") & """") Else System.Diagnostics.Process.Start(sFilNme)
+                    If Not MessageDialog.b_UrlExe(sFilNme, "", n0Dmy, q0Dmy) Then Throw New Exception(q0Dmy)
                 Catch oEx As Exception
                     ' Inside a Catch block, VB sets Err from the caught exception, so Number and
                     ' Description describe it.
