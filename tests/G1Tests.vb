@@ -159,12 +159,7 @@ Public Class G1Tests
         Try
             TestProgram.StartEvr(True)
             ' A second start of the program: new windows, the same folder and registry.
-            Ui.Run(Sub()
-                       FormLauncher.MainWindow = New MainForm
-                       FormLauncher.ToolboxWindow = New PersonInfoForm
-                       FormLauncher.HelpWindow = New DataEntryForm
-                       FormLauncher.AboutWindow = New ItemLookupForm
-                   End Sub)
+            TestProgram.NewWindows()
             TestProgram.StartEvr(False, Ui.On(Of FirstStepEditForm)(Sub(f) f.BtnHyp1.PerformClick()), Ui.Answer(1, oMsg))
         Finally
             Directory.Delete(qUpy, True)

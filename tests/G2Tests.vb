@@ -6,17 +6,6 @@ Public Class G2Tests
         Return SpreadHelper.qXss_GetTxt(o, nCol, nRow)
     End Function
 
-    ' A second start of the program on the same data: new windows, the first-step form's free button.
-    Private Shared Sub Restart(ParamArray steps() As Ui.Stp)
-        Ui.Run(Sub()
-                   FormLauncher.MainWindow = New MainForm
-                   FormLauncher.ToolboxWindow = New PersonInfoForm
-                   FormLauncher.HelpWindow = New DataEntryForm
-                   FormLauncher.AboutWindow = New ItemLookupForm
-               End Sub)
-        TestProgram.StartEvr(False, {Ui.On(Of FirstStepEditForm)(Sub(f) f.BtnHyp1.PerformClick())}.Concat(steps).ToArray())
-    End Sub
-
     ' Types q into a cell (1-based) of the grid as a user does: editor on, text, editor off.
     Private Shared Sub Type(o As FarPoint.Win.Spread.FpSpread, nCol As Integer, nRow As Integer, q As String)
         o.ActiveSheet.SetActiveCell(nRow - 1, nCol - 1)
@@ -68,7 +57,7 @@ Public Class G2Tests
         Assert.Contains(Now.ToString("yyyy"), qDte)
         Assert.Equal("750", qSum)
         Dim qTxt As String = "", qNum As String = "", qHis As String = ""
-        Restart(
+        TestProgram.Restart(
             Ui.On(Of MainForm)(Sub(f)
                                    f.ViewMode6DButton.PerformClick()
                                    f.AabARibbonButton.PerformClick()

@@ -3,19 +3,6 @@ Imports CustomerFiles
 Imports Ui = CustomerFiles.Tests.Ui
 
 Public Class G4Tests
-    ''' <summary>A second start on the same data: the four windows anew, dat\ kept.</summary>
-    Private Shared Sub Again(ParamArray steps() As Ui.Stp)
-        Ui.Run(Sub()
-                   FormLauncher.MainWindow = New MainForm
-                   FormLauncher.ToolboxWindow = New PersonInfoForm
-                   FormLauncher.HelpWindow = New DataEntryForm
-                   FormLauncher.AboutWindow = New ItemLookupForm
-               End Sub)
-        Dim oAll As New List(Of Ui.Stp) From {Ui.On(Of FirstStepEditForm)(Sub(f) f.BtnHyp1.PerformClick())}
-        oAll.AddRange(steps)
-        TestProgram.StartEvr(False, oAll.ToArray())
-    End Sub
-
     ''' <summary>Picks a file in the open file dialog (Mono's own dialog form) and presses its Open button.</summary>
     Private Shared Function PickFile(q As String) As Ui.Stp
         Dim oDia As Form = Nothing
@@ -239,7 +226,7 @@ Public Class G4Tests
                                  End Sub),
             Ui.On(Of MainForm)(Sub(f) f.SaveButton.PerformClick()))
         Dim q As String = ""
-        Again(AabMode(), Ui.On(Of MainForm)(Sub(f) q = FormLauncher.ToolboxWindow.TxtObo1.Text & "/" & FormLauncher.ToolboxWindow.TxtObo2.Text))
+        TestProgram.Restart(AabMode(), Ui.On(Of MainForm)(Sub(f) q = FormLauncher.ToolboxWindow.TxtObo1.Text & "/" & FormLauncher.ToolboxWindow.TxtObo2.Text))
         Assert.Equal("初回訪問/見積送付済", q)
     End Sub
 
@@ -259,7 +246,7 @@ Public Class G4Tests
                                  End Sub),
             Ui.On(Of MainForm)(Sub(f) f.SaveButton.PerformClick()))
         Dim q As String = ""
-        Again(AabMode(), Ui.On(Of MainForm)(Sub(f) q = FormLauncher.ToolboxWindow.ExtTextBox.Text))
+        TestProgram.Restart(AabMode(), Ui.On(Of MainForm)(Sub(f) q = FormLauncher.ToolboxWindow.ExtTextBox.Text))
         Assert.StartsWith("紹介者A" & vbCrLf & "紹介者B", q)
     End Sub
 

@@ -11,12 +11,7 @@ Public Class G6Tests
 
     ''' <summary>Starts sky, runs the steps (first-step form included), then closes the main window.</summary>
     Private Shared Sub StartSky(ParamArray steps() As Ui.Stp)
-        Ui.Run(Sub()
-                   FormLauncher.MainWindow = New MainForm
-                   FormLauncher.ToolboxWindow = New PersonInfoForm
-                   FormLauncher.HelpWindow = New DataEntryForm
-                   FormLauncher.AboutWindow = New ItemLookupForm
-               End Sub)
+        TestProgram.NewWindows()
         Dim oAll As New List(Of Ui.Stp)(steps)
         oAll.Add(Ui.On(Of MainForm)(Sub(f) f.Close()))
         Ui.Drive(Sub()

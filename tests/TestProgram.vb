@@ -14,12 +14,23 @@ Public Module TestProgram
             If Directory.Exists(Path.Combine(Folder, q)) Then Directory.Delete(Path.Combine(Folder, q), True)
         Next
         Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\VB and VBA Program Settings\kob6", False)
+        NewWindows()
+    End Sub
+
+    ''' <summary>FormLauncher's four windows anew, as a new start of the program has them.</summary>
+    Public Sub NewWindows()
         Ui.Run(Sub()
                    FormLauncher.MainWindow = New MainForm
                    FormLauncher.ToolboxWindow = New PersonInfoForm
                    FormLauncher.HelpWindow = New DataEntryForm
                    FormLauncher.AboutWindow = New ItemLookupForm
                End Sub)
+    End Sub
+
+    ''' <summary>A second start on the same data: new windows, the first-step form's free button, the steps.</summary>
+    Public Sub Restart(ParamArray steps() As Ui.Stp)
+        NewWindows()
+        StartEvr(False, {Ui.On(Of FirstStepEditForm)(Sub(f) f.BtnHyp1.PerformClick())}.Concat(steps).ToArray())
     End Sub
 
     ''' <summary>Starts evr with the free edition, runs the steps in the main window, then quits.</summary>
