@@ -65,4 +65,28 @@ Public Class G11Tests
         Assert.Equal({"空 花子", "空 花子"}, oNames.ToArray())
         Assert.Equal(nDat, Directory.GetFiles(qDat, "*", SearchOption.AllDirectories).Length)
     End Sub
+
+    ' Jobs 19-21 offline (SkyKind -1, after a free start): the last group's local file is listed,
+    ' but the group change, file copy and file move stay off.
+    <Fact>
+    Public Sub SkyOfflineStartLocksGroupChangeCopyAndMove()
+        TestProgram.Fresh()
+        StartSkyFree()
+        TestProgram.NewWindows()
+        Dim bOn As Boolean = True, nRows As Integer = 0
+        Ui.Drive(Sub()
+                     AppModule.Account.Kind = "sky"
+                     AppSettings.MainSky()
+                 End Sub,
+                 Ui.On(Of FirstStepSummaryForm)(Sub(f) f.BtnOff1.PerformClick()), Ui.Answer(1),
+                 Ui.On(Of MainForm)(Sub(f)
+                                        nRows = FormLauncher.AboutWindow.ResultSpread.ActiveSheet.RowCount
+                                        bOn = f.GroupButton.Enabled OrElse FormLauncher.AboutWindow.BtnGrp1.Enabled OrElse
+                                              f.FileCopyButton.Enabled OrElse f.FileMoveButton.Enabled
+                                        f.Close()
+                                    End Sub))
+        Assert.Equal(-1, AppModule.Account.SkyKind)
+        Assert.Equal(1, nRows)
+        Assert.False(bOn)
+    End Sub
 End Class
