@@ -58,6 +58,9 @@ Public Class FirstStepSummaryForm
         With Account
             ChkMry1.Checked = .SkyMemberIdFlag
             If .SkyMemberIdFlag Then TxtApn1.Text = .SkyAppName
+            ' Offline use keeps the last session's edition without the trial limits, so it is
+            ' offered only after a product-number session (registry "skd" 1).
+            BtnOff1.Enabled = (.SkyKind = 1)
         End With
     End Sub
     ''' <summary>

@@ -66,27 +66,26 @@ Public Class G11Tests
         Assert.Equal(nDat, Directory.GetFiles(qDat, "*", SearchOption.AllDirectories).Length)
     End Sub
 
-    ' Jobs 19-21 offline (SkyKind -1, after a free start): the last group's local file is listed,
-    ' but the group change, file copy and file move stay off.
+    ' Jobs 19-21 offline: offline use (SkyKind -1) would keep the last edition without the trial's
+    ' limits, so after a free session its button stays off and the start form can only be left.
     <Fact>
-    Public Sub SkyOfflineStartLocksGroupChangeCopyAndMove()
+    Public Sub SkyOfflineStartIsOffAfterAFreeSession()
         TestProgram.Fresh()
         StartSkyFree()
         TestProgram.NewWindows()
-        Dim bOn As Boolean = True, nRows As Integer = 0
+        Dim bOn As Boolean = True
         Ui.Drive(Sub()
                      AppModule.Account.Kind = "sky"
                      AppSettings.MainSky()
                  End Sub,
-                 Ui.On(Of FirstStepSummaryForm)(Sub(f) f.BtnOff1.PerformClick()), Ui.Answer(1),
-                 Ui.On(Of MainForm)(Sub(f)
-                                        nRows = FormLauncher.AboutWindow.ResultSpread.ActiveSheet.RowCount
-                                        bOn = f.GroupButton.Enabled OrElse FormLauncher.AboutWindow.BtnGrp1.Enabled OrElse
-                                              f.FileCopyButton.Enabled OrElse f.FileMoveButton.Enabled
-                                        f.Close()
-                                    End Sub))
-        Assert.Equal(-1, AppModule.Account.SkyKind)
-        Assert.Equal(1, nRows)
+                 Ui.On(Of FirstStepSummaryForm)(Sub(f)
+                                                    bOn = f.BtnOff1.Enabled
+                                                    f.BtnOff1.PerformClick()
+                                                    f.BtnEnd1.PerformClick()
+                                                End Sub))
         Assert.False(bOn)
+        Assert.Equal("end", AppSettings.FlowState)
+        Assert.Equal(0, AppModule.Account.SkyKind)
+        AppSettings.FlowState = ""
     End Sub
 End Class
