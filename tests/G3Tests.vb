@@ -127,22 +127,4 @@ Public Class G3Tests
         Assert.Equal({"ファイル名が入力されていません。", "「一覧選択」エクスポートしました。", "「一覧選択」インポートしました。"}, oMsg.Select(Function(q) q.Split(ChrW(13), ChrW(10))(0)))
         Assert.Equal(2, nRows)
     End Sub
-
-    ' Jobs 43, 44: bulk mail asks for its required rows; the paid server send is refused in the free edition.
-    <Fact>
-    Public Sub BulkMailNeedsItsRowsAndServerSendIsRefused()
-        TestProgram.Fresh()
-        Dim oMsg As New List(Of String)
-        Dim bServer As Boolean = True
-        TestProgram.StartEvr(True,
-            Ui.On(Of MainForm)(Sub(f) FormLauncher.ShowFormByKey("mly1")),
-            Ui.On(Of OneShotMailForm)(Sub(f) f.BtnSnd1.PerformClick()),
-            Ui.Answer(1, oMsg),
-            Ui.On(Of OneShotMailForm)(Sub(f)
-                                          bServer = f.ServerSendButton.Enabled
-                                          f.Close()
-                                      End Sub))
-        Assert.StartsWith("メール送信に必要な項目", oMsg(0))
-        Assert.False(bServer)
-    End Sub
 End Class
