@@ -465,7 +465,7 @@ Namespace FarPoint.Win.Spread
 
         ''' <summary>Draws the given rows and columns (with headers) at the origin; used on screen and in print.</summary>
         Friend Sub PaintSheet(g As Graphics, s As SheetView, oRowList As List(Of Integer), oColList As List(Of Integer),
-                              bColHead As Boolean, bRowHead As Boolean, bScreen As Boolean, bColor As Boolean, k As Single)
+                              bColHead As Boolean, bRowHead As Boolean, bScreen As Boolean, bColor As Boolean, k As Single, Optional kFont As Single = 1)
             Dim oHeadBack = If(Not s.ColumnHeader.DefaultStyle.BackColor.IsEmpty, s.ColumnHeader.DefaultStyle.BackColor,
                                If(Skin IsNot Nothing, Skin.HeaderBack, SystemColors.Control))
             Dim oHeadFore = If(s.ColumnHeader.DefaultStyle.ForeColor.IsEmpty, SystemColors.ControlText, s.ColumnHeader.DefaultStyle.ForeColor)
@@ -473,7 +473,7 @@ Namespace FarPoint.Win.Spread
             Dim oGrid = If(bColor, s.GridLineColor, Color.Gray)
             Dim hh = If(bColHead, s.ColumnHeader.oArea.oOwn.Where(Function(a) a.Visible).Sum(Function(a) CInt(a.Size * k)), 0)
             Dim hw = If(bRowHead, s.RowHeader.oArea.oOwn.Where(Function(a) a.Visible).Sum(Function(a) CInt(a.Size * k)), 0)
-            Dim oFont As Font = If(bScreen, Font, New Font(Font.FontFamily, Font.Size * k))
+            Dim oFont As Font = If(bScreen, Font, New Font(Font.FontFamily, Font.Size * k * kFont))
             Dim xs As New Dictionary(Of Integer, Integer), ys As New Dictionary(Of Integer, Integer)
             Dim x = hw
             For Each c In oColList
@@ -506,7 +506,7 @@ Namespace FarPoint.Win.Spread
                             g.FillRectangle(b, rc)
                         End Using
                         Dim ct = TryCast(st.CellType, BaseCellType)
-                        Dim oCellFont = If(st.Font Is Nothing, oFont, If(bScreen, st.Font, New Font(st.Font.FontFamily, st.Font.Size * k, st.Font.Style)))
+                        Dim oCellFont = If(st.Font Is Nothing, oFont, If(bScreen, st.Font, New Font(st.Font.FontFamily, st.Font.Size * k * kFont, st.Font.Style)))
                         If ct IsNot Nothing AndAlso Not (bScreen AndAlso oEditor IsNot Nothing AndAlso r = nEditRow AndAlso c = nEditCol) Then
                             ct.Paint(g, rc, s.GetValue(r, c), oCellFont, oFore, st.HAlign, st.VAlign)
                         End If
@@ -997,7 +997,7 @@ Namespace FarPoint.Win.Spread
             Dim oDoc As New PrintDocument With {.DocumentName = If(s.SheetName, "Sheet")}
             oDoc.DefaultPageSettings.Landscape = (pi.Orientation = PrintOrientation.Landscape)
             oDoc.DefaultPageSettings.Margins = New Margins(pi.Margin.Left, pi.Margin.Right, pi.Margin.Top, pi.Margin.Bottom)
-            Dim nNextRow = 0, nNextCol = 0
+            Dim nNextRow = 0, nNextCol = 0, bPaper = Not pi.Preview
             AddHandler oDoc.BeginPrint, Sub()
                                             nNextRow = 0 : nNextCol = 0
                                         End Sub
@@ -1025,15 +1025,33 @@ Namespace FarPoint.Win.Spread
                         If y > b.Height AndAlso rows.Count > 0 Then Exit For
                         rows.Add(oRowList(i))
                     Next
+                    ' Mono's printer graphics misplace text laid out in 1/100 inch: on paper the sheet is drawn in points
+                    ' (scaled to 1/100 inch, the fonts kept at their size).
+                    Dim sUnit = If(bPaper, 0.72F, 1.0F)
+                    If bPaper Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ScaleTransform(sUnit, sUnit)
                     e.Graphics.TranslateTransform(b.X, b.Y)
-                    PaintSheet(e.Graphics, s, rows, cols, hh > 0, hw > 0, False, pi.ShowColor, k)
+                    PaintSheet(e.Graphics, s, rows, cols, hh > 0, hw > 0, False, pi.ShowColor, k, 1 / sUnit)
                     ' pages go down the rows first, then across to the next columns
                     nNextRow += rows.Count
                     If nNextRow >= oRowList.Count Then nNextRow = 0 : nNextCol += cols.Count
                     e.HasMorePages = nNextCol < oColList.Count AndAlso oRowList.Count > 0
                 End Sub
             If pi.Preview Then
+                ' Mono's preview draws every page upright: a landscape sheet is shown on the paper turned.
+                Dim oSet = oDoc.DefaultPageSettings, oPaper = oSet.PaperSize, bLand = oSet.Landscape
+                Dim oTurned = If(bLand, New PaperSize(oPaper.PaperName, oPaper.Height, oPaper.Width), oPaper)
+                oSet.PaperSize = oTurned : oSet.Landscape = False
                 Using oDlg As New PrintPreviewDialog With {.Document = oDoc}
+                    ' Mono's preview dialog leaves its print button (the toolbar's first) empty.
+                    For Each oBar In oDlg.Controls.OfType(Of ToolBar)()
+                        AddHandler oBar.ButtonClick, Sub(o, ev)
+                                                         If oBar.Buttons.IndexOf(ev.Button) <> 0 Then Return
+                                                         oSet.PaperSize = oPaper : oSet.Landscape = bLand
+                                                         oDoc.PrintController = New StandardPrintController
+                                                         bPaper = True : oDoc.Print() : bPaper = False
+                                                         oSet.PaperSize = oTurned : oSet.Landscape = False
+                                                     End Sub
+                    Next
                     Dim ea As New PrintPreviewShowingEventArgs(oDlg)
                     RaiseEvent PrintPreviewShowing(Me, ea)
                     If Not ea.Cancel Then oDlg.ShowDialog(FindForm())
