@@ -487,18 +487,20 @@ Public Module SpreadHelper
     End Sub
 
     ''' <summary>
-    ''' Pastes a clip (TAB / CRLF) into the rectangle, row by row from its top left. A clip with
-    ''' fewer rows or columns leaves the rest as it is; one trailing CRLF is not a row.
+    ''' Pastes a clip (TAB / CRLF) into the rectangle, row by row from its top left. Cells of the
+    ''' rectangle that a shorter clip does not reach are emptied (the program stores its clips
+    ''' trimmed, so a record's empty last rows must not keep the previous record's text); one
+    ''' trailing CRLF is not a row.
     ''' </summary>
     Public Sub aXss_SetClp(ByVal oXss As FpSpread, ByVal nCol1 As Integer, ByVal nRow1 As Integer, ByVal nCol2 As Integer, ByVal nRow2 As Integer,
                            ByVal qClip As String, ByVal b7 As Boolean, ByVal b8 As Boolean)
         If qClip Is Nothing Then Exit Sub
         If qClip.EndsWith(vbCrLf) Then qClip = qClip.Substring(0, qClip.Length - 2)
         Dim qRows() As String = qClip.Split({vbCrLf}, StringSplitOptions.None)
-        For i As Integer = 0 To Math.Min(qRows.Length, nRow2 - nRow1 + 1) - 1
-            Dim qCols() As String = qRows(i).Split(CChar(vbTab))
-            For j As Integer = 0 To Math.Min(qCols.Length, nCol2 - nCol1 + 1) - 1
-                aXss_SetTxt(oXss, nCol1 + j, nRow1 + i, qCols(j))
+        For i As Integer = 0 To Math.Min(nRow2 - nRow1, oXss.ActiveSheet.RowCount - nRow1)
+            Dim qCols() As String = If(i < qRows.Length, qRows(i).Split(CChar(vbTab)), New String() {})
+            For j As Integer = 0 To Math.Min(nCol2 - nCol1, oXss.ActiveSheet.ColumnCount - nCol1)
+                aXss_SetTxt(oXss, nCol1 + j, nRow1 + i, If(j < qCols.Length, qCols(j), ""))
             Next
         Next
     End Sub
