@@ -161,7 +161,7 @@ Public Class G8Tests
                 Ui.On(Of MainForm)(Sub(f) qSrt = Names()))
             TestProgram.Restart(Ui.On(Of MainForm)(Sub(f) qAgain = Names()))
         Finally
-            File.Delete(AppSettings.LocalFile)
+            If AppSettings.LocalFile <> "" Then File.Delete(AppSettings.LocalFile)
         End Try
         Assert.Equal("Sato,Kato,Abe", qSrt)
         Assert.Equal(qSrt, qAgain)
