@@ -297,7 +297,9 @@ Namespace FarPoint.Win.Spread.CellType
                     Dim n = CInt(oValue)
                     Return If(n >= 0 AndAlso n < Items.Length, n, -1)
                 Case EditorValue.ItemData
-                    Return Array.IndexOf(If(ItemData, {}), oValue.ToString)
+                    ' An item with no item data stands for its own text.
+                    Dim nDat = Array.IndexOf(If(ItemData, {}), oValue.ToString)
+                    Return If(nDat >= 0, nDat, Array.IndexOf(Items, oValue.ToString))
                 Case Else
                     Return Array.IndexOf(Items, oValue.ToString)
             End Select
@@ -307,7 +309,7 @@ Namespace FarPoint.Win.Spread.CellType
             If nIndex < 0 Then Return If(EditorValue = EditorValue.String AndAlso qText <> "", qText, Nothing)
             Select Case EditorValue
                 Case EditorValue.Index : Return nIndex
-                Case EditorValue.ItemData : Return If(ItemData IsNot Nothing AndAlso nIndex < ItemData.Length, ItemData(nIndex), Nothing)
+                Case EditorValue.ItemData : Return If(ItemData IsNot Nothing AndAlso nIndex < ItemData.Length, ItemData(nIndex), Items(nIndex))
                 Case Else : Return Items(nIndex)
             End Select
         End Function
