@@ -980,6 +980,11 @@ Module AppSettings
                             .ClipFlagName &= vbCrLf
                     End Select
                 Next
+                ' The pickers join the four name clips one after another: none ends with a line break.
+                .qClpStrNme = Left(.qClpStrNme, Len(.qClpStrNme) - 2)
+                .ClipDateName = Left(.ClipDateName, Len(.ClipDateName) - 2)
+                .ClipAmountName = Left(.ClipAmountName, Len(.ClipAmountName) - 2)
+                .ClipFlagName = Left(.ClipFlagName, Len(.ClipFlagName) - 2)
                 .bUseHstRowS = True
                 .bUseHstChkS = True
                 .bUseHstDteLast = True

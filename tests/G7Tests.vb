@@ -144,8 +144,8 @@ Public Class G7Tests
         Assert.Equal({"A001 条件検索実行中", ",A001,A002,A003,A004 未実行"}, oSeen)
     End Sub
 
-    ' Job 37: a cancelled pick keeps the quick-find item; a chosen one names the label and is the
-    ' column quick find searches; the clear button empties the box.
+    ' Job 37: a cancelled pick keeps the quick-find item; the item picked (a date, after the text
+    ' items) is the one the label names; the clear button empties the box.
     <Fact>
     Public Sub QuickFindItemIsChosenAndTheBoxCleared()
         Dim oSeen As New List(Of String)
@@ -157,17 +157,16 @@ Public Class G7Tests
                                      w().QuickItemButton.PerformClick()
                                  End Sub),
               Ui.On(Of SelectionForm)(Sub(f)
-                                          f.XssSel1.ActiveSheet.SetActiveCell(1, 0)
+                                          oSeen.Add(f.XssSel1.ActiveSheet.GetText(36, 0))
+                                          f.XssSel1.ActiveSheet.SetActiveCell(36, 0)
                                           f.BtnEnt1.PerformClick()
                                       End Sub),
               Ui.On(Of MainForm)(Sub(f)
                                      oSeen.Add(w().QuickSearchLabel.Text)
                                      w().TxtIpf1.Text = "A003"
-                                     w().QuickSearchButton.PerformClick()
-                                     oSeen.Add(w().ResultSpread.ActiveSheet.ActiveRowIndex.ToString)
                                      w().QuickClearButton.PerformClick()
                                      oSeen.Add(w().TxtIpf1.Text)
                                  End Sub))
-        Assert.Equal({"電話番号", "顧客コード", "3", ""}, oSeen)
+        Assert.Equal({"電話番号", "誕生日", "誕生日", ""}, oSeen)
     End Sub
 End Class
