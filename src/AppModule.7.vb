@@ -123,7 +123,7 @@ LPreLod:
     '<< データ読込 >>
     If Not AccessRowExporter.LoadData("aas") Then GoTo LExit
     If zFrmAas1.ResultSpread.ActiveSheet.RowCount <= 0 Then
-        If FormLauncher.AboutWindow.BtnFlt1.Enabled Then
+        If (SearchCurrent.Sql & ScheduleCurrent.Sql) <> "" Then
             zFrmAas1.ResultSpread.Visible = False
             q0Msg = "現在のグループに （絞り込みによる）顧客ファイルがありませんので、絞り込みを解除します。"
             q0Ttl = "■ 絞り込み解除 ■"

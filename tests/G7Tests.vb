@@ -7,7 +7,7 @@ Public Class G7Tests
     Private Shared Sub Start(ParamArray oSteps() As Object)
         Dim qFil = Path.Combine(Path.GetTempPath(), "g7-list.txt")
         Dim qZip = {"100-0001", "530-0001", "100-0005", "460-0001"}
-        File.WriteAllText(qFil, String.Join(vbCrLf, Enumerable.Range(1, 4).Select(Function(n) "法人" & vbTab & "A00" & n & vbTab & vbTab & qZip(n - 1) & StrDup(56, vbTab) & StrDup(12, vbTab & "False"))) & vbCrLf,
+        File.WriteAllText(qFil, String.Join(vbCrLf, Enumerable.Range(1, 4).Select(Function(n) "法人" & vbTab & "A00" & n & vbTab & vbTab & qZip(n - 1) & StrDup(56, vbTab) & String.Concat(Enumerable.Repeat(vbTab & "False", 12)))) & vbCrLf,
                           Text.Encoding.GetEncoding("shift_jis"))
         Dim oAll As New List(Of Ui.Stp) From {
             Ui.On(Of MainForm)(Sub(f) f.DisBRibbonButton.PerformClick()),
@@ -69,8 +69,9 @@ Public Class G7Tests
         Return oMsg.Select(Function(q) q.Split(ChrW(13), ChrW(10))(0)).ToArray()
     End Function
 
-    ' Job 32: the value button before a field and an empty text are refused; two rows ANDed leave
-    ' only the customer whose postal code lacks "100-" and whose code holds "4".
+    ' Job 32: the value button before a field and an empty text are refused; three rows ANDed leave
+    ' only the customer whose postal code lacks "100-", whose code holds "4" and whose first check
+    ' (imported "False") is off.
     <Fact>
     Public Sub ConditionSearchLeavesOnlyTheMatchingRows()
         Dim oMsg As New List(Of String)
@@ -84,6 +85,11 @@ Public Class G7Tests
               Value("100-", 2),
               Field(2, 2),
               Value("4", 1),
+              Field(3, 61),
+              Ui.On(Of SearchForm3)(Sub(f)
+                                        Press(f.CheckSpread, 0, 1)
+                                        f.BtnEnt1.PerformClick()
+                                    End Sub),
               Ui.On(Of SearchForm2)(Sub(f) f.BtnSch1.PerformClick()),
               Ui.On(Of MainForm)(Sub(f)
                                      qCodes = Codes()
@@ -126,9 +132,11 @@ Public Class G7Tests
     End Sub
 
     ' Job 34: clearing the filter asks first; "no" keeps the filtered list, "yes" brings every row back.
+    ' A search that matches nothing clears the filter itself and tells so.
     <Fact>
     Public Sub ClearingTheFilterBringsAllRowsBack()
         Dim oSeen As New List(Of String)
+        Dim oMsg As New List(Of String)
         Dim See = Sub() oSeen.Add(Codes() & " " & FormLauncher.AboutWindow.FilterStatusLabel.Text)
         Start(Ui.On(Of MainForm)(Sub(f) f.SearchButton.PerformClick()),
               Field(1, 2), Value("A001", 1),
@@ -140,8 +148,16 @@ Public Class G7Tests
                                      FormLauncher.AboutWindow.BtnFlt1.PerformClick()
                                  End Sub),
               Ui.Answer(1),
+              Ui.On(Of MainForm)(Sub(f)
+                                     See()
+                                     f.SearchButton.PerformClick()
+                                 End Sub),
+              Field(1, 2), Value("ZZZ", 1),
+              Ui.On(Of SearchForm2)(Sub(f) f.BtnSch1.PerformClick()),
+              Ui.Answer(1, oMsg),
               Ui.On(Of MainForm)(Sub(f) See()))
-        Assert.Equal({"A001 条件検索実行中", ",A001,A002,A003,A004 未実行"}, oSeen)
+        Assert.Equal({"A001 条件検索実行中", ",A001,A002,A003,A004 未実行", ",A001,A002,A003,A004 未実行"}, oSeen)
+        Assert.StartsWith("現在のグループに （絞り込みによる）顧客ファイルがありませんので、絞り込みを解除します。", oMsg(0))
     End Sub
 
     ' Job 37: a cancelled pick keeps the quick-find item; the item picked (a date, after the text

@@ -55,9 +55,25 @@ Namespace Global.System.Data.OleDb
                     oCmd.Dispose()
                     Throw New InvalidOperationException("No value given for one or more required parameters.")
                 End If
-                oCmd.Parameters.Add(New SqliteParameter With {.Value = oPrm.Value})
+                oCmd.Parameters.Add(New SqliteParameter With {.Value = oJetVal(oCmd.Parameters.Count, oPrm.Value)})
             Next
             Return oCmd
+        End Function
+
+        ' Jet stores a value as its column's type: the text "True" or "False" given to a Yes/No column
+        ' (prefix b, see tpl\kob6x.sql) in an INSERT's column list is stored as that truth value.
+        Private Function oJetVal(ByVal nPrm As Integer, ByVal oVal As Object) As Object
+            Dim bVal As Boolean
+            Dim oIns As Match = Regex.Match(CommandText, "INSERT\s+INTO\s+\w+\s*\(([^)]*)\)\s*VALUES\s*\((.*)\)", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+            If Not TypeOf oVal Is String OrElse Not Boolean.TryParse(oVal, bVal) OrElse Not oIns.Success Then Return oVal
+            Dim qCol() As String = oIns.Groups(1).Value.Split(","c)
+            Dim qVal() As String = oIns.Groups(2).Value.Split(","c)
+            For i As Integer = 0 To Math.Min(qCol.Length, qVal.Length) - 1
+                If qVal(i).Trim() <> "?" Then Continue For
+                If nPrm = 0 Then Return If(qCol(i).Trim(" "c, "["c, "]"c).StartsWith("b"), CObj(bVal), oVal)
+                nPrm -= 1
+            Next
+            Return oVal
         End Function
 
         ' Outside string literals, Jet's "a MOD b" becomes "a % b". In a LIKE pattern, Jet's one-character
