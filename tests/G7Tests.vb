@@ -24,7 +24,11 @@ Public Class G7Tests
         For Each q In Directory.GetFiles(TestProgram.Folder, "*.lcl")       ' this PC's settings: the quick-find item
             File.Delete(q)
         Next
-        TestProgram.StartEvr(True, oAll.ToArray())
+        Try
+            TestProgram.StartEvr(True, oAll.ToArray())
+        Finally
+            AppModule.ResetSearchState()                ' no filter is left, as at the program's next start (AppSettings.Main)
+        End Try
     End Sub
 
     ''' <summary>Presses the grid's button cell (0-based) with the space key, as a user would.</summary>
