@@ -14,6 +14,7 @@ Public Module TestProgram
             If Directory.Exists(Path.Combine(Folder, q)) Then Directory.Delete(Path.Combine(Folder, q), True)
         Next
         Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\VB and VBA Program Settings\kob6", False)
+        AppSettings.FlowState = ""
         NewWindows()
     End Sub
 
