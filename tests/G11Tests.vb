@@ -4,15 +4,10 @@ Imports Ui = CustomerFiles.Tests.Ui
 Public Class G11Tests
     ''' <summary>Starts sky with the free hyper edition (its "new file" message answered), runs the steps, then closes the main window.</summary>
     Private Shared Sub StartSkyFree(ParamArray steps() As Ui.Stp)
-        TestProgram.NewWindows()
         Dim oAll As New List(Of Ui.Stp) From {Ui.On(Of FirstStepSummaryForm)(Sub(f) f.BtnHyp1.PerformClick())}
         If Not File.Exists(Path.Combine(TestProgram.Folder, "skl", "kob6x001.mdb")) Then oAll.Add(Ui.Answer(1))
         oAll.AddRange(steps)
-        oAll.Add(Ui.On(Of MainForm)(Sub(f) f.Close()))
-        Ui.Drive(Sub()
-                     AppModule.Account.Kind = "sky"
-                     AppSettings.MainSky()
-                 End Sub, oAll.ToArray())
+        TestProgram.StartSky(oAll.ToArray())
     End Sub
 
     ' Job 19 in sky's free edition (one group, SkyKind 0): the ribbon's and the list's group buttons

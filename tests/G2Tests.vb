@@ -6,14 +6,6 @@ Public Class G2Tests
         Return SpreadHelper.qXss_GetTxt(o, nCol, nRow)
     End Function
 
-    ' Types q into a cell (1-based) of the grid as a user does: editor on, text, editor off.
-    Private Shared Sub Type(o As FarPoint.Win.Spread.FpSpread, nCol As Integer, nRow As Integer, q As String)
-        o.ActiveSheet.SetActiveCell(nRow - 1, nCol - 1)
-        o.EditMode = True
-        o.EditingControl.Text = q
-        o.StopCellEditing()
-    End Sub
-
     ' Jobs 11-15, 17, 18: new records on the list, moving between them, the record screen edited and
     ' saved (age/years follow the dates), the history screen; a restart shows the saved record.
     <Fact>

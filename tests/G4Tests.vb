@@ -27,12 +27,6 @@ Public Class G4Tests
         Return o
     End Function
 
-    ''' <summary>Presses the grid's button cell (0-based) with the space key, as a user would.</summary>
-    Private Shared Sub Press(oGrid As FarPoint.Win.Spread.FpSpread, nRow As Integer, nCol As Integer)
-        oGrid.ActiveSheet.SetActiveCell(nRow, nCol)
-        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(oGrid, {New KeyEventArgs(Keys.Space)})
-    End Sub
-
     Private Shared Function Png(q As String) As String
         Dim qPth = Path.Combine(Path.GetTempPath(), q)
         Using o As New Drawing.Bitmap(40, 30)

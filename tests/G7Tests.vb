@@ -31,12 +31,6 @@ Public Class G7Tests
         End Try
     End Sub
 
-    ''' <summary>Presses the grid's button cell (0-based) with the space key, as a user would.</summary>
-    Private Shared Sub Press(oGrid As FarPoint.Win.Spread.FpSpread, nRow As Integer, nCol As Integer)
-        oGrid.ActiveSheet.SetActiveCell(nRow, nCol)
-        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(oGrid, {New KeyEventArgs(Keys.Space)})
-    End Sub
-
     ''' <summary>Edits a cell (0-based) in its editor: a text typed, or a combo's item (0-based) chosen.</summary>
     Private Shared Sub Edit(oGrid As FarPoint.Win.Spread.FpSpread, nCol As Integer, o As Object)
         oGrid.ActiveSheet.SetActiveCell(0, nCol)

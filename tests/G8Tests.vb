@@ -10,10 +10,7 @@ Public Class G8Tests
 
     ' The record screen's text cell of item n (column 2, row n), as a user types it.
     Private Shared Sub Type(n As Integer, q As String)
-        Rec.ActiveSheet.SetActiveCell(n - 1, 1)
-        Rec.EditMode = True
-        Rec.EditingControl.Text = q
-        Rec.StopCellEditing()
+        TestProgram.Type(Rec, 2, n, q)
     End Sub
 
     Private Shared Function Cell(n As Integer) As String

@@ -2,14 +2,6 @@ Imports CustomerFiles
 Imports Ui = CustomerFiles.Tests.Ui
 
 Public Class G9Tests
-    ' Types q into a cell (1-based) of the grid as a user does: editor on, text, editor off.
-    Private Shared Sub Type(o As FarPoint.Win.Spread.FpSpread, nCol As Integer, nRow As Integer, q As String)
-        o.ActiveSheet.SetActiveCell(nRow - 1, nCol - 1)
-        o.EditMode = True
-        o.EditingControl.Text = q
-        o.StopCellEditing()
-    End Sub
-
     ' Jobs 42, 43, 45: the built-in mailer (record screen) and bulk mail with its attachment rows (list)
     ' need a licence: in the free edition their ribbon buttons stay off, the side panel's mailer row is
     ' hidden, a click opens no window, and no mail reaches the SMTP server for the customers' addresses.

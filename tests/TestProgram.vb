@@ -49,7 +49,32 @@ Public Module TestProgram
                  End Sub, oAll.ToArray())
     End Sub
 
+    ''' <summary>Starts sky, runs the steps (first-step form included), then closes the main window.</summary>
+    Public Sub StartSky(ParamArray steps() As Ui.Stp)
+        TestProgram.NewWindows()
+        Dim oAll As New List(Of Ui.Stp)(steps)
+        oAll.Add(Ui.On(Of MainForm)(Sub(f) f.Close()))
+        Ui.Drive(Sub()
+                     AppModule.Account.Kind = "sky"
+                     AppSettings.MainSky()
+                 End Sub, oAll.ToArray())
+    End Sub
+
     Public Function Dat(q As String) As String
         Return Path.Combine(Folder, "dat", q)
     End Function
+
+    ' Types q into a cell (1-based) of the grid as a user does: editor on, text, editor off.
+    Public Sub Type(o As FarPoint.Win.Spread.FpSpread, nCol As Integer, nRow As Integer, q As String)
+        o.ActiveSheet.SetActiveCell(nRow - 1, nCol - 1)
+        o.EditMode = True
+        o.EditingControl.Text = q
+        o.StopCellEditing()
+    End Sub
+
+    ''' <summary>Presses the grid's button cell (0-based) with the space key, as a user would.</summary>
+    Public Sub Press(oGrid As FarPoint.Win.Spread.FpSpread, nRow As Integer, nCol As Integer)
+        oGrid.ActiveSheet.SetActiveCell(nRow, nCol)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(oGrid, {New KeyEventArgs(Keys.Space)})
+    End Sub
 End Module
