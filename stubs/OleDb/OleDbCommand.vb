@@ -64,8 +64,9 @@ Namespace Global.System.Data.OleDb
         ' (prefix b, see tpl\kob6x.sql) in an INSERT's column list is stored as that truth value.
         Private Function oJetVal(ByVal nPrm As Integer, ByVal oVal As Object) As Object
             Dim bVal As Boolean
+            If Not TypeOf oVal Is String OrElse Not Boolean.TryParse(oVal, bVal) Then Return oVal
             Dim oIns As Match = Regex.Match(CommandText, "INSERT\s+INTO\s+\w+\s*\(([^)]*)\)\s*VALUES\s*\((.*)\)", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
-            If Not TypeOf oVal Is String OrElse Not Boolean.TryParse(oVal, bVal) OrElse Not oIns.Success Then Return oVal
+            If Not oIns.Success Then Return oVal
             Dim qCol() As String = oIns.Groups(1).Value.Split(","c)
             Dim qVal() As String = oIns.Groups(2).Value.Split(","c)
             For i As Integer = 0 To Math.Min(qCol.Length, qVal.Length) - 1
