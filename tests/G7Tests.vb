@@ -21,14 +21,7 @@ Public Class G7Tests
             If TypeOf o Is Ui.Stp Then oAll.Add(o) Else oAll.AddRange(DirectCast(o, Ui.Stp()))
         Next
         TestProgram.Fresh()
-        For Each q In Directory.GetFiles(TestProgram.Folder, "*.lcl")       ' this PC's settings: the quick-find item
-            File.Delete(q)
-        Next
-        Try
-            TestProgram.StartEvr(True, oAll.ToArray())
-        Finally
-            AppModule.ResetSearchState()                ' no filter is left, as at the program's next start (AppSettings.Main)
-        End Try
+        TestProgram.StartEvr(True, oAll.ToArray())
     End Sub
 
     ''' <summary>Edits a cell (0-based) in its editor: a text typed, or a combo's item (0-based) chosen.</summary>

@@ -135,31 +135,27 @@ Public Class G8Tests
         Dim Names = Function() String.Join(",", Enumerable.Range(1, 3).Select(
                         Function(n) SpreadHelper.qXss_GetTxt(FormLauncher.AboutWindow.ResultSpread, nCol, n)))
         Dim qSrt = "", qAgain = ""
-        Try
-            TestProgram.StartEvr(True,
-                Ui.On(Of MainForm)(Sub(f)
-                                       nCol = 1 + Hed.HeaderName1
-                                       f.NewButton.PerformClick() : f.NewButton.PerformClick()
-                                       f.ViewMode1DButton.PerformClick()
-                                       For Each q In {"Kato", "Abe", "Sato"}
-                                           f.AabARibbonButton.PerformClick()
-                                           Type(Hed.HeaderName1, q)
-                                           f.SaveButton.PerformClick()
-                                           f.SelectAllButton.PerformClick()
-                                           f.ViewMode4DButton.PerformClick()
-                                       Next
-                                       f.SortButton.PerformClick()
-                                   End Sub),
-                Ui.On(Of SortSettingsForm)(Sub(d)
-                                               SpreadHelper.aXss_SetCboIdx(d.SortGrid, 1, 1, nCol)
-                                               SpreadHelper.aXss_SetCboIdx(d.SortGrid, 2, 1, 2)
-                                               d.BtnEnt1.PerformClick()
-                                           End Sub),
-                Ui.On(Of MainForm)(Sub(f) qSrt = Names()))
-            TestProgram.Restart(Ui.On(Of MainForm)(Sub(f) qAgain = Names()))
-        Finally
-            If AppSettings.LocalFile <> "" Then File.Delete(AppSettings.LocalFile)
-        End Try
+        TestProgram.StartEvr(True,
+            Ui.On(Of MainForm)(Sub(f)
+                                   nCol = 1 + Hed.HeaderName1
+                                   f.NewButton.PerformClick() : f.NewButton.PerformClick()
+                                   f.ViewMode1DButton.PerformClick()
+                                   For Each q In {"Kato", "Abe", "Sato"}
+                                       f.AabARibbonButton.PerformClick()
+                                       Type(Hed.HeaderName1, q)
+                                       f.SaveButton.PerformClick()
+                                       f.SelectAllButton.PerformClick()
+                                       f.ViewMode4DButton.PerformClick()
+                                   Next
+                                   f.SortButton.PerformClick()
+                               End Sub),
+            Ui.On(Of SortSettingsForm)(Sub(d)
+                                           SpreadHelper.aXss_SetCboIdx(d.SortGrid, 1, 1, nCol)
+                                           SpreadHelper.aXss_SetCboIdx(d.SortGrid, 2, 1, 2)
+                                           d.BtnEnt1.PerformClick()
+                                       End Sub),
+            Ui.On(Of MainForm)(Sub(f) qSrt = Names()))
+        TestProgram.Restart(Ui.On(Of MainForm)(Sub(f) qAgain = Names()))
         Assert.Equal("Sato,Kato,Abe", qSrt)
         Assert.Equal(qSrt, qAgain)
     End Sub

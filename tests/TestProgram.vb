@@ -3,8 +3,8 @@ Imports CustomerFiles
 Imports Ui = CustomerFiles.Tests.Ui
 
 ''' <summary>
-''' The program as the tests start it: a fresh program folder (no dat\, nothing registered) and the
-''' evr free start that a first user goes through.
+''' The program as the tests start it: a fresh program folder (no dat\, no settings of this PC, nothing
+''' registered) and the evr free start that a first user goes through.
 ''' </summary>
 Public Module TestProgram
     Public ReadOnly Folder As String = AppDomain.CurrentDomain.BaseDirectory
@@ -13,8 +13,12 @@ Public Module TestProgram
         For Each q In {"dat", "bak", "img", "pdf", "tmp", "skl"}
             If Directory.Exists(Path.Combine(Folder, q)) Then Directory.Delete(Path.Combine(Folder, q), True)
         Next
+        For Each q In Directory.GetFiles(Folder, "*.lcl")       ' this PC's settings (sort order, quick-find item...)
+            File.Delete(q)
+        Next
         Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\VB and VBA Program Settings\kob6", False)
         AppSettings.FlowState = ""
+        AppModule.ResetSearchState()        ' no condition filter, as at the program's start (AppSettings.Main)
         NewWindows()
     End Sub
 
