@@ -81,6 +81,5 @@ Public Class G11Tests
         Assert.False(bOn)
         Assert.Equal("end", AppSettings.FlowState)
         Assert.Equal(0, AppModule.Account.SkyKind)
-        AppSettings.FlowState = ""
     End Sub
 End Class

@@ -9,17 +9,6 @@ Public Class G1Tests
         Return q
     End Function
 
-    ' The opener runs apart from the program: waits up to 5 s for the request that qWant names.
-    Private Shared Function Opened(qWant As String) As String
-        Dim q = Environment.GetEnvironmentVariable("XDG_OPEN_LOG"), qLog = ""
-        For n = 1 To 50
-            qLog = If(File.Exists(q), File.ReadAllText(q), "")
-            If qLog.Contains(qWant) Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
-        Return qLog
-    End Function
-
     ' Jobs 2, 3: the end button leaves no product chosen; evr with "always use this" is chosen and kept.
     <Fact>
     Public Sub StartupWindowEndsOrChoosesEvr()
@@ -90,9 +79,9 @@ Public Class G1Tests
         TestProgram.StartEvr(True, Ui.On(Of MainForm)(Sub(f) f.HelpButton.PerformClick()),
                              Ui.On(Of MainForm)(Sub(f) f.HelpWebsiteButton.PerformClick()), Ui.Answer(1),
                              Ui.On(Of MainForm)(Sub(f) f.HelpQueryButton.PerformClick()), Ui.Answer(2))
-        Assert.Contains("kob6.chm::/kob6aas.html", Opened("kob6aas"))
-        Assert.Contains("https://www.vendor.example/" & vbLf, Opened("https://www.vendor.example/" & vbLf))
-        Assert.DoesNotContain("SslUsr.html", Opened("SslUsr.html"))
+        Assert.Contains("kob6.chm::/kob6aas.html", TestProgram.Opened("kob6aas"))
+        Assert.Contains("https://www.vendor.example/" & vbLf, TestProgram.Opened("https://www.vendor.example/" & vbLf))
+        Assert.DoesNotContain("SslUsr.html", TestProgram.Opened("SslUsr.html"))
     End Sub
 
     ' Jobs 86, 88: the shortcut guide and the version window show their tables.
@@ -154,7 +143,7 @@ Public Class G1Tests
         Assert.Contains("最新版です", oMsg(0))
         Assert.Contains("6.0.1.99", oMsg(1))
         Assert.Equal("end", AppSettings.FlowState)
-        Assert.Contains("upx/kob6upd.exe", Opened("upx/kob6upd.exe"))
+        Assert.Contains("upx/kob6upd.exe", TestProgram.Opened("upx/kob6upd.exe"))
         AppSettings.FlowState = ""
         Dim qUpy = Path.Combine(Environment.GetEnvironmentVariable("CUSTOMERFILES_SERVERS"), "public_html", "upy")
         Dim qMde = Path.Combine(TestProgram.Folder, "zip99.mde")

@@ -2,15 +2,6 @@ Imports CustomerFiles
 Imports Ui = CustomerFiles.Tests.Ui
 
 Public Class G3Tests
-    Private Shared Function Opened() As String
-        Dim qLog = Environment.GetEnvironmentVariable("XDG_OPEN_LOG")
-        For n = 1 To 20
-            If File.Exists(qLog) Then Return File.ReadAllText(qLog)
-            Threading.Thread.Sleep(100)
-        Next
-        Return ""
-    End Function
-
     ' Jobs 41, 46, 47: the mailer, the web site and the map open through the desktop's opener.
     <Fact>
     Public Sub MailerSiteAndMapOpenThroughTheDesktop()
@@ -39,7 +30,7 @@ Public Class G3Tests
                                    f.BeginInvoke(New Action(AddressOf f.Close))      ' a changed record asks to save
                                End Sub),
             Ui.Answer(2))
-        Dim qLog = Opened()
+        Dim qLog = TestProgram.Opened("maps/place/")
         Assert.Contains("mailto:taro@example.jp", qLog)
         Assert.Contains("www.example.jp", qLog)
         Assert.Contains("maps/place/東京都千代田区", qLog)

@@ -44,11 +44,6 @@ Public Class G4Tests
         Return Ui.On(Of MainForm)(Sub(f) f.SetMode("aab"))
     End Function
 
-    Private Shared Function XdgLog() As String
-        Dim q = Environment.GetEnvironmentVariable("XDG_OPEN_LOG")
-        Return If(File.Exists(q), File.ReadAllText(q), "")
-    End Function
-
     ' Jobs 54-56: the photo is set (resized copy img\<id>_00.png, shown in the side panel), shown
     ' through the opener, and cleared after the confirmation.
     <Fact>
@@ -70,9 +65,9 @@ Public Class G4Tests
                                End Sub),
             Ui.Answer(1, oMsg),
             Ui.On(Of MainForm)(Sub(f) bCleared = Not File.Exists(qImg)))
-        bShown = XdgLog().Contains("_00.png")
+        bShown = TestProgram.Opened("_00.png").Contains("_00.png")
         Assert.True(bSet, "set")
-        Assert.True(bShown, "shown: " & XdgLog())
+        Assert.True(bShown, "shown: " & TestProgram.Opened("_00.png"))
         Assert.True(bCleared, "cleared")
     End Sub
 

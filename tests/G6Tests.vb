@@ -88,7 +88,6 @@ Public Class G6Tests
     <Fact>
     Public Sub LocalClearEmptiesTmpOnlyWhenConfirmed()
         TestProgram.Fresh()
-        AppSettings.FlowState = ""
         Dim qFil As String = Path.Combine(TestProgram.Folder, "tmp", "left.txt")
         Dim bNo As Boolean = False
         Dim oMsg As New List(Of String)
@@ -113,7 +112,6 @@ Public Class G6Tests
     <Fact>
     Public Sub OpenDataFolderHandsItOnAndExits()
         TestProgram.Fresh()
-        AppSettings.FlowState = ""
         Dim qLog As String = Environment.GetEnvironmentVariable("XDG_OPEN_LOG")
         If File.Exists(qLog) Then File.Delete(qLog)
         Ui.Drive(Sub()
@@ -122,11 +120,7 @@ Public Class G6Tests
                  End Sub,
                  Ui.On(Of FirstStepEditForm)(Sub(f) f.BtnHyp1.PerformClick()), Ui.Answer(1),
                  Ui.On(Of MainForm)(Sub(f) f.FolderDeleteButton.PerformClick()), Ui.Answer(1))
-        For i = 1 To 50
-            If File.Exists(qLog) Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
-        Assert.Equal(AppModule.Account.EvrFolder.TrimEnd("\"c, "/"c), File.ReadAllText(qLog).Trim().TrimEnd("\"c, "/"c))
+        Assert.Equal(AppModule.Account.EvrFolder.TrimEnd("\"c, "/"c), TestProgram.Opened(vbLf).Trim().TrimEnd("\"c, "/"c))
     End Sub
 
     ' Job 6 (jobs 90, 92, 93 stand behind it): a product-number login needs the paid account; an
@@ -148,7 +142,6 @@ Public Class G6Tests
         Assert.Equal("製品番号を入力してください。", oMsg(0))
         Assert.StartsWith("スカイに接続できません。", oMsg(1))
         Assert.Equal("end", AppSettings.FlowState)
-        AppSettings.FlowState = ""
     End Sub
 
     ' Job 91: the speed test from the start window reports the download and upload times of the test

@@ -64,6 +64,18 @@ Public Module TestProgram
                  End Sub, oAll.ToArray())
     End Sub
 
+    ' What the program asked the desktop's opener (stubs/xdg-open) to open; the opener runs apart from
+    ' the program, so this waits up to 5 s for the request that qWant names.
+    Public Function Opened(qWant As String) As String
+        Dim q = Environment.GetEnvironmentVariable("XDG_OPEN_LOG"), qLog = ""
+        For n = 1 To 50
+            qLog = If(File.Exists(q), File.ReadAllText(q), "")
+            If qLog.Contains(qWant) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Return qLog
+    End Function
+
     Public Function Dat(q As String) As String
         Return Path.Combine(Folder, "dat", q)
     End Function
