@@ -1,7 +1,7 @@
 '===============================================================================
 ' AppHelpers : 共通ヘルパー（変換・文字列・日付・ファイル・レジストリ・画面・ネット・メール）
-' Members as the files call them. b_ functions return True on success and never throw; on failure
-' they fill the trailing ByRef nRetErr/qRetErr pair.
+' b_ functions return True on success and never throw; on failure they fill the trailing ByRef
+' nRetErr/qRetErr pair.
 '===============================================================================
 Public Module AppHelpers
 
@@ -52,13 +52,7 @@ Public Module AppHelpers
 
     ' MasterMoveForm の整数定数（c1 は名前空間 C1 を隠すため、ここには置かない）
     Public Const cZ0 As Integer = 0, c0 As Integer = 0, c2 As Integer = 2, c3 As Integer = 3, c4 As Integer = 4,
-        c5 As Integer = 5, c6 As Integer = 6, c7 As Integer = 7, c8 As Integer = 8, c9 As Integer = 9, c10 As Integer = 10,
-        c11 As Integer = 11, c12 As Integer = 12, c13 As Integer = 13, c14 As Integer = 14, c15 As Integer = 15,
-        c16 As Integer = 16, c17 As Integer = 17, c18 As Integer = 18, c19 As Integer = 19, c20 As Integer = 20,
-        c21 As Integer = 21, c22 As Integer = 22, c23 As Integer = 23, c24 As Integer = 24, c25 As Integer = 25,
-        c26 As Integer = 26, c27 As Integer = 27, c28 As Integer = 28, c29 As Integer = 29, c30 As Integer = 30,
-        c31 As Integer = 31, c32 As Integer = 32, c33 As Integer = 33, c34 As Integer = 34, c35 As Integer = 35,
-        c36 As Integer = 36
+        c5 As Integer = 5, c6 As Integer = 6, c12 As Integer = 12, c36 As Integer = 36
 
     Private Const z1RegRoot As String = "Software\VB and VBA Program Settings\"
     Private o1LckFil As IO.FileStream = Nothing

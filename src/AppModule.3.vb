@@ -580,9 +580,10 @@ Fin:
         End Select
 
 
-        ' The folder is opened by the desktop's file manager before the calling form is closed; Mono
-        ' splits the arguments as a shell does, so the path goes in single quotes with "/" for "\".
-        Call System.Diagnostics.Process.Start("xdg-open", "'" & qFol.Replace("\", "/") & "'")
+        ' The folder is opened before the calling form is closed, matching the order
+        ' the prompt announces. nKnd 2 opens the data folder, and any other value opens the
+        ' program folder.
+        Call MessageDialog.b_UrlExe(qFol, "", n0Dmy, q0Dmy)
         oFrm.Close()
     End Sub
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' 「拡張入力」 (despite the class name, not an export): the current customer's extension items,
+''' 「拡張入力」: the current customer's extension items,
 ''' one row per item, laid out by FormatHeaders(11). The values live in the record window's hidden
 ''' boxes XpdRowS, ExtTextBox, ExtDateBox, ExtNumberBox and ExtCheckBox (one CRLF-separated column
 ''' each), which LoadClipRecord fills and SaveData("aax") stores.

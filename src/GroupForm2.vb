@@ -1,6 +1,5 @@
 ''' <summary>
-''' Key "grp2": nothing in the program opens it (FormLauncher lists the key, no caller uses it), so it
-''' is the plainest form that compiles.
+''' Key "grp2": nothing in the program opens it (FormLauncher lists the key, no caller uses it).
 ''' </summary>
 Public Class GroupForm2
     Private Sub GroupForm2_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown

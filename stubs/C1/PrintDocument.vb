@@ -162,12 +162,6 @@ Namespace C1.C1Preview
         Public ReadOnly Property Pages As New List(Of Page)
         Private mCur As Integer = -1
 
-        Public ReadOnly Property IsGenerating As Boolean
-            Get
-                Return mCur >= 0
-            End Get
-        End Property
-
         Public Sub StartDoc()
             Pages.Clear()
             mCur = 0
