@@ -146,14 +146,14 @@ Partial Module AccessRowExporter
         sSql &= ",[dNum11]=" & qZzf_SqlNum(oXsr.GetValue(nRow0, 59))
         sSql &= ",[dNum12]=" & qZzf_SqlNum(oXsr.GetValue(nRow0, 60))
         qClp = ""
-        ' This list uses each cell's ToString rather than qZzf_SqlNum, so it keeps the cell's own
+        ' This list uses each cell's CStr text rather than qZzf_SqlNum, so it keeps the cell's own
         ' formatting instead of the invariant form written to dNum01 to dNum12.
         For ii = 50 To 61
             Select Case ii
                 Case 61
-                    qClp += AppHelpers.q_RplApoDQ(oXsr.GetValue(nRow0, ii - 1).ToString)
+                    qClp += AppHelpers.q_RplApoDQ(CStr(oXsr.GetValue(nRow0, ii - 1)))
                 Case Else
-                    qClp += AppHelpers.q_RplApoDQ(oXsr.GetValue(nRow0, ii - 1).ToString) & vbCrLf
+                    qClp += AppHelpers.q_RplApoDQ(CStr(oXsr.GetValue(nRow0, ii - 1))) & vbCrLf
             End Select
         Next ii
         sSql += ",[qClpNum]=" & "'" & qClp & "'"
@@ -174,9 +174,9 @@ Partial Module AccessRowExporter
         For ii = 62 To 73
             Select Case ii
                 Case 73
-                    qClp += AppHelpers.q_RplApoDQ(oXsr.GetValue(nRow0, ii - 1).ToString)
+                    qClp += AppHelpers.q_RplApoDQ(CStr(oXsr.GetValue(nRow0, ii - 1)))
                 Case Else
-                    qClp += AppHelpers.q_RplApoDQ(oXsr.GetValue(nRow0, ii - 1).ToString) & vbCrLf
+                    qClp += AppHelpers.q_RplApoDQ(CStr(oXsr.GetValue(nRow0, ii - 1))) & vbCrLf
             End Select
         Next ii
         sSql += ",[qClpChk]=" & "'" & qClp & "'"
@@ -324,7 +324,7 @@ Partial Module AccessRowExporter
 
             sKey += ",[bExtX]" : sVal += "," & .ExtraFlag.ToString
             sKey += ",[nExtX]" : sVal += "," & .ExtraNumber.ToString
-            sKey += ",[jExtX]" : sVal += "," & .ExtraDecimal.ToString
+            sKey += ",[jExtX]" : sVal += "," & .ExtraDecimal.ToString(System.Globalization.CultureInfo.InvariantCulture)
             sKey += ",[qExt]" : sVal += ",'" & AppHelpers.q_RplApoDQ(.Extension) & "'"
             sKey += ",[qExtX]" : sVal += ",'" & AppHelpers.q_RplApoDQ(.ExtensionExtra) & "'"
 
