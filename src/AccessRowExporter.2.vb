@@ -385,6 +385,9 @@ Partial Module AccessRowExporter
                         ' The table and column names are fixed text, and only the values vary by
                         ' row. The number of names in qCen must equal the number of values in
                         ' qVal.
+                        For Each p As OleDbParameter In m_Cmmd.Parameters
+                            If (p.Value Is Nothing) Then p.Value = DBNull.Value
+                        Next
                         m_Cmmd.CommandText = "INSERT INTO TblAax(" & qCen & ") VALUES (" & qVal & ");"
                         m_Cmmd.ExecuteNonQuery()
 
@@ -407,6 +410,12 @@ Partial Module AccessRowExporter
             ' Err is filled from the caught exception, so the number and text of any failure in
             ' the open, the inserts, the commit or the close reach the caller.
             With Err() : nRetErr = .Number : qRetErr = .Description : End With
+            Try
+                If (m_Tran IsNot Nothing) Then m_Tran.Rollback()
+            Catch
+            End Try
+            m_Cmmd.Dispose()
+            m_Conn.Close()
             GoTo L1
         End Try
 

@@ -21,6 +21,10 @@ Namespace Global.System.Data.OleDb
             oPrmLst.Clear()
         End Sub
 
+        Public Function GetEnumerator() As IEnumerator
+            Return oPrmLst.GetEnumerator()
+        End Function
+
     End Class
 
 End Namespace
