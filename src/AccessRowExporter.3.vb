@@ -87,12 +87,12 @@ Loop_Exit:
 
         Dim bRtn As Boolean = False '--- [戻値]
         Dim i1Cnt As Integer = 0
+        Dim oCon As New OleDb.OleDbConnection
+        Dim oCom As New OleDb.OleDbCommand
+        Dim oRdr As OleDbDataReader = Nothing
 
         Try
 
-            Dim oCon As New OleDb.OleDbConnection
-            Dim oCom As New OleDb.OleDbCommand
-            Dim oRdr As OleDbDataReader = Nothing
 
             '--- データベースオープン
             If Not AccessDatabase.bMdb_Open(oCon, qPthFil, AppSettings.PasswordDatabase, nRetErr, qRetErr) Then Exit Function
@@ -107,10 +107,10 @@ Loop_Exit:
                 While (oRdr.Read())
                     ' The caller's count is added to, not reset, so it must be 0 on entry for ids
                     ' to start at slot 1.
-                    nRetIdzS = nRetIdzS + 1
-                    ' At most nAasRowS ids are stored; reading stops once the count passes that
+                    ' At most nAasRowS ids are stored; reading stops once the count reaches that
                     ' limit.
-                    If nRetIdzS > AppModule.o1Max.nAasRowS Then Exit While
+                    If nRetIdzS >= AppModule.o1Max.nAasRowS Then Exit While
+                    nRetIdzS = nRetIdzS + 1
                     '--- 一意識別値(文字列型)を追加
                     qRetIdzA(nRetIdzS) = CStr(oRdr("qIdz")).TrimEnd
                 End While
@@ -127,6 +127,8 @@ Loop_Exit:
                 nRetErr = .Number
                 qRetErr = .Description
             End With
+            If oRdr IsNot Nothing Then oRdr.Close()
+            oCon.Close()
             ' The function name was never assigned, so leaving here returns False.
             Exit Function
         End Try
