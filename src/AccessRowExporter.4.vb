@@ -424,9 +424,9 @@ ReadColumnPair_Exit:
         '------------------------------------------------------------------------------------------------------
 
         '   ＤＢ操作用
-        Dim oCnn As OleDbConnection
+        Dim oCnn As OleDbConnection = Nothing
         Dim oCmd As OleDbCommand
-        Dim oRdr As OleDbDataReader
+        Dim oRdr As OleDbDataReader = Nothing
         Dim nKnd As Integer = 0
         Dim nRow1 As Integer = 0
         Dim nRow2 As Integer = 0
@@ -554,9 +554,11 @@ ReadColumnPair_Exit:
                         ' swap such as string 3 with string 5 writes both old values and neither
                         ' is lost. The reader is closed first because ADO.NET will not run another
                         ' command on the connection while a reader is still open.
-                        qSet = "UPDATE TblAax SET " & qSet & " WHERE [qIdz]=?;"
-                        .CommandText = qSet
-                        .ExecuteNonQuery()
+                        If qSet <> "" Then
+                            qSet = "UPDATE TblAax SET " & qSet & " WHERE [qIdz]=?;"
+                            .CommandText = qSet
+                            .ExecuteNonQuery()
+                        End If
                     Else
                         '   データが存在しない場合
                         Try
@@ -618,6 +620,13 @@ ReadColumnPair_Exit:
 
 RemapRecords_Exit:
 
+        Try
+            If oRdr IsNot Nothing Then
+                oRdr.Close()
+            End If
+        Catch ex As Exception
+        End Try
+
         '   トランザクション終了
         Try
             ' When the database failed to open, oTrn is still Nothing and the empty Catch absorbs
@@ -628,6 +637,13 @@ RemapRecords_Exit:
                 End If
                 .Dispose()
             End With
+        Catch ex As Exception
+        End Try
+
+        Try
+            If oCnn IsNot Nothing Then
+                oCnn.Dispose()
+            End If
         Catch ex As Exception
         End Try
 
@@ -673,10 +689,10 @@ RemapRecords_Exit:
         End Select
 
         '   データベース操作用
-        Dim oCnn As OleDbConnection
-        Dim oCmd As OleDbCommand
+        Dim oCnn As OleDbConnection = Nothing
+        Dim oCmd As OleDbCommand = Nothing
         Dim oTrn As OleDbTransaction = Nothing
-        Dim oRdr As OleDbDataReader
+        Dim oRdr As OleDbDataReader = Nothing
 
         Try
             oCnn = New OleDbConnection
@@ -797,6 +813,13 @@ RemapRecords_Exit:
         RewriteMasterRows = True
 
 RewriteMasterRows_Exit:
+        Try
+            If oRdr IsNot Nothing Then
+                oRdr.Close()
+            End If
+        Catch ex As Exception
+        End Try
+
         ' Transaction End
 
         Try
@@ -806,6 +829,16 @@ RewriteMasterRows_Exit:
                 End If
                 .Dispose()
             End With
+        Catch ex As Exception
+        End Try
+
+        Try
+            If oCmd IsNot Nothing Then
+                oCmd.Dispose()
+            End If
+            If oCnn IsNot Nothing Then
+                oCnn.Dispose()
+            End If
         Catch ex As Exception
         End Try
         Return RewriteMasterRows
