@@ -227,10 +227,10 @@ Partial Module AccessRowExporter
         ' AddWithValue.
         qSQL = "SELECT * FROM TblAax WHERE [qIdz]=?;"
 
+        Dim o1Cnn As New OleDbConnection
+        Dim o1Cmd As New OleDbCommand
+        Dim o1Rds As OleDbDataReader = Nothing
         Try
-            Dim o1Cnn As New OleDbConnection
-            Dim o1Cmd As New OleDbCommand
-            Dim o1Rds As OleDbDataReader = Nothing
 
             'データベースを開く
             If AccessDatabase.bMdb_Open(o1Cnn, qFilMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then
@@ -371,6 +371,8 @@ Partial Module AccessRowExporter
         Catch exc As Exception
             nRetErr = Err.Number
             qRetErr = Err.Description
+            If o1Rds IsNot Nothing Then o1Rds.Close()
+            o1Cnn.Close()
             Exit Function
         End Try
 
