@@ -30,11 +30,11 @@ Partial Module AccessRowExporter
             End If
         End If
         '-------------------------------
+        Dim oOleCon As New OleDb.OleDbConnection
+        Dim oOleDtr As OleDb.OleDbDataReader = Nothing
         Try
             qSql_Sel = "SELECT * FROM TblMas WHERE [nKnd]=" & Master.Kind.ToString & qSetFil & ";"
-            Dim oOleCon As New OleDb.OleDbConnection
             Dim oOleCmd As New OleDb.OleDbCommand
-            Dim oOleDtr As OleDb.OleDbDataReader = Nothing
             '------------------------------- 
             If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then GoTo ExtFor
             '------------------------------- 
@@ -67,6 +67,8 @@ Partial Module AccessRowExporter
                 nRetErr = .Number
                 qRetErr = .Description
             End With
+            If oOleDtr IsNot Nothing Then oOleDtr.Close()
+            oOleCon.Close()
             '------------------------------- 
             GoTo ExtFor
         End Try
@@ -93,11 +95,11 @@ ExtFor:
                 qDirMdb = AppModule.Account.SkeletonFolder & qFilMdb
         End Select
         '------------------------------- 
+        Dim oOleCon As New OleDb.OleDbConnection
+        Dim oOleDtr As OleDb.OleDbDataReader = Nothing
         Try
             qSql_Sel = "SELECT * FROM TblPrs WHERE [qIdz]='1000000000000000';"
-            Dim oOleCon As New OleDb.OleDbConnection
             Dim oOleCmd As New OleDb.OleDbCommand
-            Dim oOleDtr As OleDb.OleDbDataReader = Nothing
             '------------------------------- 
             If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then GoTo ExtFor
             '------------------------------- 
@@ -145,6 +147,8 @@ ExtFor:
                 nRetErr = .Number
                 qRetErr = .Description
             End With
+            If oOleDtr IsNot Nothing Then oOleDtr.Close()
+            oOleCon.Close()
             '------------------------------- 
             GoTo ExtFor
         End Try
@@ -415,8 +419,8 @@ ExtFor:
                     qFldNam = "[dNum" & AppHelpers.q_StrRit((nHedNot - 48 + 100).ToString, 2, 0) & "]"
                     ' The row still subtracts 36, not 48, so number headers follow the twelve date
                     ' rows.
-                    qRetHed = .GetValue(nHedNot - 36 - 1, 6).ToString
-                    qRetSme = .GetValue(nHedNot - 36 - 1, 7).ToString
+                    qRetHed = CStr(.GetValue(nHedNot - 36 - 1, 6))
+                    qRetSme = CStr(.GetValue(nHedNot - 36 - 1, 7))
                     qSetWhe = qFldNam & "=?"
                     bNumSme = True
                 Case Else
@@ -432,10 +436,10 @@ ExtFor:
         '------------------------------- 
         qSql_Sel = "SELECT [qIdz] FROM TblAax WHERE " & qSetWhe & " AND [qIdz]<>?;"
         '------------------------------- 
+        Dim oOleCon As New OleDb.OleDbConnection
+        Dim oOleDtr As OleDb.OleDbDataReader = Nothing
         Try
-            Dim oOleCon As New OleDb.OleDbConnection
             Dim oOleCmd As New OleDb.OleDbCommand
-            Dim oOleDtr As OleDb.OleDbDataReader = Nothing
             '------------------------------- 
             If AccessDatabase.bMdb_Open(oOleCon, qDirMdb, AppSettings.PasswordDatabase, nRetErr, qRetErr) = False Then GoTo ExtFor
             '------------------------------- 
@@ -466,6 +470,8 @@ ExtFor:
                 nRetErr = .Number
                 qRetErr = .Description
             End With
+            If oOleDtr IsNot Nothing Then oOleDtr.Close()
+            oOleCon.Close()
             '------------------------------- 
             GoTo ExtFor
         End Try
