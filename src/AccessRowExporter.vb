@@ -234,6 +234,7 @@ Partial Module AccessRowExporter
             If b1 Then Exit Do
             If Not MessageDialog.b_ErrRetry(n1, "ファイルエラー", q1) Then Exit Do
         Loop
+        If Not b1 Then Exit Function
 
         If b Then '重複禁止項目がすでに同一データで存在する
             AppHelpers.q0Msg = "重複禁止項目に、すでに同一データがあります。" & vbCrLf & vbCrLf & vbCrLf & "　　" _
