@@ -514,6 +514,18 @@ Fin:
                         ' column 2.
                         iSta2 = .ActiveColumnIndex + 1      '現在位置スタート
                         iSta1 = .ActiveRowIndex + 1         '現在位置スタート
+                        If iSta1 > o1Max.nAahRowS Then
+                            iSta1 = o1Max.nAahRowS
+                        End If
+                        If iSta2 < 2 Then
+                            iSta2 = 8
+                            iSta1 = iSta1 - 1
+                            If iSta1 < 1 Then
+                                iSta1 = o1Max.nAahRowS
+                            End If
+                        ElseIf iSta2 > 8 Then
+                            iSta2 = 8
+                        End If
                         i2 = iSta2                          '初期化
                         i1 = iSta1                          '初期化
                         Do
