@@ -471,7 +471,7 @@ S0:
     Private Sub aZzc_MasReg(qReg As String)
 
         ' A blank entry skips loading and saving but still passes through S0.
-        If qReg.TrimEnd = "" Then GoTo S0
+        If qReg.Substring(qReg.IndexOf(vbTab) + 1).TrimEnd = "" Then GoTo S0
 
         Dim s As New System.Text.StringBuilder
 
@@ -828,6 +828,14 @@ S0:
                         End If
                     End If
                 Catch oExc As Exception
+                    If Local.PrintChanged AndAlso o Then
+                        o = ChangePrinter(2)  ' 初期プリンター戻し
+                    End If
+                    AppHelpers.q0Msg = "印刷中にエラーがありました。" & vbNewLine & vbNewLine & _
+                                       "エラー内容： " & oExc.Message & vbNewLine & vbNewLine & _
+                                       "プリンター設定等をご確認ください。"
+                    AppHelpers.q0Ttl = "■ 印刷エラー ■"
+                    AppHelpers.n0Dmy = My.Forms.MessageDialog.n_MsgBox(3, AppHelpers.q0Msg, AppHelpers.q0Ttl, 30, True)
                 End Try
 
             Case 2   ' ＰＤＦ作成
