@@ -278,7 +278,7 @@ Public Class DataIoForm
         With Local
 
             'ファイル名
-            aXss_SetTxt(SpreadView, 1, 1, q_AddYen(.FolderPath) & .FilePath)
+            aXss_SetTxt(SpreadView, 1, 1, System.IO.Path.Combine(.FolderPath, .FilePath))
 
 
             'フィールド区切り記号
