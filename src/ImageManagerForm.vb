@@ -282,12 +282,20 @@ Public Class ImageManagerForm
 
         Dim sTsvFil As String = ""
         Dim sGetDat As String = ""
+        Dim nRet As Integer = 0
+        Dim sMsg As String = ""
 
         sTsvFil = qImg_FilNmeTsv()
 
         sGetDat = qXss_GetClp(XssImg1, 1, 2, o1Max.nImgS, 2, False)
 
-        b0Dmy = b_FilDioO(sTsvFil, sGetDat, 0, "")
+        If Not b_FilDioO(sTsvFil, sGetDat, nRet, sMsg) Then
+            q0Msg = "ファイルエラーです。" & vbCrLf & vbCrLf & _
+                    "　＜ご不便をおかけして申し訳ございません＞" & vbCrLf & vbCrLf & _
+                    "エラー内容(" & nRet.ToString & ")： " & sMsg
+            q0Ttl = "■ ファイルエラー ■"
+            n0Dmy = MessageDialog.n_MsgBox(4, q0Msg, q0Ttl, 30, True)
+        End If
 
     End Sub
     Private Function qImg_FilNmeImg(ByVal nCol As Integer) As String
