@@ -173,7 +173,7 @@ Public Class ItemLookupForm
         '開発用に、暫定的に最後列にインデックス番号を出す
         If b_Dev() = True Then
             '列幅
-            AboutWindow.ResultSpread.ActiveSheet.Columns(84).Width = 120
+            ResultSpread.ActiveSheet.Columns(84).Width = 120
         End If
 
         'インスタンス名と列数
