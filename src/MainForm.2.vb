@@ -300,6 +300,7 @@ Partial Class MainForm
         Dim bFla As Boolean = False
         Dim nCol As Integer = 0
         Dim nRow As Integer = 0
+        Dim bAct As Boolean = False
         Try
             ' Throws unless a cell text box is in edit mode. The Catch then leaves bFla False, and
             ' the message below is shown instead.
@@ -311,18 +312,32 @@ Partial Class MainForm
                     ' The cursor is moved to the key column (4 here, 2 for XssAah1) for the call,
                     ' then returned to its original column.
                     aXss_CelMve(Xss1, 4, nRow, True, False, False)
-                    HandleMasterAction(Xss1, nPrc, 2, nRow) 'psn.[CSVデータ取込]
-                    aXss_CelMve(Xss1, nCol, nRow, True, False, False)
+                    bAct = True
+                    Try
+                        HandleMasterAction(Xss1, nPrc, 2, nRow) 'psn.[CSVデータ取込]
+                    Finally
+                        aXss_CelMve(Xss1, nCol, nRow, True, False, False)
+                    End Try
                     bFla = True
                 Case "XssAah1"
                     aXss_CelMve(Xss1, 2, nRow, True, False, False)
-                    HandleMasterAction(Xss1, nPrc, nCol, nRow) 'evr.[内検履歴データ取込] / sky.[内検データ取込]
-                    aXss_CelMve(Xss1, nCol, nRow, True, False, False)
+                    bAct = True
+                    Try
+                        HandleMasterAction(Xss1, nPrc, nCol, nRow) 'evr.[内検履歴データ取込] / sky.[内検データ取込]
+                    Finally
+                        aXss_CelMve(Xss1, nCol, nRow, True, False, False)
+                    End Try
                     bFla = True
             End Select
             ' Set whenever no exception occurred, even if the spread name matched neither case.
             Changed = True
         Catch ex As Exception
+            If bAct Then
+                q0Msg = ex.Message
+                q0Ttl = "■ マスター ■"
+                n0Dmy = MessageDialog.n_MsgBox(3, q0Msg, q0Ttl, 30, True)
+                Exit Sub
+            End If
         End Try
         If bFla = False Then
             q0Msg = "ここではマスター機能を使用できません。" & vbCrLf & vbCrLf & _
