@@ -901,6 +901,7 @@ aMas_UtlExp_Exit:
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         Me.Refresh()
         '
+aMas_UtlImp_Retry:
         Try
             ' The whole file is read as Shift_JIS.
             Using oRdr As New IO.StreamReader(AccessRowExporter.Local.FilePath, System.Text.Encoding.GetEncoding("shift_jis"))
@@ -908,6 +909,7 @@ aMas_UtlExp_Exit:
             End Using
         Catch ex As Exception
             If My.Forms.MessageDialog.b_ErrRetry(Err.Number, "ファイルエラー", Err.Description) = False Then GoTo aMas_UtlImp_Exit
+            GoTo aMas_UtlImp_Retry
         End Try
         ' Imported rows are appended after all existing rows, including trailing blank ones.
         nRowI = AppHelpers.n_TxtRowS(qImp)                   '取り込み行数
