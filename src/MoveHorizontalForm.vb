@@ -288,7 +288,7 @@ AAA:
                 nLstRow = nMov
                 For nWorRow = 1 To 12
                     For nCol = 1 To 5 Step 4
-                        .Cells(nWorRow - 1, nCol - 1).BackColor = System.Drawing.Color.DimGray
+                        .Cells(nLstRow + nWorRow - 1, nCol - 1).BackColor = System.Drawing.Color.DimGray
                         .SetText(nLstRow + nWorRow - 1, nCol - 1, nWorRow.ToString)
                         .SetText(nLstRow + nWorRow - 1, nCol + 1 - 1, qNbiA(nWorRow))
                     Next nCol
@@ -297,7 +297,7 @@ AAA:
                 nLstRow = nLstRow + 12
                 For nWorRow = 1 To 12
                     For nCol = 1 To 5 Step 4
-                        .Cells(nWorRow - 1, nCol - 1).BackColor = System.Drawing.Color.DimGray
+                        .Cells(nLstRow + nWorRow - 1, nCol - 1).BackColor = System.Drawing.Color.DimGray
                         .SetText(nLstRow + nWorRow - 1, nCol - 1, nWorRow.ToString)
                         .SetText(nLstRow + nWorRow - 1, nCol + 1 - 1, qSifA(nWorRow))
                     Next nCol
@@ -306,7 +306,7 @@ AAA:
                 nLstRow = nLstRow + 12
                 For nWorRow = 1 To 12
                     For nCol = 1 To 5 Step 4
-                        .Cells(nWorRow - 1, nCol - 1).BackColor = System.Drawing.Color.DimGray
+                        .Cells(nLstRow + nWorRow - 1, nCol - 1).BackColor = System.Drawing.Color.DimGray
                         .SetText(nLstRow + nWorRow - 1, nCol - 1, nWorRow.ToString)
                         .SetText(nLstRow + nWorRow - 1, nCol + 1 - 1, qBunA(nWorRow))
                     Next nCol
@@ -431,11 +431,11 @@ AAA:
             AppHelpers.q0Msg = "ユーザー様のPC ≪" & SkyManager.MailSettings.PcName & "≫ により、項目移動後のDBファイルがアップロードされました。"
             ' The mail result is ignored, because the uploads have already finished at this point.
             AppHelpers.b0Dmy = SkyManager.SendNoticeMail(AppHelpers.q0Msg, 0, "")
-            qOutFil = AppHelpers.q_AddYen(AppModule.Account.SkeletonFolder) & qFilA(AppModule.Account.nGrpNow)
-            qMovFil = AppHelpers.q_AddYen(AppModule.Account.qFolTmp) & qFilA(AppModule.Account.nGrpNow)
+            qOutFil = AppHelpers.q_AddYen(AppModule.Account.SkeletonFolder) & AppModule.GetDatabaseFileName(AppModule.Account.nGrpNow)
+            qMovFil = AppHelpers.q_AddYen(AppModule.Account.qFolTmp) & AppModule.GetDatabaseFileName(AppModule.Account.nGrpNow)
             ' If this copy fails, the target in SkeletonFolder is deleted, FlowState is set to
             ' "abt", and both this dialog and the main window are closed.
-            If Not AppHelpers.b_FilCpy(True, qMovFil, qOutFil, nRetErr, qRetErr) Then
+            If n2Cla = AppHelpers.o0GrpA(AppModule.Account.nGrpNow).nCla AndAlso Not AppHelpers.b_FilCpy(True, qMovFil, qOutFil, nRetErr, qRetErr) Then
                 AppHelpers.q0Msg = "ファイルエラーのため処理できません。" & vbCrLf & vbCrLf &
                     "　＜ご不便をおかけして申し訳ございません＞" & vbCrLf & vbCrLf &
                     "エラー内容(" & nRetErr.ToString & ")： " & qRetErr & vbCrLf & vbCrLf &
