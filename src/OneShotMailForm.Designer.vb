@@ -341,7 +341,7 @@ Partial Class OneShotMailForm
         Me.AttachmentNoticeLabel.BackColor = System.Drawing.Color.DarkOliveGreen
         Me.AttachmentNoticeLabel.Font = New System.Drawing.Font("メイリオ", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.AttachmentNoticeLabel.ForeColor = System.Drawing.Color.Honeydew
-        Me.AttachmentNoticeLabel.Location = New System.Drawing.Point(14, 396)
+        Me.AttachmentNoticeLabel.Location = New System.Drawing.Point(14, 438)
         Me.AttachmentNoticeLabel.Name = "AttachmentNoticeLabel"
         Me.AttachmentNoticeLabel.Size = New System.Drawing.Size(699, 51)
         Me.AttachmentNoticeLabel.TabIndex = 15
@@ -356,18 +356,18 @@ Partial Class OneShotMailForm
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.BodyTextBox.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.BodyTextBox.ImeMode = System.Windows.Forms.ImeMode.[On]
-        Me.BodyTextBox.Location = New System.Drawing.Point(10, 475)
+        Me.BodyTextBox.Location = New System.Drawing.Point(10, 511)
         Me.BodyTextBox.Multiline = True
         Me.BodyTextBox.Name = "BodyTextBox"
         Me.BodyTextBox.ScrollBars = System.Windows.Forms.ScrollBars.Both
-        Me.BodyTextBox.Size = New System.Drawing.Size(701, 194)
+        Me.BodyTextBox.Size = New System.Drawing.Size(701, 158)
         Me.BodyTextBox.TabIndex = 17
         '
         'BodyLabel
         '
         Me.BodyLabel.AutoSize = True
         Me.BodyLabel.Font = New System.Drawing.Font("MS UI Gothic", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.BodyLabel.Location = New System.Drawing.Point(14, 457)
+        Me.BodyLabel.Location = New System.Drawing.Point(14, 493)
         Me.BodyLabel.Name = "BodyLabel"
         Me.BodyLabel.Size = New System.Drawing.Size(45, 15)
         Me.BodyLabel.TabIndex = 16
