@@ -459,7 +459,13 @@ Public Class OneShotMailForm
             q2Att(nTry) = q1Fil
 
             Dim fi As FileInfo = New FileInfo(q1Fil)
-            ' Each listed path must name an existing file, since FileInfo.Length throws otherwise.
+            ' A listed path that names no existing file stops the send with a message.
+            If Not fi.Exists Then
+               q0Msg = "添付ファイルが見つかりません。" & vbCrLf & vbCrLf & q1Fil
+               q0Ttl = "■ 一発メール ■"
+               n0Dmy = MessageBoxes.n_MsgBox(3, q0Msg, q0Ttl, 10, True)
+               GoTo RtnEnd
+            End If
             nFil += fi.Length
          End If
       Next
