@@ -370,7 +370,14 @@ Public Class PdfManagerForm
         sFilNme = qPdf_FilNmeTsv()
 
         ' 書込み
-        AppHelpers.b0Dmy = AppHelpers.b_FilDioO(sFilNme, SpreadHelper.qXss_GetClp(Me.XssPdf1, 2, 1, 2, AppModule.o1Max.nPdfS, False), n0Ern, s0Ern)
+        If Not AppHelpers.b_FilDioO(sFilNme, SpreadHelper.qXss_GetClp(Me.XssPdf1, 2, 1, 2, AppModule.o1Max.nPdfS, False), n0Ern, s0Ern) Then
+            ' エラー
+            AppHelpers.q0Msg = "ファイルエラーです。" & vbCrLf & vbCrLf &
+                    "　＜ご不便をおかけして申し訳ございません＞" & vbCrLf & vbCrLf &
+                    "エラー内容(" & n0Ern.ToString & ")： " & s0Ern
+            AppHelpers.q0Ttl = "■ ファイルエラー ■"
+            AppHelpers.n0Dmy = MessageDialog.n_MsgBox(4, AppHelpers.q0Msg, AppHelpers.q0Ttl, 30, True)
+        End If
 
     End Sub
 
