@@ -446,7 +446,9 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
             End Select
             o2Fnt = New Font(qBfrPnt, nPnt)
             .Font = o2Fnt
-            If Not (.ShowDialog = System.Windows.Forms.DialogResult.OK) Then Exit Sub
+            Dim bOk As Boolean = (.ShowDialog = System.Windows.Forms.DialogResult.OK)
+            o2Fnt.Dispose()
+            If Not bOk Then Exit Sub
             Select Case nCol
                 Case 1  '会社
                     aXss_SetTxt(FormatSpread, nCol, nRow, .Font.Name)
@@ -514,6 +516,7 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
             q0Ttl = "■ 印刷書式貼付 ■"
             If My.Forms.MessageDialog.n_MsgBox(2, q0Msg, q0Ttl, 30, True) = 1 Then
                 aXss_SetClp(FormatSpread, 1, 1, 14, 97, q2FmtClp, False, True)
+                aPrs_ClrPaint(-1)
                 b2Chg = True
             End If
         End If
