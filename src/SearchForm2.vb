@@ -456,7 +456,7 @@ Public Class SearchForm2
                             Case 204                '空白以外
                                 qCnd(nCnt) = qCmo & "<>0"
 
-                            Case Else
+                            Case Is <> 0
                                 '年月
                                 nDte1 = nCon1 - 210
                                 qCnd(nCnt) = "((" & qCmo & " MOD 10000) / 100) BETWEEN " & nDte1.ToString & " AND " & nDte1.ToString & ".99"
