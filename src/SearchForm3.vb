@@ -252,7 +252,6 @@ Public Class SearchForm3
 
             ' The fields are cleared before the Select. Choosing "－" (nTmp 0) therefore closes
             ' with nTmpNbr 0 and empty condition texts.
-            .bTmpEnt = True                         '決定有無
             .qTmpCon1 = ""                          '条件値1
             .qTmpCon2 = ""                          '条件値2
             .nTmpNbr = 0                            '条件指定用番号
@@ -471,6 +470,10 @@ Public Class SearchForm3
                     End Select
 
             End Select
+
+            ' Set only once the input is complete, so a failed check followed by a cancel keeps
+            ' the caller's condition.
+            .bTmpEnt = True                         '決定有無
 
         End With
 
