@@ -510,8 +510,8 @@ Public Class SettingsForm
     End Sub
 
     ''' <summary>
-    ''' Returns True only after the "ini" file is saved. On False, b2Chg stays set, so FormClosing
-    ''' keeps the form open.
+    ''' Returns True only after the "ini" and "lcl" files are saved. On False, b2Chg stays set, so
+    ''' FormClosing keeps the form open.
     ''' </summary>
     Private Function bIni_Sve() As Boolean
 
@@ -522,8 +522,8 @@ Public Class SettingsForm
 
         '  [ファイル保存]
         If SaveData("ini", False, Nothing) = False Then Return bIni
-        ' The result of the "lcl" save is discarded and does not affect the return value.
-        b0Dmy = SaveData("lcl", False, Nothing)                  '  2017/09/06
+        ' A failed "lcl" save also returns False and leaves b2Chg set.
+        If SaveData("lcl", False, Nothing) = False Then Return bIni   '  2017/09/06
 
         '  [一覧選択固定列が画面表示中なら直ちに反映する]
         With FormLauncher.AboutWindow
