@@ -1006,7 +1006,7 @@ ERR_Sub:
 
         If bChkDte Then
             Call a_FilDteTme(1, qPthFil, qDteUpd, qTmeUpd)
-            qNowUpd = qDteUpd & "  " & qTmeUpd
+            qNowUpd = qDteUpd & " " & qTmeUpd
 
             Try
                 Dim fi As New System.IO.FileInfo(qPthFil)
