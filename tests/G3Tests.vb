@@ -66,7 +66,8 @@ Public Class G3Tests
         Assert.StartsWith("事前お知らせ項目が設定されていません。", oMsg(1))
     End Sub
 
-    ' Jobs 30, 31: find asks for a term, then tells that no cell holds it; find next searches the same term again.
+    ' Jobs 30, 31: find asks for a term, then tells that no cell holds it; find next searches the same term again,
+    ' in the list and from the first column of the history grid.
     <Fact>
     Public Sub FindAndFindNextTellOfAnEmptyTermAndOfNoMatch()
         TestProgram.Fresh()
@@ -81,19 +82,30 @@ Public Class G3Tests
                                  End Sub),
             Ui.Answer(1, oMsg),
             Ui.On(Of MainForm)(Sub(f) AppModule.FindText(False)),
+            Ui.Answer(1, oMsg),
+            Ui.On(Of MainForm)(Sub(f) f.AahARibbonButton.PerformClick()),
+            Ui.On(Of MainForm)(Sub(f)
+                                   ' In the history grid, from its first column.
+                                   FormLauncher.HelpWindow.XssAah1.ActiveSheet.SetActiveCell(0, 0)
+                                   AppModule.FindText(False)
+                               End Sub),
             Ui.Answer(1, oMsg))
-        Assert.Equal({"検索する文字が入力されていません。", "検索文字列が見つかりません。", "検索文字列が見つかりません。"}, oMsg.Select(Function(q) q.Split(ChrW(13), ChrW(10))(0)))
+        Assert.Equal({"検索する文字が入力されていません。", "検索文字列が見つかりません。", "検索文字列が見つかりません。", "検索文字列が見つかりません。"}, oMsg.Select(Function(q) q.Split(ChrW(13), ChrW(10))(0)))
         Assert.Equal("存在しない文字", AppModule.FindCurrent.FindKey1)
     End Sub
 
-    ' Jobs 27, 26: the list export asks for a file name and writes the list's record; importing that file adds it again.
+    ' Jobs 27, 26: the list export asks for a file name and writes the list's record; importing that
+    ' file adds it again, the dialog showing the exported file's path, and a file of one column adds
+    ' one more.
     <Fact>
     Public Sub ListExportThenImportAddsTheRecordAgain()
         TestProgram.Fresh()
         Dim oMsg As New List(Of String)
         Dim qFil = Path.Combine(Path.GetTempPath(), "g3-list.csv")
-        Dim nRows As Integer = -1
+        Dim qOne = Path.Combine(Path.GetTempPath(), "g3-one.csv")
+        Dim nRows As Integer = -1, qShown As String = ""
         File.Delete(qFil)
+        File.WriteAllText(qOne, "山田" & vbCrLf, Text.Encoding.GetEncoding("shift_jis"))
         TestProgram.StartEvr(True,
             Ui.On(Of MainForm)(Sub(f) f.DescribeButton.PerformClick()),
             Ui.Answer(1),
@@ -110,12 +122,21 @@ Public Class G3Tests
             Ui.On(Of MainForm)(Sub(f) f.DisBRibbonButton.PerformClick()),
             Ui.Answer(1),
             Ui.On(Of DataIoForm)(Sub(f)
+                                     qShown = SpreadHelper.qXss_GetTxt(f.SpreadView, 1, 1)
                                      SpreadHelper.aXss_SetTxt(f.SpreadView, 1, 1, qFil)
                                      f.BtnEnt1.PerformClick()
                                  End Sub),
             Ui.Answer(1, oMsg),
+            Ui.On(Of MainForm)(Sub(f) f.DisBRibbonButton.PerformClick()),
+            Ui.Answer(1),
+            Ui.On(Of DataIoForm)(Sub(f)
+                                     SpreadHelper.aXss_SetTxt(f.SpreadView, 1, 1, qOne)
+                                     f.BtnEnt1.PerformClick()
+                                 End Sub),
+            Ui.Answer(1, oMsg),
             Ui.On(Of MainForm)(Sub(f) nRows = FormLauncher.AboutWindow.ResultSpread.ActiveSheet.RowCount))
-        Assert.Equal({"ファイル名が入力されていません。", "「一覧選択」エクスポートしました。", "「一覧選択」インポートしました。"}, oMsg.Select(Function(q) q.Split(ChrW(13), ChrW(10))(0)))
-        Assert.Equal(2, nRows)
+        Assert.Equal({"ファイル名が入力されていません。", "「一覧選択」エクスポートしました。", "「一覧選択」インポートしました。", "「一覧選択」インポートしました。"}, oMsg.Select(Function(q) q.Split(ChrW(13), ChrW(10))(0)))
+        Assert.Equal(qFil, qShown)
+        Assert.Equal(3, nRows)
     End Sub
 End Class
