@@ -8,7 +8,7 @@ Partial Module AccessRowExporter
         Dim s As String = ""
         Dim c As AaxStr = Nothing
         qRetIdz = MainWindow.StatusIdLabel.Text
-        With ToolboxWindow
+        With EntryWindow
             c.Name = .TxtMyn1.Text
             ' Text cells in column 2, rows 1 to 36, pass through q_RplApoDQ here. They are written
             ' below without the Replace applied to the other text fields, so these two steps must
@@ -121,7 +121,7 @@ Partial Module AccessRowExporter
         ' qAahDteLast and dAahSum columns. Nothing else in this method sets them.
         AppModule.GetHistoryInfo( _
         c.nAahRowS, c.SummaryFlagCount, c.nAahDteLast, c.qAahDteLast, c.dAahSum)
-        With HelpWindow
+        With HistoryWindow
             ' Each history column 1 to 8 of XssAah1 is clipped from row 1 to o1Max.nAahRowS. That
             ' row count decides how much of the history grid is saved.
             c.ClipSummaryFlag = SpreadHelper.qXss_GetClp(.XssAah1, 1, 1, 1, o1Max.nAahRowS, False)

@@ -45,7 +45,7 @@ Partial Module AccessRowExporter
                 m_Tran = m_Conn.BeginTransaction
                 .Transaction = m_Tran
 
-                With FormLauncher.AboutWindow.ResultSpread.ActiveSheet
+                With FormLauncher.ListWindow.ResultSpread.ActiveSheet
 
                     ' GetValue is zero-based, so w - 1 reads sheet rows nRowNowS through RowCount
                     ' - 1. For nRowNowS = 2 and RowCount = 5 that is rows 2, 3 and 4. When

@@ -50,7 +50,7 @@ Partial Module AccessRowExporter
                 .Transaction = trnUpd
                 .CommandType = CommandType.Text
 
-                Dim ssCli As SheetView = AboutWindow.ResultSpread.ActiveSheet
+                Dim ssCli As SheetView = ListWindow.ResultSpread.ActiveSheet
                 Dim nRowC As Integer = ssCli.RowCount
 
                 For k = 1 To nRowC
@@ -158,14 +158,14 @@ SubExit:
                                 nGrpNow, nIdzS, jIdzBas, _
                                         qUpd, qIdzA, _
                 nRetErr, qRetErr)) Then
-            AboutWindow.ResultSpread.ActiveSheet.RowCount = nRowP
+            ListWindow.ResultSpread.ActiveSheet.RowCount = nRowP
 
             GoTo SubExit
         End If
         '///////////////////////////////////////////////////////////////////////
 
         If (bMve) Then
-            With AboutWindow
+            With ListWindow
                 .ResultSpread.SuspendLayout()
 
                 For jRow = nIdzS To 1 Step -1
@@ -177,7 +177,7 @@ SubExit:
         End If
 
         If (nIdzS = 1) Then
-            With AboutWindow
+            With ListWindow
                 Dim nRowF As Integer = .ResultSpread.ActiveSheet.RowCount
 
                 AppSettings.NewIdCopy = SpreadHelper.qXss_GetTxt(.ResultSpread, 85, nRowF)
@@ -207,7 +207,7 @@ SubExit:
         Dim jRow As Integer = 0
         Dim qSavTxt As String = ""
 
-        With AboutWindow
+        With ListWindow
             .ResultSpread.SuspendLayout()
 
             Dim ssCli As SheetView = .ResultSpread.ActiveSheet
@@ -467,7 +467,7 @@ SubExit:
         End Try
 
         If (bMve) Then
-            With AboutWindow
+            With ListWindow
                 .ResultSpread.SuspendLayout()
 
                 For i = nIdzS To 1 Step -1
@@ -555,7 +555,7 @@ SubExit:
             GoTo SubExit
         End Try
 
-        With AboutWindow
+        With ListWindow
             .ResultSpread.SuspendLayout()
 
             For i = nIdzS To 1 Step -1

@@ -60,7 +60,7 @@ Partial Module AccessRowExporter
             Dim o1Ada As New OleDbDataAdapter(qSQL, o1Cnn)
             o1Ada.Fill(o1Dst, "TblAax")
 
-            Dim o1Xss As FpSpread = FormLauncher.AboutWindow.ResultSpread
+            Dim o1Xss As FpSpread = FormLauncher.ListWindow.ResultSpread
             o1Xss.SuspendLayout()
             With o1Xss.ActiveSheet
                 ' Only explicitly bound columns get data. Columns 0, 77-79 and 81-83 are left
@@ -153,7 +153,7 @@ Partial Module AccessRowExporter
                             AppHelpers.b0DmyA, AppHelpers.q0DmyA, AppHelpers.b0DmyA,
                             nColWid, bFixCol)
 
-            With FormLauncher.AboutWindow
+            With FormLauncher.ListWindow
                 ' nIdx = nCol - 49, so column 50 reads header entry 1 and column 61 reads entry
                 ' 12. These format columns (50-61, 74, 75, 77) are each one above the bound
                 ' indexes of dNum01-12, nAahRowS, nAahChkS and dAahSum (49-60, 73, 74, 76), so
@@ -220,7 +220,7 @@ Partial Module AccessRowExporter
             Case "sky" : qFilMdb = AppModule.Account.SkeletonFolder & qMdb
         End Select
 
-        qIdz = SpreadHelper.qXss_Idz(FormLauncher.AboutWindow.ResultSpread, 0, 0)
+        qIdz = SpreadHelper.qXss_Idz(FormLauncher.ListWindow.ResultSpread, 0, 0)
         FormLauncher.MainWindow.StatusIdLabel.Text = qIdz
 
         ' OLE DB binds "?" by position, so the parameter order matters, not the name given in
@@ -284,7 +284,7 @@ Partial Module AccessRowExporter
                 Exit Function
             End If
 
-            With FormLauncher.ToolboxWindow
+            With FormLauncher.EntryWindow
                 .MainSpread.SuspendLayout()
                 ' Arguments are column, row, column, row. Column 2, rows 1-36, takes the 36
                 ' strings. Column 8 splits into rows 1-12, 13-24 and 25-36 for the 12 dates,
@@ -324,7 +324,7 @@ Partial Module AccessRowExporter
 
                 Call SpreadHelper.aXss_SetTxt(.ActionSpread, 1, 14, "更新日： " & o1Axs.UpdateDateText)
             End With
-            With FormLauncher.HelpWindow
+            With FormLauncher.HistoryWindow
 
                 .XssAah1.SuspendLayout()
 

@@ -396,13 +396,13 @@ ExtFor:
                 qDirMdb = AppModule.Account.SkeletonFolder & qFilMdb
         End Select
         '------------------------------- 
-        With FormLauncher.AboutWindow
+        With FormLauncher.ListWindow
             ' SpreadHelper rows count from 1, as in the 1 To RowCount loop of SaveChangedRows, so
             ' the zero-based ActiveRowIndex is raised by one. Column 85 holds the entry id.
             qSelIdz = SpreadHelper.qXss_Idz(.ResultSpread, 85, .ResultSpread.ActiveSheet.ActiveRowIndex + 1)
         End With
         '------------------------------- 
-        With FormLauncher.ToolboxWindow.MainSpread.ActiveSheet
+        With FormLauncher.EntryWindow.MainSpread.ActiveSheet
             Select Case nHedNot
                 Case 37 To 48
                     ' Header numbers 37 to 48 map to the qDte fields, numbered from 1. Adding 100
@@ -538,7 +538,7 @@ ExtFor:
             GoTo ExtFor
         End Try
         '------------------------------- 
-        With FormLauncher.ToolboxWindow
+        With FormLauncher.EntryWindow
             ' The update-date text is shown only when the save got this far; on failure the old
             ' text stays.
             SpreadHelper.aXss_SetTxt(.ActionSpread, 1, 14, "更新日： " & AppHelpers.q_Dte(-1, False, 11))

@@ -224,7 +224,7 @@ push_Exception:
         Dim nRowS As Integer = 0
         If Not PasteClipboardRows(qClp, nRowS, nRetErr, qRetErr) Then GoTo push_Exception
         If Not ExportRowToDatabase(nRowS, nRetErr, qRetErr) Then
-            AboutWindow.ResultSpread.ActiveSheet.RowCount = nRowS
+            ListWindow.ResultSpread.ActiveSheet.RowCount = nRowS
             GoTo push_Exception
         End If
         ImportClipboardData = True
@@ -241,7 +241,7 @@ push_Exception:
         If Not GetNextIdBase(Account.nGrpNow, dRetIdz, nRetErr, qRetErr) Then GoTo push_Exception
         a_ClpAryRow(qClp, nRowS, qRow) ' nRowS = コピー行数
         If qRow(nRowS) = "" Then nRowS -= 1 ' 最終行の（""の場合、対象行数を１つマイナス
-        With AboutWindow.ResultSpread : .SuspendLayout() : With .ActiveSheet
+        With ListWindow.ResultSpread : .SuspendLayout() : With .ActiveSheet
             nRetRowS = .RowCount
             .RowCount += nRowS
             ' 最大行数を超える場合

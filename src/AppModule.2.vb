@@ -30,7 +30,7 @@ Partial Module AppModule
         ' A class of 0 is read as class 1, so Headers is never indexed with 0.
         If p0Cla = 0 Then p0Cla = 1
 
-        With FormLauncher.ToolboxWindow
+        With FormLauncher.EntryWindow
 
             '*************************************
             '*  年齢を求める
@@ -121,7 +121,7 @@ Partial Module AppModule
         '*  バーコード数字確定
         '****************************
 
-        p0Bcd = FormLauncher.AboutWindow.BarcodeBox.Text.TrimEnd
+        p0Bcd = FormLauncher.ListWindow.BarcodeBox.Text.TrimEnd
 
         p0Cla = o0GrpA(Account.nGrpNow).nCla
         If p0Cla = 0 Then p0Cla = 1
@@ -180,7 +180,7 @@ Partial Module AppModule
                 '*  バーコード照合カット後整形
                 '************************************
 
-                FormLauncher.AboutWindow.BarcodeBox.Text = p0Bcd
+                FormLauncher.ListWindow.BarcodeBox.Text = p0Bcd
 
                 '**********************************************
                 '*  バーコード番号検索ロジック
@@ -192,7 +192,7 @@ Partial Module AppModule
 
                 ' p0Col equals nHedBcd. GetValue uses it as a zero-based column, while aXss_SelFoc
                 ' gets p0Col + 1 and the one-based row.
-                With FormLauncher.AboutWindow.ResultSpread.ActiveSheet
+                With FormLauncher.ListWindow.ResultSpread.ActiveSheet
 
                     p0RowEnd = .RowCount
                     ' ActiveRowIndex is zero-based, so p0StrRow is the current row counted from
@@ -211,7 +211,7 @@ Partial Module AppModule
                         ' Rows are counted from one here, so GetValue gets p0RowNow - 1. p0Bcd is
                         ' never empty at this point, so a blank cell cannot match.
                         If .GetValue(p0RowNow - 1, p0Col) = p0Bcd Then
-                            With FormLauncher.AboutWindow
+                            With FormLauncher.ListWindow
                                 Call SpreadHelper.aXss_SelFoc(.ResultSpread, p0Col + 1, p0RowNow)
                             End With
                             bFnd = True
@@ -269,7 +269,7 @@ Partial Module AppModule
         '*  URL取得
         '**********************
 
-        With FormLauncher.ToolboxWindow
+        With FormLauncher.EntryWindow
             p0Url = SpreadHelper.qXss_GetTxt(.MainSpread, 2, AccessRowExporter.Headers(p0Cla).nHedUrl)
         End With
 
@@ -393,7 +393,7 @@ Partial Module AppModule
         '*  aas1：一覧選択  *
         '*************************************
 
-        With FormLauncher.AboutWindow
+        With FormLauncher.ListWindow
             .BackColor = p0Clr1
             .ResultSpread.ActiveSheet.GrayAreaBackColor = p0Clr1
         End With
@@ -402,7 +402,7 @@ Partial Module AppModule
         '*  aab1：顧客入力  *
         '***************************************
 
-        With FormLauncher.ToolboxWindow
+        With FormLauncher.EntryWindow
             .BackColor = p0Clr1
             .MainSpread.ActiveSheet.GrayAreaBackColor = p0Clr1
             .ActionSpread.ActiveSheet.GrayAreaBackColor = p0Clr1
@@ -412,7 +412,7 @@ Partial Module AppModule
         '*  aah1：履歴入力  *
         '**************************************
 
-        With FormLauncher.HelpWindow
+        With FormLauncher.HistoryWindow
             .BackColor = p0Clr1
             .XssAah1.ActiveSheet.GrayAreaBackColor = p0Clr1
         End With
@@ -450,7 +450,7 @@ Partial Module AppModule
                 '*  「一覧選択」エクスポート
                 '***************************
 
-                p0RowEnd = FormLauncher.AboutWindow.ResultSpread.ActiveSheet.RowCount
+                p0RowEnd = FormLauncher.ListWindow.ResultSpread.ActiveSheet.RowCount
             Case 22
                 '***************************
                 '*  「履歴入力」エクスポート
@@ -669,7 +669,7 @@ aExit:
         '*  現在顧客選択初期化
         '****************************
 
-        With FormLauncher.AboutWindow
+        With FormLauncher.ListWindow
             ' ActiveRowIndex is zero-based. The one-based row is stored and shown in the messages.
             p0FilRow = .ResultSpread.ActiveSheet.ActiveRowIndex + 1
             p0FilStr_T(1) = SpreadHelper.qXss_Idz(.ResultSpread, 0, p0FilRow)
@@ -938,7 +938,7 @@ aExit:
         '*  現在顧客選択初期化
         '****************************
 
-        With FormLauncher.AboutWindow
+        With FormLauncher.ListWindow
             p0FilIdn = .ResultSpread.ActiveSheet.ActiveRowIndex + 1
             p0FilStr_T(1) = SpreadHelper.qXss_Idz(.ResultSpread, 0, p0FilIdn)
             p0FilIdn_T(1) = p0FilIdn
@@ -1011,7 +1011,7 @@ aExit:
         '*  現在顧客選択初期化
         '****************************
 
-        With FormLauncher.AboutWindow
+        With FormLauncher.ListWindow
             p0FilRow = .ResultSpread.ActiveSheet.ActiveRowIndex + 1
             p0FilStr_T(1) = SpreadHelper.qXss_Idz(.ResultSpread, 0, p0FilRow)
             p0FilIdn_T(1) = p0FilRow
@@ -1268,7 +1268,7 @@ aExit:
         '*  絞り込み一覧画面表示
         '*****************
 
-        With FormLauncher.AboutWindow
+        With FormLauncher.ListWindow
             With .FilterStatusLabel
                 .Text = "未実行"
                 .BackColor = Color.Transparent

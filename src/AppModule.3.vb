@@ -473,7 +473,7 @@ Fin:
             bIsDia1 = Ini.FindFuzzyEnabled
             Select Case AaaKind                 '起動フォーム
                 Case Is = "aas"
-                    With AboutWindow.ResultSpread.ActiveSheet
+                    With ListWindow.ResultSpread.ActiveSheet
                         iEnd1 = .RowCount
                         ' iSta1 is the 1-based active row. The loop steps to the next row before
                         ' searching, so the active row is searched last. The search wraps from
@@ -492,7 +492,7 @@ Fin:
                             ' wins.
                             For i2 = 2 To 84            '項目数＝２～８４
                                 If n_Instr(.GetValue(iSta2 - 1, i2 - 1), qFnd, bIsDia1, 1) > 0 Then
-                                    With AboutWindow
+                                    With ListWindow
                                         aXss_SelFoc(.ResultSpread, i2, iSta2)
                                     End With
                                     bIsFnd = True
@@ -507,7 +507,7 @@ Fin:
 
 
                 Case Is = "aah"
-                    With HelpWindow.XssAah1.ActiveSheet
+                    With HistoryWindow.XssAah1.ActiveSheet
                         ' Here the search runs cell by cell from the active cell. Columns 2 to 8
                         ' are walked, then the next row, and the search wraps after o1Max.nAahRowS
                         ' rows. Example: from row 3, column 8, the next cell searched is row 4,
@@ -540,7 +540,7 @@ Fin:
                             End If
 
                             If n_Instr(.GetValue(i1 - 1, i2 - 1), qFnd, bIsDia1, 1) > 0 Then
-                                With HelpWindow
+                                With HistoryWindow
                                     aXss_CelMve(.XssAah1, i2, i1, True, False, False)
                                 End With
                                 bIsFnd = True

@@ -32,7 +32,7 @@ Partial Module AppModule
         End If
         Select Case nKnd
             Case -1, 0, 1
-                oXss1 = AboutWindow.ResultSpread
+                oXss1 = ListWindow.ResultSpread
                 oXss1.SuspendLayout()
                 oSht1 = oXss1.ActiveSheet
                 With oSht1.ColumnHeader
@@ -94,7 +94,7 @@ Partial Module AppModule
                 If nKnd <> -1 Then
                     ' The active row index is 0-based, hence the added 1. If loading fails, the
                     ' main window closes and the later blocks are skipped.
-                    If LoadGroupFiles(AboutWindow.ResultSpread.ActiveSheet.ActiveRowIndex + 1, 0, 0) = False Then
+                    If LoadGroupFiles(ListWindow.ResultSpread.ActiveSheet.ActiveRowIndex + 1, 0, 0) = False Then
                         FlowState = "abt"
                         MainWindow.Close()
                         b0Evt = True
@@ -105,7 +105,7 @@ Partial Module AppModule
         '   ＣＳＶ条件付き書き込み時の項目選択画面（名称＆クリップボードの見出しつきデータを変更）
         Select Case nKnd
             Case 0, 2
-                With ToolboxWindow
+                With EntryWindow
                     .MainSpread.SuspendLayout()
                     'ｸﾘｯﾌﾟボードの名称（まず全体に書いておく）
                     aXss_SetClp(.MainSpread,
@@ -136,7 +136,7 @@ Partial Module AppModule
         Select Case nKnd
             Case 0, 3
                 Call UpdateHeaderCheck(0)
-                With HelpWindow.XssAah1.ActiveSheet.ColumnHeader
+                With HistoryWindow.XssAah1.ActiveSheet.ColumnHeader
                     .Columns(0).Visible = Headers(nCla).bUseAahChk
                     .Columns(1).Visible = Headers(nCla).bUseAahDte
                     .Columns(2).Visible = Headers(nCla).bUseAahStr1
@@ -153,7 +153,7 @@ Partial Module AppModule
                     .Cells(0, 6).Text = Headers(nCla).SummaryAmountText & " "
                     .Cells(0, 7).Text = Headers(nCla).SummaryTotalText & " "
                 End With
-                With HelpWindow
+                With HistoryWindow
                     .XssAah1.SuspendLayout()
                     ' The format columns are one above the caption columns set above. For example,
                     ' Str1's caption is column 2 and its format is column 3, amount 6 becomes 7,
@@ -329,7 +329,7 @@ Partial Module AppModule
         ' Nothing. nSelA must hold entries 1 to nSelS, and with nSelS 0 the result is two empty
         ' slots.
         ReDim qRetIdzA(nSelS + 1)
-        With AboutWindow
+        With ListWindow
             For nRet = 1 To nSelS
                 qRetIdzA(nRet) = qXss_Idz(.ResultSpread, 85, nSelA(nRet))         'ＩＤＺの取得
             Next nRet

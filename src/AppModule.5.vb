@@ -24,7 +24,7 @@ Partial Module AppModule
         Dim v As Boolean = Ini.ImportFuzzyEnabled
         Dim w As Int32 = Local.ImportHeaderIndex
 
-        Dim x As String = AboutWindow.TxtIpf1.Text.TrimEnd
+        Dim x As String = ListWindow.TxtIpf1.Text.TrimEnd
 
         ' Trailing spaces are trimmed, so a search text of only spaces counts as empty.
         If x = "" Then
@@ -40,7 +40,7 @@ Partial Module AppModule
         ' column (o + 1) for aXss_SelFoc.
         o = 1 + w - 1 			'表項目行数
 
-        With AboutWindow.ResultSpread.ActiveSheet
+        With ListWindow.ResultSpread.ActiveSheet
             u = .RowCount			'現在の行数
             t = .ActiveRowIndex + 1			'現在の行
             s = t			'スタートの行
@@ -56,7 +56,7 @@ Partial Module AppModule
                 ' row 1, so the current row is tested last. With 5 rows and row 3 active, the
                 ' order is 4, 5, 1, 2, 3.
                 If 0 < AppHelpers.n_Instr(.GetValue(s - 1, o), x, v, 1) Then
-                    SpreadHelper.aXss_SelFoc(AboutWindow.ResultSpread, o + 1, s)
+                    SpreadHelper.aXss_SelFoc(ListWindow.ResultSpread, o + 1, s)
                     e = True
                     Exit Do
                 End If
@@ -132,7 +132,7 @@ Partial Module AppModule
 
         End If
 
-		With AboutWindow
+		With ListWindow
 
 			'一発検索の 検索
 			AppHelpers.q0Dmy = GetHeaderInfo(Local.ImportHeaderIndex, s, e, 0, False)		'ヘッダー情報取得
@@ -193,7 +193,7 @@ Partial Module AppModule
 			o = 1
 		End If
 
-        qMal = SpreadHelper.qXss_GetTxt(ToolboxWindow.MainSpread, 2, Headers(o).HeaderMail)
+        qMal = SpreadHelper.qXss_GetTxt(EntryWindow.MainSpread, 2, Headers(o).HeaderMail)
 
         ' An empty address still lets the user open the mailer, with no recipient filled in.
         If qMal = "" Then
@@ -242,7 +242,7 @@ Partial Module AppModule
         End With
 
 
-        With ToolboxWindow
+        With EntryWindow
 
 			' Address columns of 0 or less are not mapped and are skipped. Parts are joined with
 			' single spaces: "A", "B", "C" gives "A B C".
@@ -631,7 +631,7 @@ S0:
         Dim s As Int32 = 0
         Dim t As Int32 = 0
 
-        With AboutWindow.ResultSpread.ActiveSheet
+        With ListWindow.ResultSpread.ActiveSheet
             s = .ActiveRowIndex + 1			'現在の行
             t = .RowCount
         End With
@@ -648,7 +648,7 @@ S0:
         Dim t As Int32 = 0
         Dim u As Int32 = 0
 
-        With AboutWindow.ResultSpread.ActiveSheet
+        With ListWindow.ResultSpread.ActiveSheet
             t = .ActiveColumnIndex + 1 		  	'現在の列を記録
             u = .ActiveRowIndex + 1		  	'現在の行を記録
             s = .RowCount
@@ -694,7 +694,7 @@ S0:
         If ConfirmSaveChanges() Then			'更新確認
 
             'フォーカス設定
-            SpreadHelper.aXss_SelFoc(AboutWindow.ResultSpread, t, o)
+            SpreadHelper.aXss_SelFoc(ListWindow.ResultSpread, t, o)
 
             Call aZzc_NavDsp()		'ナビゲーション表示
 
@@ -878,7 +878,7 @@ S0:
 
 		End With
 
-		With ToolboxWindow.MainSpread					' プレビュー表示処理
+		With EntryWindow.MainSpread					' プレビュー表示処理
 			.ActiveSheet.PrintInfo = o
 			.PrintSheet(.ActiveSheet)
 		End With
@@ -903,7 +903,7 @@ S0:
 
 		End With
 
-		With HelpWindow.XssAah1					' プレビュー表示処理
+		With HistoryWindow.XssAah1					' プレビュー表示処理
 			.ActiveSheet.PrintInfo = o
 			.PrintSheet(.ActiveSheet)
 		End With
@@ -915,7 +915,7 @@ S0:
 		Dim nKenNum As Int32 = 0
 		Dim oPvi As New FarPoint.Win.Spread.PrintInfo			' PrintInfoオブジェクトを作成
 
-		nKenNum = AboutWindow.ResultSpread.ActiveSheet.RowCount
+		nKenNum = ListWindow.ResultSpread.ActiveSheet.RowCount
 
 		With oPvi									' 印刷設定
 			.Preview = True										' プレビューを表示
@@ -942,7 +942,7 @@ S0:
 
 		End With
 
-		With AboutWindow.ResultSpread  					' プレビュー表示処理
+		With ListWindow.ResultSpread  					' プレビュー表示処理
 			.ActiveSheet.PrintInfo = oPvi
 			.PrintSheet(.ActiveSheet)
 		End With

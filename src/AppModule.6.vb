@@ -208,7 +208,7 @@ Partial Friend Module AppModule
 
         ResetScheduleState()
 
-        With FormLauncher.AboutWindow
+        With FormLauncher.ListWindow
             '操作ラベル初期化
             With .FilterStatusLabel
                 .Text = "条件検索実行中"
@@ -280,7 +280,7 @@ Partial Friend Module AppModule
         If AccessRowExporter.ProcessDataFile("tln", nTlnNbr, n0DmyA, 0, "") = True Then
 
             '念のため、データ区別用の初期化された行タグ選択のクリア（今回の一覧選択行もタグが外される）
-            If LoadGroupFiles(FormLauncher.AboutWindow.ResultSpread.ActiveSheet.ActiveRowIndex + 1, 0, 0) = False Then
+            If LoadGroupFiles(FormLauncher.ListWindow.ResultSpread.ActiveSheet.ActiveRowIndex + 1, 0, 0) = False Then
                 AppSettings.FlowState = "abt"
                 FormLauncher.MainWindow.Close()
             End If
@@ -432,7 +432,7 @@ sub_Exit:
         Dim qVal_View As String = ""
         '----------------------------------------
         'キー取得
-        With FormLauncher.ToolboxWindow
+        With FormLauncher.EntryWindow
             ' Both converters read and write row 2 of MainSpread only, in the columns set up for
             ' zip and address.
             qKey = SpreadHelper.qXss_GetTxt(.MainSpread, 2, nHedZ)
@@ -444,7 +444,7 @@ sub_Exit:
             q0Ttl = "■ 郵便番号住所変換機能 ■"
             n0Dmy = MessageDialog.n_MsgBox(3, q0Msg, q0Ttl, 10, True)
             '----------------------------------------
-            With FormLauncher.ToolboxWindow
+            With FormLauncher.EntryWindow
                 ' On empty input the cursor is moved to the empty cell so the user can type the
                 ' value.
                 Call SpreadHelper.aXss_CelMve(.MainSpread, 2, nHedZ, True, False, False)
@@ -482,7 +482,7 @@ sub_Exit:
                 n0Dmy = MessageDialog.n_MsgBox(3, q0Msg, q0Ttl, 10, True)
                 Exit Sub
             Case 1
-                With FormLauncher.ToolboxWindow
+                With FormLauncher.EntryWindow
                     Call SpreadHelper.aXss_SetTxt(.MainSpread, 2, nHedA, qVal_List(1))
                 End With
             Case Else
@@ -500,7 +500,7 @@ sub_Exit:
                     FormLauncher.ShowFormByKey("sel1")
                     If .Enabled = False Then Exit Sub
                     '郵便番号住所変換
-                    With FormLauncher.ToolboxWindow
+                    With FormLauncher.EntryWindow
                         Call SpreadHelper.aXss_SetTxt(.MainSpread, 2, nHedA, Selection.SelectedText)
                     End With
                 End With
@@ -520,7 +520,7 @@ sub_Exit:
         Dim qVal_View As String = ""
 
         'キー取得
-        With FormLauncher.ToolboxWindow
+        With FormLauncher.EntryWindow
             qKey = SpreadHelper.qXss_GetTxt(.MainSpread, 2, nHedA)
         End With
         qVal_View = qKey
@@ -529,7 +529,7 @@ sub_Exit:
             q0Msg = "住所データがありません。"
             q0Ttl = "■ 郵便番号住所変換機能 ■"
             n0Dmy = MessageDialog.n_MsgBox(3, q0Msg, q0Ttl, 10, True)
-            With FormLauncher.ToolboxWindow
+            With FormLauncher.EntryWindow
                 Call SpreadHelper.aXss_CelMve(.MainSpread, 2, nHedA, True, False, False)
             End With
             Exit Sub
@@ -558,7 +558,7 @@ sub_Exit:
                 n0Dmy = MessageDialog.n_MsgBox(3, q0Msg, q0Ttl, 10, True)
                 Exit Sub
             Case 1
-                With FormLauncher.ToolboxWindow
+                With FormLauncher.EntryWindow
                     ' The hit passes through q_StrLft with 8 before it is written into the zip
                     ' column; the selection case below does the same.
                     Call SpreadHelper.aXss_SetTxt(.MainSpread, 2, nHedZ, q_StrLft(qVal_List(1), 8, 0))
@@ -579,7 +579,7 @@ sub_Exit:
                     If .Enabled = False Then Exit Sub
                     '----------------------------------------------------------------
                     '郵便番号住所変換
-                    With FormLauncher.ToolboxWindow
+                    With FormLauncher.EntryWindow
                         Call SpreadHelper.aXss_SetTxt(.MainSpread, 2, nHedZ, q_StrLft(Selection.SelectedText, 8, 0))
                     End With
                 End With
@@ -649,7 +649,7 @@ sub_Exit:
             ' The current group is counted from the rows on screen; any other group is counted
             ' from its data file.
             Case Account.nGrpNow
-                nAasRow = FormLauncher.AboutWindow.ResultSpread.ActiveSheet.RowCount
+                nAasRow = FormLauncher.ListWindow.ResultSpread.ActiveSheet.RowCount
             Case Else
                 If AccessRowExporter.ProcessDataFile("aas", nGrp, n0DmyA, nAasRow, "") = False Then GoTo sub_Exit
         End Select

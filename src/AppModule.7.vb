@@ -76,7 +76,7 @@ Public Function bZzc_FilNew() As Boolean
 Dim bRet As Boolean : bRet = False
 
 '<<< グループ内のデータ件数チェック >>>
-    If FormLauncher.AboutWindow.ResultSpread.ActiveSheet.RowCount >= o1Max.nAasRowS Then
+    If FormLauncher.ListWindow.ResultSpread.ActiveSheet.RowCount >= o1Max.nAasRowS Then
         q0Msg = "1グループ保存数（" _
                 & Format(o1Max.nAasRowS, "###,###,##0") _
                 & "）をこえるため、これ以上新規作成できません。"
@@ -113,7 +113,7 @@ Dim qErr As String : qErr = ""
 '<<< メッセージ :表示 >>>
     aZzc_Msg(True, "　しばらくお待ちください・・・")
 
-    Dim zFrmAas1 As ItemLookupForm = FormLauncher.AboutWindow
+    Dim zFrmAas1 As ItemLookupForm = FormLauncher.ListWindow
     '<< 一覧＿列幅設定 >>
     aXss_ColWidFil(zFrmAas1.ResultSpread, 2, 85, AccessRowExporter.Local.ClipGroupWidth)
 ' Loops until the list has rows: an active filter with no matches is cleared and the load
@@ -150,7 +150,7 @@ LPreLod:
             nRowNow = nZzc_RowIdz(FormLauncher.MainWindow.StatusIdLabel.Text)
             ' An ID that is not found gives 0, so the active row (0-based index + 1) is used
             ' instead.
-            If nRowNow = 0 Then nRowNow = FormLauncher.AboutWindow.ResultSpread.ActiveSheet.ActiveRowIndex + 1
+            If nRowNow = 0 Then nRowNow = FormLauncher.ListWindow.ResultSpread.ActiveSheet.ActiveRowIndex + 1
     End Select
     aXss_SelFoc(zFrmAas1.ResultSpread, 2, nRowNow)
 '<< ナビゲーションボタンの再表示 >>
@@ -224,11 +224,11 @@ Dim qClp As String : qClp = ""
 '<<< 顧客ファイルデータ読込 >>>
     If Not AccessRowExporter.LoadData("aax") Then GoTo LExit
 '<<< データ設定 >>>
-    With FormLauncher.AboutWindow.ResultSpread.ActiveSheet
+    With FormLauncher.ListWindow.ResultSpread.ActiveSheet
         nNow = .ActiveRowIndex + 1
         '<<データ読込>>
-        qClp = qXss_GetClp(FormLauncher.AboutWindow.ResultSpread, 2, nNow, 37, nNow, False)
-        aXss_SetClp(FormLauncher.HelpWindow.XssTop1, 1, 1, 36, 1, qClp, False, True)
+        qClp = qXss_GetClp(FormLauncher.ListWindow.ResultSpread, 2, nNow, 37, nNow, False)
+        aXss_SetClp(FormLauncher.HistoryWindow.XssTop1, 1, 1, 36, 1, qClp, False, True)
         '<< 列幅設定 >>
         For nCol = 1 To 36
             ' Source index nCol is one column to the right of target index nCol - 1, matching the
@@ -236,12 +236,12 @@ Dim qClp As String : qClp = ""
             ' (index 0).
             If .Columns(1 + nCol - 1).Visible Then
                 Dim nW As Integer : nW = .Columns(1 + nCol - 1).Width
-                With FormLauncher.HelpWindow.XssTop1.ActiveSheet.Columns(nCol - 1)
+                With FormLauncher.HistoryWindow.XssTop1.ActiveSheet.Columns(nCol - 1)
                     .Width = nW
                     .Visible = True
                 End With
             Else
-                FormLauncher.HelpWindow.XssTop1.ActiveSheet.Columns(nCol - 1).Visible = False
+                FormLauncher.HistoryWindow.XssTop1.ActiveSheet.Columns(nCol - 1).Visible = False
             End If
         Next
     End With
@@ -308,7 +308,7 @@ Dim o0ExcT As ExcStr
         End If
 '<<< グループ選択されました >>>
     '<< 排他対応＿時１ >>
-        b0Dmy = b_GrpSve(Account.EvrFolder & "kob6x.grp", Account.nGrpNow, FormLauncher.AboutWindow.ResultSpread.ActiveSheet.RowCount, 0, "")
+        b0Dmy = b_GrpSve(Account.EvrFolder & "kob6x.grp", Account.nGrpNow, FormLauncher.ListWindow.ResultSpread.ActiveSheet.RowCount, 0, "")
         o0ExcT = Nothing
         If FeatureFlags.Exclude Then  '(時１)
             ' The selected group is locked before Account.nGrpNow changes, so a refused lock
@@ -390,7 +390,7 @@ Dim qSklSel As String : qSklSel = ""
             ) Then GoTo LExit
         End With
         '<<グループ情報アップロード>>
-        b0Dmy = UploadGroupFile(Account.nGrpNow, FormLauncher.AboutWindow.ResultSpread.ActiveSheet.RowCount, nErr, qErr)
+        b0Dmy = UploadGroupFile(Account.nGrpNow, FormLauncher.ListWindow.ResultSpread.ActiveSheet.RowCount, nErr, qErr)
         '<< 排他ファイルからサービスレコード消去 >>
         With Account
             Select Case (nSky_Use(1, nGrpSel, 0,
@@ -420,7 +420,7 @@ Dim qSklSel As String : qSklSel = ""
         ' passed because this path uses nSky_Use instead of n_Exc.
         Account.nGrpNow = nGrpSel     '暫定的に 選択グループを現在のグループ№にする
 '<<< データ読込・表示 >>>
-        With FormLauncher.AboutWindow
+        With FormLauncher.ListWindow
         '<< 列幅設定 >>
             aXss_ColWidFil(.ResultSpread, 2, 85, AccessRowExporter.Local.ClipGroupWidth)
         '<< 一覧 >>
@@ -704,7 +704,7 @@ Public Function nZzc_AahExiRowS() As Integer
 Dim nRow As Integer = 0
 Dim i As Integer = 0
 
-    With FormLauncher.HelpWindow.XssAah1.ActiveSheet
+    With FormLauncher.HistoryWindow.XssAah1.ActiveSheet
         ' Scans from the bottom and returns the 1-based number of the last row with any
         ' non-default cell, or 0. A row whose check throws is skipped as empty.
         For i = .RowCount To 1 Step -1
@@ -735,7 +735,7 @@ Public Function nZzc_AasIdzRow(ByVal qIdz As String) As Integer
 Dim nRet As Integer = 0
 Dim i As Integer = 0
 
-    With FormLauncher.AboutWindow.ResultSpread.ActiveSheet
+    With FormLauncher.ListWindow.ResultSpread.ActiveSheet
         For i = 1 To .RowCount
             ' Checks column index 84 and returns the first matching 1-based row, or 0 when no row
             ' matches.

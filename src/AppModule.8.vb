@@ -426,7 +426,7 @@ Partial Module AppModule
         ReDim qClp1(0)
 
         'シートオブジェクトの取得
-        ctlSheetView = HelpWindow.XssAah1.ActiveSheet
+        ctlSheetView = HistoryWindow.XssAah1.ActiveSheet
 
         '項目名出力
         If (AccessRowExporter.Local.bAddHed = True) Then
@@ -570,7 +570,7 @@ Partial Module AppModule
         nRowE = nZzc_AahExiRowS()
 
         'シートオブジェクトの取得
-        ctlSprFoc = HelpWindow.XssAah1
+        ctlSprFoc = HistoryWindow.XssAah1
 
         With ctlSprFoc
             'データセットスタート
@@ -639,7 +639,7 @@ Partial Module AppModule
         qClp = ""
 
         'シートオブジェクトの取得
-        ctlSheetView = AboutWindow.ResultSpread.ActiveSheet
+        ctlSheetView = ListWindow.ResultSpread.ActiveSheet
 
         '項目名出力
         If (AccessRowExporter.Local.bAddHed = True) Then
@@ -819,7 +819,7 @@ Partial Module AppModule
             Return nRet
         End If
 
-        With AboutWindow.ResultSpread.ActiveSheet
+        With ListWindow.ResultSpread.ActiveSheet
             '
             For nRow = 0 To .RowCount - 1
                 '同じidz文字列があった場合

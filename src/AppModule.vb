@@ -58,7 +58,7 @@ Partial Module AppModule
         ' Any answer other than 1 cancels.
         If MessageDialog.n_MsgBox(2, q0Msg, q0Ttl, 30, True) <> 1 Then GoTo aZzc_AabImgCls_Exit
 
-        With FormLauncher.AboutWindow
+        With FormLauncher.ListWindow
             ' The record number comes from column 85 of the active result row. The row index is
             ' 0-based, so 1 is added.
             qAahNum = qXss_Idz(.ResultSpread, 85, .ResultSpread.ActiveSheet.ActiveRowIndex + 1)
@@ -68,7 +68,7 @@ Partial Module AppModule
         qImgPath = Account.qFolImg & qAahNum & "_00" & ".png"
         If b_FilDel(qImgPath, nAppNum, qAppMsg) = True Then
             ' The preview cell is cleared only when the file was deleted.
-            FormLauncher.ToolboxWindow.ActionSpread.ActiveSheet.SetValue(0, 0, Nothing)
+            FormLauncher.EntryWindow.ActionSpread.ActiveSheet.SetValue(0, 0, Nothing)
         Else
             q0Msg = "ファイルエラーです。" & vbNewLine & vbNewLine & _
                     "　＜ご不便をおかけして申し訳ございません＞" & vbNewLine & vbNewLine & _
@@ -93,7 +93,7 @@ aZzc_AabImgCls_Exit:
         qAahNum = ""
         qImgPath = ""
 
-        With FormLauncher.AboutWindow
+        With FormLauncher.ListWindow
             qAahNum = qXss_Idz(.ResultSpread, 85, .ResultSpread.ActiveSheet.ActiveRowIndex + 1)
         End With
 
@@ -151,7 +151,7 @@ aZzc_AabImgCls_Exit:
 
         If b_DiaFilOpn(21, qFolDio, "", qFilOld, False, "") = False Then GoTo aZzc_AabImgSet_Exit
 
-        With FormLauncher.AboutWindow
+        With FormLauncher.ListWindow
             qAahNum = qXss_Idz(.ResultSpread, 85, .ResultSpread.ActiveSheet.ActiveRowIndex + 1)
         End With
 
@@ -167,7 +167,7 @@ aZzc_AabImgSet_Fol:
                 GoTo aZzc_AabImgSet_Fol
             End If
         Else
-            With FormLauncher.ToolboxWindow
+            With FormLauncher.EntryWindow
                 ' The preview is set from the temporary file before the copy, so it shows the new
                 ' image even if the copy below fails.
                 aXss_SetImgFil(.ActionSpread, 1, 1, qImgNew, 2)
@@ -208,7 +208,7 @@ aZzc_AabImgSet_Exit:
         ' command below.
         nCla = o0GrpA(Account.nGrpNow).nCla : If nCla = 0 Then nCla = 1
 
-        With FormLauncher.HelpWindow.XssAah1.ActiveSheet
+        With FormLauncher.HistoryWindow.XssAah1.ActiveSheet
             For nRow = 1 To .RowCount
                 Try
                     bChk = .GetValue(nRow - 1, 0)
@@ -224,7 +224,7 @@ aZzc_AabImgSet_Exit:
             ' "…（計：3）".
             qHedVal = AccessRowExporter.Headers(nCla).SummaryFlagText & vbNewLine & "（計：" & nRetChkS.ToString & "）"
         End With
-        With FormLauncher.HelpWindow
+        With FormLauncher.HistoryWindow
             aXss_SetHedCol(.XssAah1, 1, qHedVal)
         End With
 
@@ -246,7 +246,7 @@ aZzc_AabImgSet_Exit:
         bChk = False
         nDteMax = New Date
 
-        With FormLauncher.HelpWindow.XssAah1.ActiveSheet
+        With FormLauncher.HistoryWindow.XssAah1.ActiveSheet
             nRetRowS = nZzc_AahExiRowS()
             ' 履歴チェック数
             For nRow = .RowCount To 1 Step -1
@@ -291,7 +291,7 @@ aZzc_AabImgSet_Exit:
 
         nRow = 0
 
-        With FormLauncher.HelpWindow
+        With FormLauncher.HistoryWindow
             nRow = .XssAah1.ActiveSheet.ActiveRowIndex + 1
 
             o1Row.nClpRowS = 1
@@ -316,14 +316,14 @@ aZzc_AabImgSet_Exit:
         nCla = 0 : nRow = 0 : nCol = 0
 
         nCla = o0GrpA(Account.nGrpNow).nCla : If nCla = 0 Then nCla = 1
-        aXss_CelNow(FormLauncher.HelpWindow.XssAah1, nCol, nRow)
+        aXss_CelNow(FormLauncher.HistoryWindow.XssAah1, nCol, nRow)
 
         q0Msg = "現在の履歴行（" & nRow.ToString & "行目）を切り取り、行クリップボードにコピーします。" & vbNewLine & vbNewLine & _
                 "行切り取りを実行してよろしいですか？"
         q0Ttl = "■ 行切り取り ■"
         If MessageDialog.n_MsgBox(2, q0Msg, q0Ttl, 30, True) <> 1 Then GoTo aZzc_AahRowCut_Exit
 
-        With FormLauncher.HelpWindow
+        With FormLauncher.HistoryWindow
             .XssAah1.SuspendLayout()
 
             aXss_CelMve(.XssAah1, 8, nRow, False, False, False)
@@ -361,14 +361,14 @@ aZzc_AahRowCut_Exit:
         nCla = 0 : nRow = 0 : nCol = 0
 
         nCla = o0GrpA(Account.nGrpNow).nCla : If nCla = 0 Then nCla = 1
-        aXss_CelNow(FormLauncher.HelpWindow.XssAah1, nCol, nRow)
+        aXss_CelNow(FormLauncher.HistoryWindow.XssAah1, nCol, nRow)
 
         q0Msg = "現在の履歴行（" & nRow.ToString & "行目）を削除します。" & vbNewLine & vbNewLine & _
                 "行削除を実行してよろしいですか？"
         q0Ttl = "■ 行削除 ■"
         If MessageDialog.n_MsgBox(2, q0Msg, q0Ttl, 30, True) <> 1 Then GoTo aZzc_AahRowDel_Exit
 
-        With FormLauncher.HelpWindow
+        With FormLauncher.HistoryWindow
             .XssAah1.SuspendLayout()
 
             ' Before the row edit, the cursor is placed on column 8 of the same row; afterwards it
@@ -408,7 +408,7 @@ aZzc_AahRowDel_Exit:
             If MessageDialog.n_MsgBox(2, q0Msg, q0Ttl, 30, True) <> 1 Then GoTo aZzc_AahRowIns_Exit
         End If
 
-        With FormLauncher.HelpWindow
+        With FormLauncher.HistoryWindow
             .XssAah1.SuspendLayout()
 
             aXss_CelNow(.XssAah1, nCol, nRow)
@@ -445,11 +445,11 @@ aZzc_AahRowIns_Exit:
         ' Moves to the row after the in-use count returned by nZzc_AahExiRowS, or to the last row
         ' when the history is full.
         If nExi < o1Max.nAahRowS Then
-            With FormLauncher.HelpWindow
+            With FormLauncher.HistoryWindow
                 aXss_CelMve(.XssAah1, 1, nExi + 1, True, False, False)
             End With
         Else
-            With FormLauncher.HelpWindow
+            With FormLauncher.HistoryWindow
                 aXss_CelMve(.XssAah1, 1, o1Max.nAahRowS, True, False, False)
             End With
         End If
@@ -467,7 +467,7 @@ aZzc_AahRowIns_Exit:
         nCla = 0 : nCol = 0 : nRow = 0 : nRowM = 0
 
         nCla = o0GrpA(Account.nGrpNow).nCla : If nCla = 0 Then nCla = 1
-        aXss_CelNow(FormLauncher.HelpWindow.XssAah1, nCol, nRow)
+        aXss_CelNow(FormLauncher.HistoryWindow.XssAah1, nCol, nRow)
 
         ' 1 moves up and 2 moves down; any other value returns without touching the grid.
         Select Case nKnd
@@ -493,11 +493,11 @@ aZzc_AahRowIns_Exit:
                 GoTo aZzc_AahRowMve_Exit
         End Select
 
-        With FormLauncher.HelpWindow
+        With FormLauncher.HistoryWindow
             .XssAah1.SuspendLayout()
 
             aXss_CelMve(.XssAah1, 8, nRow, False, False, False)
-            qClp = qXss_GetClp(FormLauncher.HelpWindow.XssAah1, 1, nRow, 7, nRow, False)
+            qClp = qXss_GetClp(FormLauncher.HistoryWindow.XssAah1, 1, nRow, 7, nRow, False)
 
             ' The delete shifts later rows up, so inserting at nRowM still lands the row one step
             ' away. Example: moving row 3 down deletes row 3 (old row 4 becomes row 3), then
@@ -552,7 +552,7 @@ aZzc_AahRowMve_Exit:
             If MessageDialog.n_MsgBox(2, q0Msg, q0Ttl, 30, True) <> 1 Then GoTo aZzc_AahRowPst_Exit
         End If
 
-        With FormLauncher.HelpWindow
+        With FormLauncher.HistoryWindow
             .XssAah1.SuspendLayout()
 
             aXss_CelNow(.XssAah1, nCol, nRow)
@@ -593,7 +593,7 @@ aZzc_AahRowPst_Exit:
         nRow = 0 : nRowS = 0
         Dim dSum As Decimal : dSum = 0
 
-        With FormLauncher.HelpWindow.XssAah1.ActiveSheet
+        With FormLauncher.HistoryWindow.XssAah1.ActiveSheet
             ' Scans from the bottom for the last row whose amount in column 6 is nonzero; the
             ' running total is written only down to that row, and rows below it keep whatever
             ' column 7 already held. Example: amounts 5, 0, 3, blank give totals 5, 5, 8 and row 4

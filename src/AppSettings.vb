@@ -401,7 +401,7 @@ Module AppSettings
             End If
             FormLauncher.ShowFormByKey("aaa1")
             If Not (FlowState = "abt" Or FlowState = "end") Then
-                AppHelpers.b0Dmy = AppHelpers.b_GrpSve(AppModule.Account.EvrFolder & FileGroup, AppModule.Account.nGrpNow, FormLauncher.AboutWindow.ResultSpread.ActiveSheet.RowCount, 0, "")
+                AppHelpers.b0Dmy = AppHelpers.b_GrpSve(AppModule.Account.EvrFolder & FileGroup, AppModule.Account.nGrpNow, FormLauncher.ListWindow.ResultSpread.ActiveSheet.RowCount, 0, "")
                 aZza_RegSet()
                 AppHelpers.b0Dmy = AccessRowExporter.SaveData("lcl", False, Nothing)
                 If bUpx Then AppHelpers.b0Dmy = AppHelpers.b_Upx(4, z1AppId, "", "", "", "", "", "")
@@ -473,7 +473,7 @@ Module AppSettings
                         qMdx = AppModule.GetIndexFileName(AppModule.Account.nGrpNow)
                         With SkyManager.ServerInfos(AppModule.Account.SkyNumber)
                             If SkyManager.UploadFile(True, AppModule.Account.SkyNumber, .qFtpDat & AppModule.Account.SkyAppName & "/", .FtpLogin, .FtpPassword, qMdb, AppModule.Account.SkeletonFolder, AppModule.Account.SkeletonFolder & qMdb, 2, AppModule.Account.SkeletonFolder & qMdx, 0, "") Then
-                                If AppModule.UploadGroupFile(AppModule.Account.nGrpNow, FormLauncher.AboutWindow.ResultSpread.ActiveSheet.RowCount, 0, "") Then
+                                If AppModule.UploadGroupFile(AppModule.Account.nGrpNow, FormLauncher.ListWindow.ResultSpread.ActiveSheet.RowCount, 0, "") Then
                                     AppHelpers.b0Dmy = AppModule.bZzc_EndFilDel(0, "")
                                 End If
                             End If

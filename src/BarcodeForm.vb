@@ -220,24 +220,24 @@ Public Class BarcodeForm
             ' on with whatever was already set.
             Try
 
-                aXss_SetTxt(BarcodeSpread, 1, 1, qXss_GetTxt(ToolboxWindow.MainSpread, 2, i_HedBcd))
+                aXss_SetTxt(BarcodeSpread, 1, 1, qXss_GetTxt(EntryWindow.MainSpread, 2, i_HedBcd))
 
-                w_SetHno = qXss_GetTxt(ToolboxWindow.MainSpread, 2, Headers(i_SokCla).HeaderZip1)
+                w_SetHno = qXss_GetTxt(EntryWindow.MainSpread, 2, Headers(i_SokCla).HeaderZip1)
 
                 ' The address is only gathered when the postcode is not empty, but q_PostBcd is
                 ' still called either way.
                 If w_SetHno <> "" Then
 
                     If Headers(i_SokCla).HeaderAddress1 <> 0 Then
-                        w_Adr = qXss_GetTxt(ToolboxWindow.MainSpread, 2, Headers(i_SokCla).HeaderAddress1)
+                        w_Adr = qXss_GetTxt(EntryWindow.MainSpread, 2, Headers(i_SokCla).HeaderAddress1)
                     End If
 
                     If Headers(i_SokCla).HeaderAddress2 <> 0 Then
-                        w_Adr &= " " & qXss_GetTxt(ToolboxWindow.MainSpread, 2, Headers(i_SokCla).HeaderAddress2)
+                        w_Adr &= " " & qXss_GetTxt(EntryWindow.MainSpread, 2, Headers(i_SokCla).HeaderAddress2)
                     End If
 
                     If Headers(i_SokCla).HeaderAddress3 <> 0 Then
-                        w_Adr &= " " & qXss_GetTxt(ToolboxWindow.MainSpread, 2, Headers(i_SokCla).HeaderAddress3)
+                        w_Adr &= " " & qXss_GetTxt(EntryWindow.MainSpread, 2, Headers(i_SokCla).HeaderAddress3)
                     End If
                 End If
 

@@ -139,7 +139,7 @@ Public Class ChangeForm
         Next
         b2Chg = False
 
-        If LoadGroupFiles(AboutWindow.ResultSpread.ActiveSheet.ActiveRowIndex + 1, 0, 0) = False Then
+        If LoadGroupFiles(ListWindow.ResultSpread.ActiveSheet.ActiveRowIndex + 1, 0, 0) = False Then
             FlowState = "abt"
             MainWindow.Close()
         End If
@@ -180,7 +180,7 @@ Public Class ChangeForm
         Dim nIdx As Integer = 0
         Dim bFixCol() As Boolean = New Boolean(0) {}
         Dim nColWid() As Integer = New Integer(0) {}
-        Dim oAas As FarPoint.Win.Spread.SheetView = AboutWindow.ResultSpread.ActiveSheet
+        Dim oAas As FarPoint.Win.Spread.SheetView = ListWindow.ResultSpread.ActiveSheet
 
         nCla = o0GrpA(Account.nGrpNow).nCla
         If nCla = 0 Then nCla = 1

@@ -66,7 +66,7 @@ Public Class ExportForm
         Dim qNum As String = qXss_GetClp(ExpandGrid, AppSettings.z1ColXpdNum, 1, AppSettings.z1ColXpdNum, nRowS, False)
         Dim qChk As String = qXss_GetClp(ExpandGrid, AppSettings.z1ColXpdChk, 1, AppSettings.z1ColXpdChk, nRowS, False)
 
-        With FormLauncher.ToolboxWindow
+        With FormLauncher.EntryWindow
             If .XpdRowS.Text <> nRowS.ToString OrElse .ExtTextBox.Text <> qStr OrElse .ExtDateBox.Text <> qDte _
                     OrElse .ExtNumberBox.Text <> qNum OrElse .ExtCheckBox.Text <> qChk Then
                 .XpdRowS.Text = nRowS.ToString
@@ -111,7 +111,7 @@ Public Class ExportForm
         AppModule.FormatHeaders(11, ExpandGrid)
         aXss_ColWidFil(ExpandGrid, 1, 8, AccessRowExporter.Local.ClipExpandWidth)
 
-        With FormLauncher.ToolboxWindow
+        With FormLauncher.EntryWindow
             aXss_SetClp(ExpandGrid, AppSettings.z1ColXpdStr, 1, AppSettings.z1ColXpdStr, nRowS, .ExtTextBox.Text, False, True)
             aXss_SetClp(ExpandGrid, AppSettings.z1ColXpdDte, 1, AppSettings.z1ColXpdDte, nRowS, .ExtDateBox.Text, False, True)
             aXss_SetClp(ExpandGrid, AppSettings.z1ColXpdNum, 1, AppSettings.z1ColXpdNum, nRowS, .ExtNumberBox.Text, False, True)

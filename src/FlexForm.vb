@@ -128,7 +128,7 @@ Public Class FlexForm
         Dim nCol As Integer = 0
         Dim nRowS As Integer = 0
         Dim qClp As String = ""
-        Dim oAas As FarPoint.Win.Spread.SheetView = AboutWindow.ResultSpread.ActiveSheet
+        Dim oAas As FarPoint.Win.Spread.SheetView = ListWindow.ResultSpread.ActiveSheet
 
         nRowS = oAas.RowCount
         FlexGrid.SuspendLayout()
@@ -143,7 +143,7 @@ Public Class FlexForm
             Next
         End With
         If nRowS > 0 Then
-            qClp = qXss_GetClp(AboutWindow.ResultSpread, 2, 1, z2ColS, nRowS, False)
+            qClp = qXss_GetClp(ListWindow.ResultSpread, 2, 1, z2ColS, nRowS, False)
             aXss_SetClp(FlexGrid, 2, 1, z2ColS, nRowS, qClp, False, True)
             aXss_CelMve(FlexGrid, z2ColChk, oAas.ActiveRowIndex + 1, True, False, False)
         End If

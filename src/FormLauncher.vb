@@ -7,9 +7,9 @@ Module FormLauncher
 	''' is first used. In this module only ShowMainForm disposes them.
 	''' </summary>
 	Public MainWindow As New MainForm
-	Public ToolboxWindow As New PersonInfoForm
-	Public HelpWindow As New DataEntryForm
-	Public AboutWindow As New ItemLookupForm
+	Public EntryWindow As New PersonInfoForm
+	Public HistoryWindow As New DataEntryForm
+	Public ListWindow As New ItemLookupForm
 
     Public Sub ShowFormByKey(ByVal qKnd As String)
 		' A key not listed here falls through: no form is shown and no error is raised.
@@ -64,9 +64,9 @@ Module FormLauncher
 			' The three module-level windows are disposed together with MainWindow. They are never
 			' recreated, so a second "aaa1" would call ShowDialog on a disposed form, which raises
 			' ObjectDisposedException.
-			HelpWindow.Dispose()
-			ToolboxWindow.Dispose()
-			AboutWindow.Dispose()
+			HistoryWindow.Dispose()
+			EntryWindow.Dispose()
+			ListWindow.Dispose()
 			MainWindow.Dispose()
 		End With
 	End Sub

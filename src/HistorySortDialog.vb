@@ -58,7 +58,7 @@ Public Class HistorySortDialog
             ' choosing it leaves the grid order and the recalculation flag untouched.
             If .SortFieldHeader = 9 Then       '「＜指定なし＞」選択時
             Else
-                With FormLauncher.HelpWindow
+                With FormLauncher.HistoryWindow
                     ' The third argument is True only when the order combo index equals 1.
                     SpreadHelper.aXss_Srt(.XssAah1, AccessRowExporter.Local.SortFieldHeader, AccessRowExporter.Local.SortOrderHeader = 1)
                 End With
@@ -99,7 +99,7 @@ Public Class HistorySortDialog
         Dim nCol As Integer = 0
         Dim Buf As String = ""
 
-        With FormLauncher.HelpWindow.XssAah1.ActiveSheet
+        With FormLauncher.HistoryWindow.XssAah1.ActiveSheet
 
             Const nCboVal = 9
             ' Declares indexes 0 to 10; only 1 to 9 are filled here.

@@ -307,7 +307,7 @@ Public Class ImageManagerForm
         Dim sTxtNum As String = q_StrRit((nCol + 100).ToString, 2, 0)
 
         ' 現在の工番をセット
-        sFilNme = qXss_Idz(FormLauncher.AboutWindow.ResultSpread, 85, FormLauncher.AboutWindow.ResultSpread.ActiveSheet.ActiveRowIndex + 1)
+        sFilNme = qXss_Idz(FormLauncher.ListWindow.ResultSpread, 85, FormLauncher.ListWindow.ResultSpread.ActiveSheet.ActiveRowIndex + 1)
 
         sTsvFil = Account.qFolImg & sFilNme & "_" & sTxtNum & ".png"
 
@@ -322,7 +322,7 @@ Public Class ImageManagerForm
         Dim sTsvFil As String = ""
 
         ' 現在の工番をセット
-        sFilNme = qXss_Idz(FormLauncher.AboutWindow.ResultSpread, 85, FormLauncher.AboutWindow.ResultSpread.ActiveSheet.ActiveRowIndex + 1)
+        sFilNme = qXss_Idz(FormLauncher.ListWindow.ResultSpread, 85, FormLauncher.ListWindow.ResultSpread.ActiveSheet.ActiveRowIndex + 1)
 
         sTsvFil = Account.qFolImg & sFilNme & "_i.tsv"
 

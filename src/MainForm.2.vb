@@ -24,14 +24,14 @@ Partial Class MainForm
                 If LoadHeaderSheet(False) = False Then
                     '点検ファイルが、存在しません
                     qKnd = "aas"
-                    AboutWindow.ResultSpread.Focus()
+                    ListWindow.ResultSpread.Focus()
                     Exit Select
                 End If
             Case Else
                 Try
                     ' In rows 1 to 12, a cursor in column 8 is moved to column 1 before reloading.
                     ' Any error here is ignored so that the reload still runs.
-                    With ToolboxWindow.MainSpread.ActiveSheet
+                    With EntryWindow.MainSpread.ActiveSheet
                         If .ActiveColumnIndex + 1 = 8 Then
                             Dim nRow As Integer = .ActiveRowIndex + 1
                             If nRow >= 1 AndAlso nRow <= 12 Then
@@ -56,7 +56,7 @@ Partial Class MainForm
                     If nRow > 0 Then
                         '選択中一覧の該当データにカーソルを移動させる
                         '（psn->evr->skyだから、選択中一覧に同じ id_zen があるかない場合がある）
-                        With AboutWindow
+                        With ListWindow
                             aXss_SelFoc(.ResultSpread, 2, nRow)
                         End With
                     End If
@@ -158,49 +158,49 @@ Partial Class MainForm
             Case "aas"
                 '一覧選択
                 Me.Text = Account.qAppNme & " －「一覧選択」"
-                If ToolboxWindow.Visible = True Then
-                    ToolboxWindow.Visible = False
+                If EntryWindow.Visible = True Then
+                    EntryWindow.Visible = False
                     AuxButtonTwo.Enabled = True
                     AuxLabelTwo.BackColor = fcBlus
                 End If
-                If HelpWindow.Visible = True Then
-                    HelpWindow.Visible = False
+                If HistoryWindow.Visible = True Then
+                    HistoryWindow.Visible = False
                     AuxButtonOne.Enabled = True
                     AuxLabelOne.BackColor = fcBlus
                 End If
-                AboutWindow.Visible = True
+                ListWindow.Visible = True
                 BtnAas1.Enabled = False
                 AuxLabelThree.BackColor = fcLims
             Case "aab"
                 '基本入力
                 Me.Text = Account.qAppNme & " －「基本入力」"
-                If AboutWindow.Visible = True Then
-                    AboutWindow.Visible = False
+                If ListWindow.Visible = True Then
+                    ListWindow.Visible = False
                     BtnAas1.Enabled = True
                     AuxLabelThree.BackColor = fcBlus
                 End If
-                If HelpWindow.Visible = True Then
-                    HelpWindow.Visible = False
+                If HistoryWindow.Visible = True Then
+                    HistoryWindow.Visible = False
                     AuxButtonOne.Enabled = True
                     AuxLabelOne.BackColor = fcBlus
                 End If
-                ToolboxWindow.Visible = True
+                EntryWindow.Visible = True
                 AuxButtonTwo.Enabled = False
                 AuxLabelTwo.BackColor = fcLims
             Case "aah"
                 '履歴入力
                 Me.Text = Account.qAppNme & " －「履歴入力」"
-                If AboutWindow.Visible = True Then
-                    AboutWindow.Visible = False
+                If ListWindow.Visible = True Then
+                    ListWindow.Visible = False
                     BtnAas1.Enabled = True
                     AuxLabelThree.BackColor = fcBlus
                 End If
-                If ToolboxWindow.Visible = True Then
-                    ToolboxWindow.Visible = False
+                If EntryWindow.Visible = True Then
+                    EntryWindow.Visible = False
                     AuxButtonTwo.Enabled = True
                     AuxLabelTwo.BackColor = fcBlus
                 End If
-                HelpWindow.Visible = True
+                HistoryWindow.Visible = True
                 AuxButtonOne.Enabled = False
                 AuxLabelOne.BackColor = fcLims
         End Select
@@ -235,17 +235,17 @@ Partial Class MainForm
     ''' time.
     ''' </summary>
     Private Sub ArrangeChildForms()
-        With AboutWindow
+        With ListWindow
             .MdiParent = Me
             .Visible = False
             .Dock = DockStyle.Fill
         End With
-        With ToolboxWindow
+        With EntryWindow
             .MdiParent = Me
             .Visible = False
             .Dock = DockStyle.Fill
         End With
-        With HelpWindow
+        With HistoryWindow
             .MdiParent = Me
             .Visible = False
             .Dock = DockStyle.Fill
@@ -404,7 +404,7 @@ Partial Class MainForm
             Else
                 ResetSearchState()
                 ResetScheduleState()
-                With AboutWindow
+                With ListWindow
                     With .FilterStatusLabel
                         .Text = "未実行"
                         .BackColor = Color.Transparent
@@ -439,7 +439,7 @@ Partial Class MainForm
         With CurrentRange
             .FlowKind = nKndFlw
             ' The start page is one-based. For example, an active row index of 4 gives page 5.
-            .StartPage = AboutWindow.ResultSpread.ActiveSheet.ActiveRowIndex + 1
+            .StartPage = ListWindow.ResultSpread.ActiveSheet.ActiveRowIndex + 1
             ShowFormByKey("pra1")
         End With
     End Sub
@@ -563,7 +563,7 @@ Partial Class MainForm
                     ' afterwards.
                     ResetSearchState()
                     ResetScheduleState()
-                    With AboutWindow
+                    With ListWindow
                         With .FilterStatusLabel
                             .Text = "事前お知らせ実行中"
                             .BackColor = Color.LightGreen

@@ -11,7 +11,7 @@ Partial Public Class MainForm
         '　　引数："aas" "aab" "aah" そのものか "" :「開始処理（新規／既存）」に合わせて変更
         Dim uTD_Cpn As String = ""
         
-        With FormLauncher.AboutWindow.ResultSpread
+        With FormLauncher.ListWindow.ResultSpread
             
             ' An empty sheet stops every mode change here, "aas" included. RefreshModeView is
             ' never reached with zero rows, and the user sees this message instead.
@@ -202,8 +202,8 @@ Partial Public Class MainForm
 		Dim uFlg As Boolean = True
 		
 		' Both windows are made visible before the first RefreshModeView("aas") call.
-		FormLauncher.ToolboxWindow.Visible = True 'この 2 つ $001
-		FormLauncher.HelpWindow.Visible = True
+		FormLauncher.EntryWindow.Visible = True 'この 2 つ $001
+		FormLauncher.HistoryWindow.Visible = True
 		
 		Call RefreshModeView("aas")
 		
@@ -240,7 +240,7 @@ Partial Public Class MainForm
 		End With
 		
 		' The sheet is emptied before LoadGroupFiles, so the load starts from zero rows.
-		FormLauncher.AboutWindow.ResultSpread.ActiveSheet.RowCount = 0 'この 2 つは何故かここでない $001
+		FormLauncher.ListWindow.ResultSpread.ActiveSheet.RowCount = 0 'この 2 つは何故かここでない $001
 		uFlg = AppModule.LoadGroupFiles(-1, 0, AppModule.Account.nGrpNow)
 		' On a failed load the flow state is set to "abt" before Close. Close still passes through
 		' aaa1_FormClosing, which can cancel it when the save check returns False.
@@ -439,7 +439,7 @@ Partial Public Class MainForm
         '住所ヨミ入力(ひらがな)
         Me.MainRibbon.Focus()
 
-        FormLauncher.ToolboxWindow.MainSpread.Focus()
+        FormLauncher.EntryWindow.MainSpread.Focus()
         ' The second argument picks the reading, 1 for hiragana and 2 for kana, as the handler
         ' comments say. Ctrl+F6 and Shift+F6 make the (1, 1) and (1, 2) calls.
         Call AppModule.aZzc_ZipAdr(1, 1)
@@ -449,7 +449,7 @@ Partial Public Class MainForm
         '住所ヨミ入力(カナ)
         Me.MainRibbon.Focus()
 
-        FormLauncher.ToolboxWindow.MainSpread.Focus()
+        FormLauncher.EntryWindow.MainSpread.Focus()
         Call AppModule.aZzc_ZipAdr(1, 2)
     End Sub
 
@@ -457,7 +457,7 @@ Partial Public Class MainForm
         '住所ヨミ入力(ひらがな)
         Me.MainRibbon.Focus()
 
-        FormLauncher.ToolboxWindow.MainSpread.Focus()
+        FormLauncher.EntryWindow.MainSpread.Focus()
         Call AppModule.aZzc_ZipAdr(2, 1)
     End Sub
 
@@ -465,7 +465,7 @@ Partial Public Class MainForm
         '住所ヨミ入力(カナ)
         Me.MainRibbon.Focus()
 
-        FormLauncher.ToolboxWindow.MainSpread.Focus()
+        FormLauncher.EntryWindow.MainSpread.Focus()
         Call AppModule.aZzc_ZipAdr(2, 2)
     End Sub
     '_____

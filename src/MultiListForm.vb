@@ -63,7 +63,7 @@ Public Class MultiListForm
         Dim nCla As Integer = o0GrpA(Account.nGrpNow).nCla
         If nCla = 0 Then nCla = 1
 
-        ToTextBox.Text = qXss_GetTxt(FormLauncher.ToolboxWindow.MainSpread, 2, Headers(nCla).HeaderMail)
+        ToTextBox.Text = qXss_GetTxt(FormLauncher.EntryWindow.MainSpread, 2, Headers(nCla).HeaderMail)
         With Ini
             FromTextBox.Text = .MailName & " <" & .MailAddress & ">"
             SubjectTextBox.Text = .MailTitle

@@ -15,7 +15,7 @@ Public Class ObjectForm
     End Sub
 
     Private Sub ObjectForm_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
-        With FormLauncher.ToolboxWindow
+        With FormLauncher.EntryWindow
             MemoTextBox1.Text = .TxtObo1.Text
             MemoTextBox2.Text = .TxtObo2.Text
         End With
@@ -25,7 +25,7 @@ Public Class ObjectForm
     End Sub
 
     Private Sub BtnEnt1_Click(sender As Object, e As EventArgs) Handles BtnEnt1.Click
-        With FormLauncher.ToolboxWindow
+        With FormLauncher.EntryWindow
             ' Only a real change marks the record, so closing with the same text asks nothing
             ' at the next save prompt.
             If .TxtObo1.Text <> MemoTextBox1.Text OrElse .TxtObo2.Text <> MemoTextBox2.Text Then

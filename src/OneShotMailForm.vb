@@ -314,7 +314,7 @@ Public Class OneShotMailForm
 
       ' Counts every row of the result sheet, including rows later skipped for a missing or
       ' invalid address. This text is put back on the label after each send.
-      SentCountText = "配信メール数： " & AboutWindow.ResultSpread.ActiveSheet.RowCount.ToString  ' [ResultSpread] アクティブシート行数分（画面外）
+      SentCountText = "配信メール数： " & ListWindow.ResultSpread.ActiveSheet.RowCount.ToString  ' [ResultSpread] アクティブシート行数分（画面外）
       SentCountLabel.Text = SentCountText
 
       With MailGrid
@@ -405,7 +405,7 @@ Public Class OneShotMailForm
       If bSrv Then
          ' The quota is checked against the full row count, not against the addresses that later
          ' pass b_MailChk.
-         nTot = AboutWindow.ResultSpread.ActiveSheet.RowCount
+         nTot = ListWindow.ResultSpread.ActiveSheet.RowCount
          If Not SyncMailQuota(1, nTot, nSrvEnd, nSrvNxt, nErr, q0Dmy) Then GoTo RtnEnd
          q1SrvCnt = vbCrLf & vbCrLf & "（現在までのメール送信数： " & nSrvEnd.ToString & " / " & nSrvNxt.ToString & " ）"
       End If
@@ -505,7 +505,7 @@ Public Class OneShotMailForm
 
 
       '------------------------------------------------------------
-      With AboutWindow
+      With ListWindow
          For nRow = 1 To .ResultSpread.ActiveSheet.RowCount
             SentCountLabel.Text = Format(nRow, "###,###,##0") & "通目のメール送信中・・・"  ' ラベル
             SentCountLabel.Refresh()

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Keeps up to o1Max.nPdfS PDFs for the record selected in FormLauncher.AboutWindow.ResultSpread.
+''' Keeps up to o1Max.nPdfS PDFs for the record selected in FormLauncher.ListWindow.ResultSpread.
 ''' Each row maps to one PDF file, and the descriptions are kept in one TSV file for that record.
 ''' </summary>
 Public Class PdfManagerForm
@@ -393,7 +393,7 @@ Public Class PdfManagerForm
         Dim sSerial As String = AppHelpers.q_StrRit((nRow + 100).ToString, 2, 0)
 
         ' 会社シリアル
-        With FormLauncher.AboutWindow
+        With FormLauncher.ListWindow
             ' The key is read from the row that is active in ResultSpread when this is called. If
             ' that selection changes while this window is open, later names point at another
             ' record's files.
@@ -416,7 +416,7 @@ Public Class PdfManagerForm
         Dim s0FilNme As String = ""
 
         ' 会社シリアル
-        With FormLauncher.AboutWindow
+        With FormLauncher.ListWindow
             ' This must use the same key as qPdf_FilNmePdf, so that the descriptions and the PDFs
             ' stay paired per record.
             sCoSerial = SpreadHelper.qXss_Idz(.ResultSpread, 85, (.ResultSpread.ActiveSheet.ActiveRowIndex + 1))

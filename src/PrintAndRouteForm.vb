@@ -179,7 +179,7 @@ Public Class PrintAndRouteForm
 
         ' The list screen offers its rows from the current one to the last; the record and
         ' history screens offer the current customer.
-        n2RowS = AboutWindow.ResultSpread.ActiveSheet.RowCount
+        n2RowS = ListWindow.ResultSpread.ActiveSheet.RowCount
         If nStt < 1 Then nStt = 1
         FromTextBox.Text = nStt.ToString
         If AppSettings.AaaKind = "aas" Then

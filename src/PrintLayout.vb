@@ -351,7 +351,7 @@ AasEnd:
 		Dim sPosStk4(5) As Single   ' Point
 		Dim qSirWrk(4) As String
 
-		Dim sv As FarPoint.Win.Spread.SheetView = FormLauncher.AboutWindow.ResultSpread.ActiveSheet    '高速化
+		Dim sv As FarPoint.Win.Spread.SheetView = FormLauncher.ListWindow.ResultSpread.ActiveSheet    '高速化
 
 		' A group class of 0 means not set and falls back to header set 1.
 		nClass = o0GrpA(AppModule.Account.nGrpNow).nCla
@@ -459,22 +459,22 @@ DatBcd:
 						Select Case AccessRowExporter.Ini.BarcodeComboIndex    ' R12.10
 							Case 8
 
-								qWkZip = qXss_GetTxt(FormLauncher.AboutWindow.ResultSpread, 1 + AccessRowExporter.Headers(nClass).HeaderZip1, nRowAas)
+								qWkZip = qXss_GetTxt(FormLauncher.ListWindow.ResultSpread, 1 + AccessRowExporter.Headers(nClass).HeaderZip1, nRowAas)
 								If qWkZip <> "" Then
 									If AccessRowExporter.Headers(nClass).HeaderAddress1 <> 0 Then
-										qDatExt = qXss_GetTxt(FormLauncher.AboutWindow.ResultSpread, 1 + AccessRowExporter.Headers(nClass).HeaderAddress1, nRowAas)
+										qDatExt = qXss_GetTxt(FormLauncher.ListWindow.ResultSpread, 1 + AccessRowExporter.Headers(nClass).HeaderAddress1, nRowAas)
 									End If
 									If AccessRowExporter.Headers(nClass).HeaderAddress2 <> 0 Then
-										qDatExt = qDatExt & " " & qXss_GetTxt(FormLauncher.AboutWindow.ResultSpread, 1 + AccessRowExporter.Headers(nClass).HeaderAddress2, nRowAas)
+										qDatExt = qDatExt & " " & qXss_GetTxt(FormLauncher.ListWindow.ResultSpread, 1 + AccessRowExporter.Headers(nClass).HeaderAddress2, nRowAas)
 									End If
 									If AccessRowExporter.Headers(nClass).HeaderAddress3 <> 0 Then
-										qDatExt = qDatExt & " " & qXss_GetTxt(FormLauncher.AboutWindow.ResultSpread, 1 + AccessRowExporter.Headers(nClass).HeaderAddress3, nRowAas)
+										qDatExt = qDatExt & " " & qXss_GetTxt(FormLauncher.ListWindow.ResultSpread, 1 + AccessRowExporter.Headers(nClass).HeaderAddress3, nRowAas)
 									End If
 								End If
 								qDat = q_PostBcd(qWkZip, qDatExt)   ' 郵便バーコード編集
 							Case Else
 								If AccessRowExporter.Headers(nClass).HeaderBarcode <> 0 Then
-									qDat = qXss_GetTxt(FormLauncher.AboutWindow.ResultSpread, 1 + AccessRowExporter.Headers(nClass).HeaderBarcode, nRowAas)
+									qDat = qXss_GetTxt(FormLauncher.ListWindow.ResultSpread, 1 + AccessRowExporter.Headers(nClass).HeaderBarcode, nRowAas)
 								End If
 						End Select
 

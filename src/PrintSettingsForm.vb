@@ -610,7 +610,7 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
         Dim nRow As Integer = 0
         Dim qRowE As Double = 0
         '
-        qRowE = FormLauncher.AboutWindow.ResultSpread.ActiveSheet.RowCount
+        qRowE = FormLauncher.ListWindow.ResultSpread.ActiveSheet.RowCount
         '
         '   フォーム
         '
@@ -728,7 +728,7 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
     '   プレビュー
     '
     Private Sub aPrs_Prv()
-        Dim nRow As Integer = FormLauncher.AboutWindow.ResultSpread.ActiveSheet.ActiveRowIndex + 1
+        Dim nRow As Integer = FormLauncher.ListWindow.ResultSpread.ActiveSheet.ActiveRowIndex + 1
         '
         aPrs_SetPrf(True, n2Prf)
         aPrs_SetDat(AccessRowExporter.ParsedTempCache)
@@ -788,7 +788,7 @@ Public Class PrintSettingsForm 'PrintSetting 印刷値設定
         ReDim q2ClpPrfA(21)
         aPrs_Ary(1, AccessRowExporter.CurrentPrs)
         '
-        With FormLauncher.AboutWindow.ResultSpread.ActiveSheet
+        With FormLauncher.ListWindow.ResultSpread.ActiveSheet
             ' The default range runs from the active row to the last row.
             aXss_SetTxt(PreviewSpread, 1, 1, .ActiveRowIndex + 1)
             aXss_SetTxt(PreviewSpread, 3, 1, .RowCount)

@@ -526,9 +526,9 @@ Public Class SettingsForm
         If SaveData("lcl", False, Nothing) = False Then Return bIni   '  2017/09/06
 
         '  [一覧選択固定列が画面表示中なら直ちに反映する]
-        With FormLauncher.AboutWindow
+        With FormLauncher.ListWindow
             ' Applies the fixed column count at once to the result list of
-            ' FormLauncher.AboutWindow.
+            ' FormLauncher.ListWindow.
             aZzc_AasFixCol(.ResultSpread)
         End With
 

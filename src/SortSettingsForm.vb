@@ -56,7 +56,7 @@ Public Class SortSettingsForm
             .SortField3 = nSrt_Get(3) : .SortOrder3 = SpreadHelper.nXss_GetCboIdx(SortGrid, 2, 3)
         End With
 
-        If AppModule.LoadGroupFiles(FormLauncher.AboutWindow.ResultSpread.ActiveSheet.ActiveRowIndex + 1, 0, 0) = False Then
+        If AppModule.LoadGroupFiles(FormLauncher.ListWindow.ResultSpread.ActiveSheet.ActiveRowIndex + 1, 0, 0) = False Then
             AppSettings.FlowState = "abt"
             FormLauncher.MainWindow.Close()
         End If
@@ -89,7 +89,7 @@ Public Class SortSettingsForm
         Dim nCod As Integer = 0
         Dim aCboBuf(z2SrtNon + 1) As String
 
-        With FormLauncher.AboutWindow.ResultSpread.ActiveSheet.ColumnHeader
+        With FormLauncher.ListWindow.ResultSpread.ActiveSheet.ColumnHeader
             aCboBuf(1) = AppSettings.z1SrtNew
             ' Code n (2 to 77) is list column n, whose header sits at index n - 1.
             For nCod = 2 To z2SrtUpd - 1

@@ -97,7 +97,7 @@ Public Module SpreadHelper
             Next
         End With
         ' 基本入力／履歴入力: Tab and Enter follow the settings outside edit mode too
-        If oXss Is FormLauncher.ToolboxWindow.MainSpread OrElse oXss Is FormLauncher.HelpWindow.XssAah1 Then
+        If oXss Is FormLauncher.EntryWindow.MainSpread OrElse oXss Is FormLauncher.HistoryWindow.XssAah1 Then
             RemoveHandler oXss.KeyDown, AddressOf aXss_EdtKeyDwn
             AddHandler oXss.KeyDown, AddressOf aXss_EdtKeyDwn
         End If
@@ -635,7 +635,7 @@ Public Module SpreadHelper
         Dim oXss = If(TryCast(oEdt, FpSpread), TryCast(oEdt.Parent, FpSpread))
         If oXss Is Nothing Then Exit Sub
         Dim oTxt = TryCast(oEdt, TextBox)
-        Dim bEntry As Boolean = (oXss Is FormLauncher.ToolboxWindow.MainSpread OrElse oXss Is FormLauncher.HelpWindow.XssAah1)
+        Dim bEntry As Boolean = (oXss Is FormLauncher.EntryWindow.MainSpread OrElse oXss Is FormLauncher.HistoryWindow.XssAah1)
         Select Case e.KeyCode
             Case Keys.Tab, Keys.Enter
                 If Not bEntry Then Exit Sub

@@ -52,15 +52,15 @@ Public Class G10Tests
             Ui.On(Of PrintAndRouteForm)(Sub(p) p.BtnClo1.PerformClick()),
             Ui.On(Of MainForm)(Sub(f)
                                    f.SetMode("aab")
-                                   FormLauncher.ToolboxWindow.MainSpread.ActiveSheet.SetText(1, 1, "C-0815")
-                                   FormLauncher.ToolboxWindow.MainSpread.ActiveSheet.SetText(7, 1, "山田花子")
+                                   FormLauncher.EntryWindow.MainSpread.ActiveSheet.SetText(1, 1, "C-0815")
+                                   FormLauncher.EntryWindow.MainSpread.ActiveSheet.SetText(7, 1, "山田花子")
                                    f.PrintPreviewButton.PerformClick()
                                End Sub),
             Ui.On(Of PrintAndRouteForm)(Sub(p) p.BtnXss1.PerformClick()),
             PrintFromPreview(),
             Ui.On(Of MainForm)(Sub(f) f.AahARibbonButton.PerformClick()),
             Ui.On(Of MainForm)(Sub(f)
-                                   Dim oSht = FormLauncher.HelpWindow.XssAah1.ActiveSheet
+                                   Dim oSht = FormLauncher.HistoryWindow.XssAah1.ActiveSheet
                                    oSht.SetText(0, 2, "初回来店") : oSht.SetValue(0, 6, 1000)
                                    oSht.SetText(1, 2, "二回目") : oSht.SetValue(1, 6, 2500)
                                    f.PrintPreviewButton.PerformClick()
@@ -114,7 +114,7 @@ Public Class G10Tests
             Ui.On(Of ItemSettingsForm)(Sub(f) f.BtnClo1.PerformClick()),
             Ui.On(Of MainForm)(Sub(f)
                                    f.SetMode("aab")
-                                   FormLauncher.ToolboxWindow.MainSpread.ActiveSheet.SetText(1, 1, "49123456")
+                                   FormLauncher.EntryWindow.MainSpread.ActiveSheet.SetText(1, 1, "49123456")
                                    f.BcdDRibbonButton.PerformClick()
                                End Sub),
             Ui.On(Of BarcodeForm)(Sub(f) f.BtnPrn1.PerformClick()), Ui.Answer(2, oMsg),

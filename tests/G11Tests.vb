@@ -17,11 +17,11 @@ Public Class G11Tests
         TestProgram.Fresh()
         Dim bOn As Boolean = True, nRows As Integer = 0
         StartSkyFree(Ui.On(Of MainForm)(Sub(f)
-                                            bOn = f.GroupButton.Enabled OrElse FormLauncher.AboutWindow.BtnGrp1.Enabled
+                                            bOn = f.GroupButton.Enabled OrElse FormLauncher.ListWindow.BtnGrp1.Enabled
                                             f.GroupButton.PerformClick()
                                             f.GetType().GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {New Windows.Forms.KeyEventArgs(Windows.Forms.Keys.F2)})
                                         End Sub),
-                     Ui.On(Of MainForm)(Sub(f) nRows = FormLauncher.AboutWindow.ResultSpread.ActiveSheet.RowCount))
+                     Ui.On(Of MainForm)(Sub(f) nRows = FormLauncher.ListWindow.ResultSpread.ActiveSheet.RowCount))
         Assert.False(bOn)
         Assert.Equal(1, nRows)
         Assert.Equal(1, AppModule.Account.nGrpNow)
@@ -37,7 +37,7 @@ Public Class G11Tests
         Dim nDat As Integer = Directory.GetFiles(qDat, "*", SearchOption.AllDirectories).Length
         StartSkyFree(Ui.On(Of MainForm)(Sub(f) f.AabARibbonButton.PerformClick()),
                      Ui.On(Of MainForm)(Sub(f)
-                                            Dim o = FormLauncher.ToolboxWindow.MainSpread
+                                            Dim o = FormLauncher.EntryWindow.MainSpread
                                             o.ActiveSheet.SetActiveCell(0, 1)
                                             o.EditMode = True
                                             o.EditingControl.Text = "空 花子"
@@ -49,7 +49,7 @@ Public Class G11Tests
                      Ui.On(Of MainForm)(Sub(f) f.FileMoveButton.PerformClick()), Ui.Answer(1, oMsg), Ui.Answer(1, oMsg))
         Dim oNames As New List(Of String)
         StartSkyFree(Ui.On(Of MainForm)(Sub(f)
-                                            Dim o = FormLauncher.AboutWindow.ResultSpread
+                                            Dim o = FormLauncher.ListWindow.ResultSpread
                                             For n = 1 To o.ActiveSheet.RowCount
                                                 oNames.Add(SpreadHelper.qXss_GetTxt(o, 2, n))
                                             Next

@@ -47,7 +47,7 @@ Public Class G1Tests
         Dim oMsg As New List(Of String)
         Ui.Drive(Sub() AppSettings.MainEvr(), Ui.On(Of FirstStepEditForm)(Sub(f) f.BtnHyp1.PerformClick()), Ui.Answer(1), Ui.On(Of MainForm)(
                  Sub(f)
-                     Dim x = FormLauncher.ToolboxWindow.MainSpread
+                     Dim x = FormLauncher.EntryWindow.MainSpread
                      x.ActiveSheet.SetActiveCell(7, Enumerable.Range(0, x.ActiveSheet.ColumnCount).First(Function(c) x.ActiveSheet.GetText(7, c) = "名前1") + 1)
                      x.EditMode = True
                      x.EditingControl.Text = "山田"

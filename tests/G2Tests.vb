@@ -25,19 +25,19 @@ Public Class G2Tests
                                End Sub),
             Ui.On(Of MainForm)(Sub(f)
                                    ' Job 16: the custom build's clear boxes stay hidden in the free edition.
-                                   bRec = FormLauncher.ToolboxWindow.Visible AndAlso Not FormLauncher.ToolboxWindow.ClearPanel.Visible
-                                   Dim o = FormLauncher.ToolboxWindow.MainSpread
+                                   bRec = FormLauncher.EntryWindow.Visible AndAlso Not FormLauncher.EntryWindow.ClearPanel.Visible
+                                   Dim o = FormLauncher.EntryWindow.MainSpread
                                    Type(o, 2, 1, "山田 太郎") : Type(o, 8, 1, "2000/01/01") : Type(o, 8, 13, "1234")
                                    o.ActiveSheet.Cells(24, 7).Value = True
-                                   qAge = Cell(FormLauncher.ToolboxWindow.ActionSpread, 1, 5)
+                                   qAge = Cell(FormLauncher.EntryWindow.ActionSpread, 1, 5)
                                    f.SaveButton.PerformClick()
-                                   qDte = Cell(FormLauncher.ToolboxWindow.ActionSpread, 1, 14)
+                                   qDte = Cell(FormLauncher.EntryWindow.ActionSpread, 1, 14)
                                    f.SelectAllButton.PerformClick()
                                    f.AahARibbonButton.PerformClick()
                                End Sub),
             Ui.On(Of MainForm)(Sub(f)
                                    ' The history screen: the list row as its header, above the trial's 10 history rows.
-                                   With FormLauncher.HelpWindow
+                                   With FormLauncher.HistoryWindow
                                        bHis = .Visible AndAlso .XssAah1.ActiveSheet.RowCount = 10 AndAlso Cell(.XssTop1, 1, 1) = "山田 太郎"
                                        Type(.XssAah1, 7, 1, "500") : Type(.XssAah1, 7, 2, "250") : qSum = Cell(.XssAah1, 8, 2)
                                    End With
@@ -55,11 +55,11 @@ Public Class G2Tests
                                    f.AabARibbonButton.PerformClick()
                                End Sub),
             Ui.On(Of MainForm)(Sub(f)
-                                   qTxt = Cell(FormLauncher.ToolboxWindow.MainSpread, 2, 1)
-                                   qNum = Cell(FormLauncher.ToolboxWindow.MainSpread, 8, 13) & " " & SpreadHelper.qXss_GetDte(FormLauncher.ToolboxWindow.MainSpread, 8, 1) &
-                                          " " & SpreadHelper.bXss_GetChk(FormLauncher.ToolboxWindow.MainSpread, 8, 25)
+                                   qTxt = Cell(FormLauncher.EntryWindow.MainSpread, 2, 1)
+                                   qNum = Cell(FormLauncher.EntryWindow.MainSpread, 8, 13) & " " & SpreadHelper.qXss_GetDte(FormLauncher.EntryWindow.MainSpread, 8, 1) &
+                                          " " & SpreadHelper.bXss_GetChk(FormLauncher.EntryWindow.MainSpread, 8, 25)
                                    f.AahARibbonButton.PerformClick()
-                                   qHis = Cell(FormLauncher.HelpWindow.XssAah1, 8, 2)
+                                   qHis = Cell(FormLauncher.HistoryWindow.XssAah1, 8, 2)
                                End Sub))
         Assert.Equal("山田 太郎", qTxt)
         Assert.Equal("1,234 2000/01/01 True", qNum)
@@ -72,7 +72,7 @@ Public Class G2Tests
         TestProgram.Fresh()
         Dim oMsg As New List(Of String), oRows As New List(Of Integer)
         Dim Main = Function(a As Action(Of MainForm)) Ui.On(Of MainForm)(Sub(f)
-                                                                              oRows.Add(FormLauncher.AboutWindow.ResultSpread.ActiveSheet.RowCount)
+                                                                              oRows.Add(FormLauncher.ListWindow.ResultSpread.ActiveSheet.RowCount)
                                                                               a(f)
                                                                           End Sub)
         Dim Flex = Function(q As String, nRows() As Integer) As Ui.Stp()
@@ -116,11 +116,11 @@ Public Class G2Tests
         TestProgram.StartEvr(True,
             Ui.On(Of MainForm)(Sub(f)
                                    f.NewButton.PerformClick()
-                                   bOn = f.GroupButton.Enabled OrElse FormLauncher.AboutWindow.BtnGrp1.Enabled
+                                   bOn = f.GroupButton.Enabled OrElse FormLauncher.ListWindow.BtnGrp1.Enabled
                                    f.GroupButton.PerformClick()
                                    f.GetType().GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {New Windows.Forms.KeyEventArgs(Windows.Forms.Keys.F2)})
                                End Sub),
-            Ui.On(Of MainForm)(Sub(f) nRows = FormLauncher.AboutWindow.ResultSpread.ActiveSheet.RowCount))
+            Ui.On(Of MainForm)(Sub(f) nRows = FormLauncher.ListWindow.ResultSpread.ActiveSheet.RowCount))
         Assert.False(bOn)
         Assert.Equal(2, nRows)
     End Sub
@@ -131,7 +131,7 @@ Public Class G2Tests
         Dim oMsg As New List(Of String), oKind As New List(Of String), oTxt As New List(Of String)
         Dim Rec = Function(a As Action(Of MainForm, FarPoint.Win.Spread.FpSpread)) Ui.On(Of MainForm)(Sub(f)
                                                                                                           oKind.Add(AppSettings.AaaKind)
-                                                                                                          a(f, FormLauncher.ToolboxWindow.MainSpread)
+                                                                                                          a(f, FormLauncher.EntryWindow.MainSpread)
                                                                                                       End Sub)
         TestProgram.StartEvr(True,
             Rec(Sub(f, o)

@@ -16,9 +16,9 @@ Public Class G3Tests
             Ui.Answer(1),
             Ui.On(Of MainForm)(Sub(f)
                                    With AccessRowExporter.Headers(1)
-                                       SpreadHelper.aXss_SetTxt(FormLauncher.ToolboxWindow.MainSpread, 2, .HeaderMail, "taro@example.jp")
-                                       SpreadHelper.aXss_SetTxt(FormLauncher.ToolboxWindow.MainSpread, 2, .nHedUrl, "www.example.jp")
-                                       SpreadHelper.aXss_SetTxt(FormLauncher.ToolboxWindow.MainSpread, 2, .HeaderAddress1, "東京都千代田区")
+                                       SpreadHelper.aXss_SetTxt(FormLauncher.EntryWindow.MainSpread, 2, .HeaderMail, "taro@example.jp")
+                                       SpreadHelper.aXss_SetTxt(FormLauncher.EntryWindow.MainSpread, 2, .nHedUrl, "www.example.jp")
+                                       SpreadHelper.aXss_SetTxt(FormLauncher.EntryWindow.MainSpread, 2, .HeaderAddress1, "東京都千代田区")
                                    End With
                                    AppModule.SendMail()
                                End Sub),
@@ -42,11 +42,11 @@ Public Class G3Tests
         TestProgram.Fresh()
         Dim oMsg As New List(Of String)
         TestProgram.StartEvr(True,
-            Ui.On(Of MainForm)(Sub(f) FormLauncher.AboutWindow.QuickSearchButton.PerformClick()),
+            Ui.On(Of MainForm)(Sub(f) FormLauncher.ListWindow.QuickSearchButton.PerformClick()),
             Ui.Answer(1, oMsg),
             Ui.On(Of MainForm)(Sub(f)
-                                   FormLauncher.AboutWindow.TxtIpf1.Text = "存在しない文字"
-                                   FormLauncher.AboutWindow.QuickSearchButton.PerformClick()
+                                   FormLauncher.ListWindow.TxtIpf1.Text = "存在しない文字"
+                                   FormLauncher.ListWindow.QuickSearchButton.PerformClick()
                                End Sub),
             Ui.Answer(1, oMsg))
         Assert.Equal({"一発検索文字列がありません。", "一発検索文字列が見つかりません。"}, oMsg.Select(Function(q) q.Split(ChrW(13), ChrW(10))(0)))
@@ -58,7 +58,7 @@ Public Class G3Tests
         TestProgram.Fresh()
         Dim oMsg As New List(Of String)
         TestProgram.StartEvr(True,
-            Ui.On(Of MainForm)(Sub(f) FormLauncher.AboutWindow.BarcodeMatchButton.PerformClick()),
+            Ui.On(Of MainForm)(Sub(f) FormLauncher.ListWindow.BarcodeMatchButton.PerformClick()),
             Ui.Answer(1, oMsg),
             Ui.On(Of MainForm)(Sub(f) f.SkdDRibbonButton.PerformClick()),
             Ui.Answer(1, oMsg))
@@ -86,7 +86,7 @@ Public Class G3Tests
             Ui.On(Of MainForm)(Sub(f) f.AahARibbonButton.PerformClick()),
             Ui.On(Of MainForm)(Sub(f)
                                    ' In the history grid, from its first column.
-                                   FormLauncher.HelpWindow.XssAah1.ActiveSheet.SetActiveCell(0, 0)
+                                   FormLauncher.HistoryWindow.XssAah1.ActiveSheet.SetActiveCell(0, 0)
                                    AppModule.FindText(False)
                                End Sub),
             Ui.Answer(1, oMsg))
@@ -134,7 +134,7 @@ Public Class G3Tests
                                      f.BtnEnt1.PerformClick()
                                  End Sub),
             Ui.Answer(1, oMsg),
-            Ui.On(Of MainForm)(Sub(f) nRows = FormLauncher.AboutWindow.ResultSpread.ActiveSheet.RowCount))
+            Ui.On(Of MainForm)(Sub(f) nRows = FormLauncher.ListWindow.ResultSpread.ActiveSheet.RowCount))
         Assert.Equal({"ファイル名が入力されていません。", "「一覧選択」エクスポートしました。", "「一覧選択」インポートしました。", "「一覧選択」インポートしました。"}, oMsg.Select(Function(q) q.Split(ChrW(13), ChrW(10))(0)))
         Assert.Equal(qFil, qShown)
         Assert.Equal(3, nRows)

@@ -37,7 +37,7 @@ Public Class G4Tests
     End Function
 
     Private Shared Function Idz() As String
-        Return FormLauncher.AboutWindow.ResultSpread.ActiveSheet.GetText(0, 84)
+        Return FormLauncher.ListWindow.ResultSpread.ActiveSheet.GetText(0, 84)
     End Function
 
     Private Shared Function AabMode() As Ui.Stp
@@ -57,7 +57,7 @@ Public Class G4Tests
             PickFile(qSrc),
             Ui.On(Of MainForm)(Sub(f)
                                    qImg = Path.Combine(TestProgram.Folder, "img", Idz() & "_00.png")
-                                   bSet = File.Exists(qImg) AndAlso FormLauncher.ToolboxWindow.ActionSpread.ActiveSheet.GetValue(0, 0) IsNot Nothing
+                                   bSet = File.Exists(qImg) AndAlso FormLauncher.EntryWindow.ActionSpread.ActiveSheet.GetValue(0, 0) IsNot Nothing
                                    f.ImdDRibbonButton.PerformClick()
                                End Sub),
             Ui.On(Of MainForm)(Sub(f)
@@ -128,7 +128,7 @@ Public Class G4Tests
         TestProgram.Fresh()
         Dim oMsg As New List(Of String)
         Dim nRows As Integer = 0, qVal As String = ""
-        Dim oGrid = Function() FormLauncher.ToolboxWindow.MainSpread
+        Dim oGrid = Function() FormLauncher.EntryWindow.MainSpread
         TestProgram.StartEvr(True, AabMode(),
             Ui.On(Of MainForm)(Sub(f) Press(oGrid(), 0, 3)),
             Ui.Answer(1, oMsg),
@@ -182,7 +182,7 @@ Public Class G4Tests
             Ui.On(Of ItemSettingsForm)(Sub(f) f.BtnClo1.PerformClick()),
             AabMode(),
             Ui.On(Of MainForm)(Sub(f)
-                                   FormLauncher.ToolboxWindow.MainSpread.ActiveSheet.SetText(1, 1, "12345670")
+                                   FormLauncher.EntryWindow.MainSpread.ActiveSheet.SetText(1, 1, "12345670")
                                    f.SaveButton.PerformClick()
                                End Sub),
             AnswerIfAny(oMsg),
@@ -215,7 +215,7 @@ Public Class G4Tests
                                  End Sub),
             Ui.On(Of MainForm)(Sub(f) f.SaveButton.PerformClick()))
         Dim q As String = ""
-        TestProgram.Restart(AabMode(), Ui.On(Of MainForm)(Sub(f) q = FormLauncher.ToolboxWindow.TxtObo1.Text & "/" & FormLauncher.ToolboxWindow.TxtObo2.Text))
+        TestProgram.Restart(AabMode(), Ui.On(Of MainForm)(Sub(f) q = FormLauncher.EntryWindow.TxtObo1.Text & "/" & FormLauncher.EntryWindow.TxtObo2.Text))
         Assert.Equal("初回訪問/見積送付済", q)
     End Sub
 
@@ -235,7 +235,7 @@ Public Class G4Tests
                                  End Sub),
             Ui.On(Of MainForm)(Sub(f) f.SaveButton.PerformClick()))
         Dim q As String = ""
-        TestProgram.Restart(AabMode(), Ui.On(Of MainForm)(Sub(f) q = FormLauncher.ToolboxWindow.ExtTextBox.Text))
+        TestProgram.Restart(AabMode(), Ui.On(Of MainForm)(Sub(f) q = FormLauncher.EntryWindow.ExtTextBox.Text))
         Assert.StartsWith("紹介者A" & vbCrLf & "紹介者B", q)
     End Sub
 
@@ -260,7 +260,7 @@ Public Class G4Tests
                                  End Sub),
             Ui.Answer(1, oMsg),
             Ui.On(Of ChangeForm)(Sub(f) f.BtnSve1.PerformClick()),
-            Ui.On(Of MainForm)(Sub(f) q = FormLauncher.AboutWindow.ResultSpread.ActiveSheet.GetText(0, 1)))
+            Ui.On(Of MainForm)(Sub(f) q = FormLauncher.ListWindow.ResultSpread.ActiveSheet.GetText(0, 1)))
         Assert.Equal({"置換項目と検索文字を指定してください。", "1行 置換しました。"}, oMsg.ToArray())
         Assert.Equal("川田太郎", q)
     End Sub

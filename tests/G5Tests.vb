@@ -6,8 +6,8 @@ Public Class G5Tests
     ''' <summary>Puts two names into the list row that the default label format prints (text items 4 and 5).</summary>
     Private Shared Function Names() As Ui.Stp
         Return Ui.On(Of MainForm)(Sub(f)
-                                      SpreadHelper.aXss_SetTxt(FormLauncher.AboutWindow.ResultSpread, 5, 1, "山田太郎")
-                                      SpreadHelper.aXss_SetTxt(FormLauncher.AboutWindow.ResultSpread, 6, 1, "東京都港区")
+                                      SpreadHelper.aXss_SetTxt(FormLauncher.ListWindow.ResultSpread, 5, 1, "山田太郎")
+                                      SpreadHelper.aXss_SetTxt(FormLauncher.ListWindow.ResultSpread, 6, 1, "東京都港区")
                                   End Sub)
     End Function
 
@@ -77,7 +77,7 @@ Public Class G5Tests
             End Sub)
         TestProgram.StartEvr(True, Ui.On(Of MainForm)(Sub(f) f.AahARibbonButton.PerformClick()),
                              Ui.On(Of MainForm)(Sub(f)
-                                                    oSht = FormLauncher.HelpWindow.XssAah1.ActiveSheet
+                                                    oSht = FormLauncher.HistoryWindow.XssAah1.ActiveSheet
                                                     oSht.SetText(0, 2, "初回来店") : oSht.SetValue(0, 6, 1000)
                                                     oSht.SetText(1, 2, "二回目") : oSht.SetValue(1, 6, 2500)
                                                 End Sub),
@@ -119,7 +119,7 @@ Public Class G5Tests
             Ui.On(Of MainForm)(Sub(f) f.AahARibbonButton.PerformClick()),
             Ui.On(Of MainForm)(Sub(f) f.DehBRibbonButton.PerformClick()), Ui.Answer(1), Ui.Answer(1, oMsg),
             Ui.On(Of MainForm)(Sub(f)
-                                   oSht = FormLauncher.HelpWindow.XssAah1.ActiveSheet
+                                   oSht = FormLauncher.HistoryWindow.XssAah1.ActiveSheet
                                    oSht.SetText(0, 2, "初回来店") : oSht.SetValue(0, 6, 1000)
                                    oSht.SetText(1, 2, "二回目") : oSht.SetValue(1, 6, 2500)
                                End Sub)}
@@ -140,7 +140,7 @@ Public Class G5Tests
         Dim qRows As String = ""
         TestProgram.StartEvr(True, Ui.On(Of MainForm)(Sub(f) f.AahARibbonButton.PerformClick()),
                              Ui.On(Of MainForm)(Sub(f)
-                                                    oSht = FormLauncher.HelpWindow.XssAah1.ActiveSheet
+                                                    oSht = FormLauncher.HistoryWindow.XssAah1.ActiveSheet
                                                     oSht.SetText(0, 2, "二回目") : oSht.SetText(1, 2, "初回来店")
                                                     f.SortButton.PerformClick()
                                                 End Sub),

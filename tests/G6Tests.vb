@@ -11,13 +11,13 @@ Public Class G6Tests
         TestProgram.StartSky(Ui.On(Of FirstStepSummaryForm)(Sub(f) f.BtnHyp1.PerformClick()),
                  Ui.On(Of MainForm)(Sub(f) f.AabARibbonButton.PerformClick()),
                  Ui.On(Of MainForm)(Sub(f)
-                                        Type(FormLauncher.ToolboxWindow.MainSpread, 2, 1, "空 太郎")
+                                        Type(FormLauncher.EntryWindow.MainSpread, 2, 1, "空 太郎")
                                         f.SaveButton.PerformClick()
                                     End Sub))
         Assert.True(File.Exists(Path.Combine(TestProgram.Folder, "skl", "kob6x000.mdb")))
         Dim qTxt As String = ""
         TestProgram.StartSky(Ui.On(Of FirstStepSummaryForm)(Sub(f) f.BtnHyp1.PerformClick()),
-                 Ui.On(Of MainForm)(Sub(f) qTxt = SpreadHelper.qXss_GetTxt(FormLauncher.AboutWindow.ResultSpread, 2, 1)))
+                 Ui.On(Of MainForm)(Sub(f) qTxt = SpreadHelper.qXss_GetTxt(FormLauncher.ListWindow.ResultSpread, 2, 1)))
         Assert.Equal("空 太郎", qTxt)
     End Sub
 

@@ -52,7 +52,7 @@ Public Class G7Tests
     End Function
 
     Private Shared Function Codes() As String
-        Dim oSheet = FormLauncher.AboutWindow.ResultSpread.ActiveSheet
+        Dim oSheet = FormLauncher.ListWindow.ResultSpread.ActiveSheet
         Return String.Join(",", Enumerable.Range(0, oSheet.RowCount).Select(Function(r) oSheet.GetText(r, 2)))
     End Function
 
@@ -84,7 +84,7 @@ Public Class G7Tests
               Ui.On(Of SearchForm2)(Sub(f) f.BtnSch1.PerformClick()),
               Ui.On(Of MainForm)(Sub(f)
                                      qCodes = Codes()
-                                     qLabel = FormLauncher.AboutWindow.FilterStatusLabel.Text
+                                     qLabel = FormLauncher.ListWindow.FilterStatusLabel.Text
                                  End Sub))
         Assert.Equal({"条件検索の項目が選択されていません。", "条件検索文字を入力してください。"}, First(oMsg))
         Assert.Equal("A004", qCodes)
@@ -128,15 +128,15 @@ Public Class G7Tests
     Public Sub ClearingTheFilterBringsAllRowsBack()
         Dim oSeen As New List(Of String)
         Dim oMsg As New List(Of String)
-        Dim See = Sub() oSeen.Add(Codes() & " " & FormLauncher.AboutWindow.FilterStatusLabel.Text)
+        Dim See = Sub() oSeen.Add(Codes() & " " & FormLauncher.ListWindow.FilterStatusLabel.Text)
         Start(Ui.On(Of MainForm)(Sub(f) f.SearchButton.PerformClick()),
               Field(1, 2), Value("A001", 1),
               Ui.On(Of SearchForm2)(Sub(f) f.BtnSch1.PerformClick()),
-              Ui.On(Of MainForm)(Sub(f) FormLauncher.AboutWindow.BtnFlt1.PerformClick()),
+              Ui.On(Of MainForm)(Sub(f) FormLauncher.ListWindow.BtnFlt1.PerformClick()),
               Ui.Answer(2),
               Ui.On(Of MainForm)(Sub(f)
                                      See()
-                                     FormLauncher.AboutWindow.BtnFlt1.PerformClick()
+                                     FormLauncher.ListWindow.BtnFlt1.PerformClick()
                                  End Sub),
               Ui.Answer(1),
               Ui.On(Of MainForm)(Sub(f)
@@ -156,7 +156,7 @@ Public Class G7Tests
     <Fact>
     Public Sub QuickFindItemIsChosenAndTheBoxCleared()
         Dim oSeen As New List(Of String)
-        Dim w = Function() FormLauncher.AboutWindow
+        Dim w = Function() FormLauncher.ListWindow
         Start(Ui.On(Of MainForm)(Sub(f) w().QuickItemButton.PerformClick()),
               Ui.On(Of SelectionForm)(Sub(f) f.BtnEsc1.PerformClick()),
               Ui.On(Of MainForm)(Sub(f)

@@ -4,7 +4,7 @@ Imports Ui = CustomerFiles.Tests.Ui
 Public Class G8Tests
     Private Shared ReadOnly Property Rec As FarPoint.Win.Spread.FpSpread
         Get
-            Return FormLauncher.ToolboxWindow.MainSpread
+            Return FormLauncher.EntryWindow.MainSpread
         End Get
     End Property
 
@@ -133,7 +133,7 @@ Public Class G8Tests
         TestProgram.Fresh()
         Dim nCol = 0
         Dim Names = Function() String.Join(",", Enumerable.Range(1, 3).Select(
-                        Function(n) SpreadHelper.qXss_GetTxt(FormLauncher.AboutWindow.ResultSpread, nCol, n)))
+                        Function(n) SpreadHelper.qXss_GetTxt(FormLauncher.ListWindow.ResultSpread, nCol, n)))
         Dim qSrt = "", qAgain = ""
         TestProgram.StartEvr(True,
             Ui.On(Of MainForm)(Sub(f)

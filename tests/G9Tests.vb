@@ -15,18 +15,18 @@ Public Class G9Tests
             Sub(f)
                 If n > 1 Then f.NewButton.PerformClick()
                 f.AabARibbonButton.PerformClick()
-                Dim o = FormLauncher.ToolboxWindow.MainSpread
+                Dim o = FormLauncher.EntryWindow.MainSpread
                 Type(o, 2, AccessRowExporter.Headers(1).HeaderName1, "顧客" & n)
                 Type(o, 2, AccessRowExporter.Headers(1).HeaderMail, "g9-" & qTag & "-" & n & "@example.jp")
                 f.SaveButton.PerformClick()
                 oOn.Add(f.MailListButton.Enabled)
-                oOn.Add(FormLauncher.ToolboxWindow.ActionSpread.ActiveSheet.Rows(11).Visible)
+                oOn.Add(FormLauncher.EntryWindow.ActionSpread.ActiveSheet.Rows(11).Visible)
                 f.MailListButton.PerformClick()          ' a window opened here would stop the next step
                 f.SelectAllButton.PerformClick()
             End Sub)
         TestProgram.StartEvr(True, Rec(1), Rec(2),
             Ui.On(Of MainForm)(Sub(f)
-                                   nRows = FormLauncher.AboutWindow.ResultSpread.ActiveSheet.RowCount
+                                   nRows = FormLauncher.ListWindow.ResultSpread.ActiveSheet.RowCount
                                    oOn.Add(f.MlyFRibbonButton.Enabled)
                                    f.MlyFRibbonButton.PerformClick()
                                End Sub))

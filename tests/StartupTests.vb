@@ -7,7 +7,7 @@ Public Class StartupTests
     Public Sub EvrFreeStartReachesTheListWithOneRecord()
         TestProgram.Fresh()
         Dim nRows As Integer = -1
-        TestProgram.StartEvr(True, Ui.On(Of MainForm)(Sub(f) nRows = FormLauncher.AboutWindow.ResultSpread.ActiveSheet.RowCount))
+        TestProgram.StartEvr(True, Ui.On(Of MainForm)(Sub(f) nRows = FormLauncher.ListWindow.ResultSpread.ActiveSheet.RowCount))
         Assert.Equal(1, nRows)
         Assert.True(File.Exists(TestProgram.Dat("kob6x001.mdb")))
     End Sub

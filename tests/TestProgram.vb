@@ -26,9 +26,9 @@ Public Module TestProgram
     Public Sub NewWindows()
         Ui.Run(Sub()
                    FormLauncher.MainWindow = New MainForm
-                   FormLauncher.ToolboxWindow = New PersonInfoForm
-                   FormLauncher.HelpWindow = New DataEntryForm
-                   FormLauncher.AboutWindow = New ItemLookupForm
+                   FormLauncher.EntryWindow = New PersonInfoForm
+                   FormLauncher.HistoryWindow = New DataEntryForm
+                   FormLauncher.ListWindow = New ItemLookupForm
                End Sub)
     End Sub
 
