@@ -180,4 +180,7 @@ Partial Class MainForm
     Friend WithEvents RibbonSeparator7 As C1.Win.C1Ribbon.RibbonSeparator
     Friend WithEvents TlnSRibbonButton As C1.Win.C1Ribbon.RibbonButton
     Friend WithEvents StatusIdLabel As Label
+    Friend WithEvents ReportRibbonTab As C1.Win.C1Ribbon.RibbonTab
+    Friend WithEvents MapDRibbonButton As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents PrintSpread_Sheet1 As FarPoint.Win.Spread.SheetView
 End Class
