@@ -157,21 +157,22 @@ Partial Module AppModule
                     Case 1
                         ' ★ 最初の１文字をカットする。
                         If p0Bcd.Length > 1 Then
-                            ' The cut runs only when the code is longer than the part removed; a
-                            ' shorter code is searched unchanged. The start is zero-based, so
-                            ' "A1234" becomes "1234".
+                            ' Setting 1 is 「最後の１文字削除」 in 初期値設定. q_StrMid counts from 1,
+                            ' so this keeps all but the last character: "A1234" becomes "A123". A
+                            ' code of one character is searched unchanged.
                             p0Bcd = q_StrMid(p0Bcd, 1, p0Bcd.Length - 1, 0)
                         End If
                     Case 2
                         ' ★ 最初の２文字をカットする。
                         If p0Bcd.Length > 2 Then
-                            ' The same guard applies for two characters: "AB123" becomes "123",
+                            ' Setting 2 is 「最初の１文字と最後の１文字削除」: "A123Z" becomes "123",
                             ' while "AB" stays "AB".
                             p0Bcd = q_StrMid(p0Bcd, 2, p0Bcd.Length - 2, 0)
                         End If
                     Case 3
                         ' ★ 最初と最後の１文字をカットする。
                         If p0Bcd.Length > 3 Then
+                            ' Setting 3 is 「最初の１文字と最後の２文字削除」: "A123YZ" becomes "123".
                             p0Bcd = q_StrMid(p0Bcd, 2, p0Bcd.Length - 3, 0)
                         End If
                 End Select
