@@ -205,7 +205,7 @@ Public Class MasterMoveForm
                      vbCrLf +
                      "※同メールアドレスに 通知のメールを送信します。"
             q0Ttl = "■ スカイ登録メールアドレス入力 ■"
-            q0Mal = zz4inp.q_InpBox(q0Ttl,
+            q0Mal = InputBoxForm.q_InpBox(q0Ttl,
                                "スカイ登録メールアドレス",
                                "",
                                False,

@@ -391,7 +391,7 @@ AAA:
                     "ご登録のメールアドレスを入力してください。" & vbCrLf & vbCrLf &
                     "※同メールアドレスに 通知のメールを送信します。"
                 AppHelpers.q0Ttl = "■ スカイ登録メールアドレス入力 ■"
-                qMalAdr = My.Forms.zz4inp.q_InpBox(AppHelpers.q0Ttl, "スカイ登録メールアドレス", "", False, AppHelpers.q0Msg, 60)
+                qMalAdr = My.Forms.InputBoxForm.q_InpBox(AppHelpers.q0Ttl, "スカイ登録メールアドレス", "", False, AppHelpers.q0Msg, 60)
                 Select Case qMalAdr
                     Case ""
                         GoTo AAA

@@ -157,7 +157,7 @@ Module SkyManager
         Dim qPwd As String = ""
         q0Ttl = "■ スカイ管理 ■"
         q0Msg = vbCrLf & "次のシステムパスワードを入力してください。"
-        qPwd = zz4inp.q_InpBox(q0Ttl, "システムパスワード", "", False, q0Msg, 60)
+        qPwd = InputBoxForm.q_InpBox(q0Ttl, "システムパスワード", "", False, q0Msg, 60)
 
         ' Either code opens the form. Empty input cancels without a message; wrong input shows the
         ' message and waits 3 before returning.

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
-Partial Class zz4inp
+Partial Class InputBoxForm
     Inherits System.Windows.Forms.Form
 
     'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
@@ -97,7 +97,7 @@ Partial Class zz4inp
         Me.StatusLabel.Size = New System.Drawing.Size(22, 20)
         Me.StatusLabel.Text = "　"
         '
-        'zz4inp
+        'InputBoxForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font

@@ -1,4 +1,4 @@
-Public Class zz4inp
+Public Class InputBoxForm
 
     '****************************************************************************
     '*  [機能]  一行入力（取消・閉じるは ""）
@@ -11,7 +11,7 @@ Public Class zz4inp
     ''' bIme True で日本語入力オン、nLen は最大文字数。
     ''' </summary>
     Public Shared Function q_InpBox(ByVal qTtl As String, ByVal qLbl As String, ByVal qDef As String, ByVal bIme As Boolean, ByVal qMsg As String, ByVal nLen As Integer) As String
-        Dim o1Frm As New zz4inp
+        Dim o1Frm As New InputBoxForm
         With o1Frm
             .q2Ttl = qTtl
             .LblMsg1.Text = qMsg
@@ -30,13 +30,13 @@ Public Class zz4inp
         End With
     End Function
 
-    Private Sub zz4inp_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub InputBoxForm_Load(sender As Object, e As EventArgs) Handles Me.Load
         a_FrmHid(Me, True)      'フォーム隠し
         Me.Text = q2Ttl
         StatusLabel.Text = "　入力後、［決定］を押してください。"
     End Sub
 
-    Private Sub zz4inp_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub InputBoxForm_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         a_FrmCtr(Me, False)     'フォームを画面中央に
         Me.Cursor = Cursors.Default
         TxtInp1.Focus()
