@@ -291,18 +291,18 @@ SubExit:
                     bOK = False
                     If (rea.Read()) Then
                         bOK = True
-                        BuildCopyInsertSql(rea, qSavIdz, qUpd, qColHed, qColDat)
+                        BuildCopyInsertSql(rea, qSavIdz, qUpd, qColHed, qColDat, .Parameters)
                     End If
                     rea.Close()
 
                     If (bOK) Then
                         .CommandText = "INSERT INTO TblAax(" & qColHed & ")" & _
                                             " VALUES (" & qColDat & ");"
-                        .Parameters.Clear()
                         .ExecuteNonQuery()
 
                         If (bMve) Then
                             .CommandText = "DELETE FROM TblAax WHERE [qIdz]=?;"
+                            .Parameters.Clear()
                             .Parameters.AddWithValue("@qIdz", qIdzA(i) & "")
 
                             .ExecuteNonQuery()
@@ -381,6 +381,7 @@ SubExit:
         '///////////////////////////////////////////////////////////////////////
 
         Dim trn As OleDbTransaction = Nothing
+        Dim trnGrp As OleDbTransaction = Nothing
         Try
 
             Dim cnnGrp As New OleDbConnection
@@ -409,6 +410,9 @@ SubExit:
 
             trn = cnnPrc.BeginTransaction()
             cmdPrc.Transaction = trn
+            ' The deletes of a move are kept with the inserts: both are committed at the end.
+            trnGrp = cnnGrp.BeginTransaction()
+            cmdGrp.Transaction = trnGrp
 
             For i = 1 To nIdzS
                 qSavIdz = (jLaxBas + i).ToString
@@ -422,7 +426,7 @@ SubExit:
                 If (rea.Read()) Then
                     bOK = True
                     BuildCopyInsertSql(rea, qSavIdz, AppHelpers.q_Dte(-1, False, 11), _
-                                                        qColHed, qColDat)
+                                                        qColHed, qColDat, cmdPrc.Parameters)
                 End If
                 rea.Close()
 
@@ -449,6 +453,7 @@ SubExit:
             Next i
 
             trn.Commit()
+            trnGrp.Commit()
 
             cmdPrc.Dispose()
             cmdGrp.Dispose()
@@ -483,6 +488,11 @@ SubExit:
 SubExit:
         Try
             With trn
+                If (Not CopyRecordsBetweenGroups) Then .Rollback()
+
+                .Dispose()
+            End With
+            With trnGrp
                 If (Not CopyRecordsBetweenGroups) Then .Rollback()
 
                 .Dispose()

@@ -253,8 +253,9 @@ Partial Module AccessRowExporter
         s += ",[qClpXpdChk]='" & Replace(c.ClipExpandFlag, "'", "''") & "'"
         s += ",[qXpdX]=''"
 
-        s += ",[qClpImg]='" & Replace(c.qClpImg, "'", "''") & "'"
-        s += ",[qClpPdf]='" & Replace(c.ClipPdf, "'", "''") & "'"
+        ' No screen holds the image and PDF clips, so each keeps its stored value.
+        s += ",[qClpImg]=[qClpImg]"
+        s += ",[qClpPdf]=[qClpPdf]"
         s += ",[qSpeTel]=''"
         s += ",[qAabX]=''"
 

@@ -48,6 +48,8 @@ Public Class G2Tests
         Assert.Equal("年齢： " & (Now.Year - 2000) & "歳", qAge)
         Assert.Contains(Now.ToString("yyyy"), qDte)
         Assert.Equal("750", qSum)
+        ' A stored image and PDF clip, as a conversion leaves them, outlast the next save.
+        Clip("UPDATE TblAax SET [qClpImg]='a.png', [qClpPdf]='b.pdf'")
         Dim qTxt As String = "", qNum As String = "", qHis As String = ""
         TestProgram.Restart(
             Ui.On(Of MainForm)(Sub(f)
@@ -60,11 +62,19 @@ Public Class G2Tests
                                           " " & SpreadHelper.bXss_GetChk(FormLauncher.EntryWindow.MainSpread, 8, 25)
                                    f.AahARibbonButton.PerformClick()
                                    qHis = Cell(FormLauncher.HistoryWindow.XssAah1, 8, 2)
+                                   f.SaveButton.PerformClick()
                                End Sub))
         Assert.Equal("山田 太郎", qTxt)
         Assert.Equal("1,234 2000/01/01 True", qNum)
         Assert.Equal("750", qHis)
+        Assert.Equal("a.png b.pdf", Clip("SELECT [qClpImg] || ' ' || [qClpPdf] FROM TblAax WHERE [qStr01]='山田 太郎'"))
     End Sub
+    Private Shared Function Clip(qSql As String) As String
+        Using c As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & TestProgram.Dat("kob6x001.mdb")), o As New Mono.Data.Sqlite.SqliteCommand(qSql, c)
+            c.Open()
+            Return CStr(o.ExecuteScalar())
+        End Using
+    End Function
     ' Jobs 20-25 and 18's limit in the free edition's one group of 10: one file and several copied,
     ' moved, deleted; a cancelled copy changes nothing; copies and a new file past 10 are refused.
     <Fact>
@@ -86,7 +96,14 @@ Public Class G2Tests
                                                   End Sub)}
                    End Function
         Dim oSteps As New List(Of Ui.Stp)
-        oSteps.AddRange({Ui.On(Of MainForm)(Sub(f) f.FileCopyButton.PerformClick()), Ui.Answer(2, oMsg),
+        ' Every copy below comes from the first record, whose name holds an apostrophe.
+        oSteps.AddRange({Ui.On(Of MainForm)(Sub(f)
+                                                f.AabARibbonButton.PerformClick()
+                                                TestProgram.Type(FormLauncher.EntryWindow.MainSpread, 2, 1, "O'Brien")
+                                                f.SaveButton.PerformClick()
+                                                f.SelectAllButton.PerformClick()
+                                            End Sub),
+                         Ui.On(Of MainForm)(Sub(f) f.FileCopyButton.PerformClick()), Ui.Answer(2, oMsg),
                          Main(Sub(f) f.FileCopyButton.PerformClick()), Ui.Answer(1, oMsg), Ui.Answer(1, oMsg)})
         oSteps.AddRange(Flex("複数ファイルコピー", Nothing)) : oSteps.AddRange({Ui.Answer(1, oMsg), Ui.Answer(1, oMsg)})
         oSteps.AddRange(Flex("複数ファイルコピー", Nothing)) : oSteps.AddRange({Ui.Answer(1, oMsg), Ui.Answer(1, oMsg)})
@@ -99,9 +116,11 @@ Public Class G2Tests
         oSteps.AddRange(Flex("複数ファイル削除", {1, 2})) : oSteps.AddRange({Ui.Answer(1, oMsg), Ui.Answer(1, oMsg)})
         oSteps.AddRange({Main(Sub(f) f.FileMoveButton.PerformClick()), Ui.Answer(1, oMsg), Ui.Answer(1, oMsg)})
         oSteps.AddRange(Flex("複数ファイル移動", {1, 2})) : oSteps.AddRange({Ui.Answer(1, oMsg), Ui.Answer(1, oMsg)})
-        oSteps.Add(Main(Sub(f) f.Focus()))
+        Dim qNames As String = ""
+        oSteps.Add(Main(Sub(f) qNames = String.Join(",", Enumerable.Range(1, 7).Select(Function(n) Cell(FormLauncher.ListWindow.ResultSpread, 2, n)))))
         TestProgram.StartEvr(True, oSteps.ToArray())
         Assert.Equal({1, 2, 4, 8, 8, 10, 10, 9, 7, 7, 7}, oRows.ToArray())
+        Assert.Equal(String.Join(",", Enumerable.Repeat("O'Brien", 7)), qNames)
         Assert.Contains(oMsg, Function(q) q.StartsWith("顧客ファイルを 選択分（3行）コピーすると、最大1グループ保存数（10）をこえる"))
         Assert.Contains(oMsg, Function(q) q.StartsWith("顧客ファイルをコピーすると、最大1グループ保存数（10）をこえる"))
         Assert.Contains(oMsg, Function(q) q.Contains("これ以上新規作成できません"))
