@@ -58,12 +58,13 @@ Module DataConverter
         oStaLbl.Text = "　最後のコンバージョン実行中です・・・"
         oStaStr.Refresh()
         ' The class number and group name collected by the group step are written into o0GrpA
-        ' here. The "evr" group file and the "sky" upload below both come after this copy.
+        ' here, and each group's file count grows by the rows converted into it. The "evr" group
+        ' file and the "sky" upload below both come after this copy.
         For nCnt = 1 To AppModule.o1Max.GroupLimit
             With AppHelpers.o0GrpA(nCnt)
                 .nCla = nClaA(nCnt)
                 .qGrp = qGrpA(nCnt)
-                .nFilS = .nFilS
+                .nFilS = .nFilS + aGrpA(nCnt)
             End With
         Next
         Select Case AppModule.Account.Kind
@@ -912,8 +913,8 @@ Finish:
                                 .UpdateDate = AppHelpers.n_Dte("now")
                                 .UpdateTime = AppHelpers.n_Tme("now")
                             End With
-                            oRdr.Close()
                         End If
+                        oRdr.Close()
                     Next
                     .Dispose()
                 End With
@@ -1675,8 +1676,8 @@ Finish:
                                 .UpdateDate = CInt(oRdr("nUpdDte"))
                                 .UpdateTime = CInt(oRdr("nUpdTme"))
                             End With
-                            oRdr.Close()
                         End If
+                        oRdr.Close()
                     Next
                     .Dispose()
                 End With
