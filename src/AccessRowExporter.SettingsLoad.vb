@@ -362,11 +362,12 @@ Partial Friend Module AccessRowExporter
                 Exit Function
         End Select
 
+        Dim oFil As StreamReader = Nothing
         Try
 
             ' The encoding must match how the file was written, or non-ASCII lines such as folder
             ' paths are read wrongly.
-            Dim oFil As New StreamReader(AppSettings.LocalFile, Encoding.GetEncoding("shift_jis"))
+            oFil = New StreamReader(AppSettings.LocalFile, Encoding.GetEncoding("shift_jis"))
 
             With oFil
 
@@ -428,6 +429,7 @@ Partial Friend Module AccessRowExporter
             End With
 
         Catch ex As Exception
+            If oFil IsNot Nothing Then oFil.Close()
             ' Error 13 means a line could not be converted. The read stops at that line. Fields
             ' already assigned keep the file's values, later fields keep their previous values,
             ' and the call still succeeds with no dialog.
