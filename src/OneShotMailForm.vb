@@ -439,8 +439,9 @@ Public Class OneShotMailForm
       If bSrv Then
          q1MalSmp = "smtp.vendor.example"
          q1MalPrt = "587"
-         q1MalUsr = "send@vendor.example"
-         q1MalPwd = "YOUR_SMTP_PASSWORD"
+         ' The server account is a setting of the machine, not part of the program.
+         q1MalUsr = Environment.GetEnvironmentVariable("CUSTOMERFILES_SMTP_USER")
+         q1MalPwd = Environment.GetEnvironmentVariable("CUSTOMERFILES_SMTP_PASSWORD")
 
       Else
          q1MalSmp = qXss_GetTxt(MailGrid, 1, 11)   ' SMTPサーバー
